@@ -1,0 +1,69 @@
+Namespace Modbus
+Partial Class Device
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Misura_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Misura_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Misura_0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label_input As System.Windows.Forms.Label
+    Friend WithEvents Cmb_inputtype3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Cmb_inputtype2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Cmb_inputtype1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Cmb_inputtype0 As System.Windows.Forms.ComboBox
+    Friend WithEvents Panel_AI4_7 As System.Windows.Forms.Panel
+    Friend WithEvents Misura_7 As System.Windows.Forms.TextBox
+    Friend WithEvents Misura_6 As System.Windows.Forms.TextBox
+    Friend WithEvents Misura_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Misura_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Cmb_inputtype7 As System.Windows.Forms.ComboBox
+    Friend WithEvents Cmb_inputtype6 As System.Windows.Forms.ComboBox
+    Friend WithEvents Cmb_inputtype5 As System.Windows.Forms.ComboBox
+    Friend WithEvents Cmb_inputtype4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Panel_dig_out_4_7 As System.Windows.Forms.Panel
+    Friend WithEvents B_dig_out7 As System.Windows.Forms.Button
+    Friend WithEvents B_dig_out6 As System.Windows.Forms.Button
+    Friend WithEvents B_dig_out5 As System.Windows.Forms.Button
+    Friend WithEvents B_dig_out4 As System.Windows.Forms.Button
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents true_add As System.Windows.Forms.TextBox
+    Friend WithEvents offset_cjc As System.Windows.Forms.TextBox
+    Friend WithEvents etichetta_offcjc As System.Windows.Forms.Label
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents BR_3 As System.Windows.Forms.RadioButton
+    Friend WithEvents BR_2 As System.Windows.Forms.RadioButton
+    Friend WithEvents BR_1 As System.Windows.Forms.RadioButton
+    Friend WithEvents BR_0 As System.Windows.Forms.RadioButton
+    Friend WithEvents BR_7 As System.Windows.Forms.RadioButton
+    Friend WithEvents BR_6 As System.Windows.Forms.RadioButton
+    Friend WithEvents BR_5 As System.Windows.Forms.RadioButton
+    Friend WithEvents BR_4 As System.Windows.Forms.RadioButton
+    Friend WithEvents Sync_3 As System.Windows.Forms.TextBox
+    Friend WithEvents Sync_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Sync_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Sync_0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents Sync_7 As System.Windows.Forms.TextBox
+    Friend WithEvents Sync_6 As System.Windows.Forms.TextBox
+    Friend WithEvents Sync_5 As System.Windows.Forms.TextBox
+    Friend WithEvents Sync_4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents WDT_EN_p As System.Windows.Forms.RadioButton
+    Friend WithEvents WDT_EV_p As System.Windows.Forms.RadioButton
+    Friend WithEvents PUP_EV_p As System.Windows.Forms.RadioButton
+    Friend WithEvents panel_canali As System.Windows.Forms.Panel
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents ch_en As System.Windows.Forms.TextBox
+    Friend WithEvents wrt_offcjc As System.Windows.Forms.Button
+    Friend WithEvents wrt_out3 As System.Windows.Forms.Button
+    Friend WithEvents wrt_out2 As System.Windows.Forms.Button
+    Friend WithEvents wrt_out1 As System.Windows.Forms.Button
+    Friend WithEvents wrt_out0 As System.Windows.Forms.Button
+    Friend WithEvents wrt_input As System.Windows.Forms.Button
+    Friend WithEvents wrt_out7 As System.Windows.Forms.Button
+    Friend WithEvents wrt_out6 As System.Windows.Forms.Button
+    Friend WithEvents wrt_out5 As System.Windows.Forms.Button
+    Friend WithEvents wrt_out4 As System.Windows.Forms.Button
+End Class
+End Namespace

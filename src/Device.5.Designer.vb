@@ -1,0 +1,69 @@
+Namespace Modbus
+Partial Class Device
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Enable_tar As System.Windows.Forms.Button
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents wrt_add As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents addr_device As System.Windows.Forms.TextBox
+    Friend WithEvents wrt_comm As System.Windows.Forms.Button
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents stop_dev As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents modality_dev As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Parity_dev As System.Windows.Forms.ComboBox
+    Friend WithEvents baud_rate_dev As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents wrt_del As System.Windows.Forms.Button
+    Friend WithEvents wrt_wdt As System.Windows.Forms.Button
+    Friend WithEvents wrt_name As System.Windows.Forms.Button
+    Friend WithEvents name_dev As System.Windows.Forms.TextBox
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents fw_ver_dev As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents delay_dev As System.Windows.Forms.TextBox
+    Friend WithEvents wdt_timer_dev As System.Windows.Forms.TextBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_safe_3024iso As System.Windows.Forms.Label
+    Friend WithEvents Safe_3_3024iso As System.Windows.Forms.TextBox
+    Friend WithEvents Safe_2_3024iso As System.Windows.Forms.TextBox
+    Friend WithEvents Safe_1_3024iso As System.Windows.Forms.TextBox
+    Friend WithEvents Safe_0_3024iso As System.Windows.Forms.TextBox
+    Friend WithEvents pup_safe_3024iso_3 As System.Windows.Forms.Button
+    Friend WithEvents pup_safe_3024iso_2 As System.Windows.Forms.Button
+    Friend WithEvents pup_safe_3024iso_1 As System.Windows.Forms.Button
+    Friend WithEvents pup_safe_3024iso_0 As System.Windows.Forms.Button
+    Friend WithEvents pup_3024iso_3 As System.Windows.Forms.Button
+    Friend WithEvents pup_3024iso_2 As System.Windows.Forms.Button
+    Friend WithEvents pup_3024iso_1 As System.Windows.Forms.Button
+    Friend WithEvents pup_3024iso_0 As System.Windows.Forms.Button
+    Friend WithEvents Cmb_stop_bit As System.Windows.Forms.ComboBox
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents chk_device_stop_err As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel_pup_safe_3011 As System.Windows.Forms.Panel
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents wrt_safe_3011_1 As System.Windows.Forms.Button
+    Friend WithEvents wrt_safe_3011_0 As System.Windows.Forms.Button
+    Friend WithEvents txt_safe_3011_1 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_safe_3011_0 As System.Windows.Forms.TextBox
+End Class
+End Namespace

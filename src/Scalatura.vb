@@ -1,0 +1,1377 @@
+Namespace Modbus
+''' <summary>
+''' Settings window for the per-channel offset and scaling registers of an analog input module.
+''' Offsets are shown in engineering units that depend on the channel type. The four scaling values
+''' per channel are shown and written as raw signed 16-bit integers.
+''' </summary>
+Public Class Scalatura
+
+    ''' <summary>
+    ''' Fills every box with a default, hides what the current device does not use, and applies the
+    ''' language. It reads dispositivo, so that must already describe the connected module when the
+    ''' form loads.
+    ''' </summary>
+    Private Sub Scalatura_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+
+        ' Puts the form's bottom-right corner at the bottom-right of the primary screen's working
+        ' area. This only takes effect because the designer sets StartPosition to Manual.
+        Me.Location = New System.Drawing.Point(System.Windows.Forms.SystemInformation.WorkingArea.Right - Me.Width, System.Windows.Forms.SystemInformation.WorkingArea.Bottom - Me.Height)
+
+        ' Defaults are set for all eight channels, including the Panel1 boxes that stay hidden on
+        ' four-channel modules. wrt_off and wrt_scale convert every box to Single, so hidden boxes
+        ' must still hold numbers.
+        Offset0.Text = "0"
+        Offset1.Text = "0"
+        Offset2.Text = "0"
+        Offset3.Text = "0"
+        Offset4.Text = "0"
+        Offset5.Text = "0"
+        Offset6.Text = "0"
+        Offset7.Text = "0"
+
+        Zero0.Text = "0"
+        Zero1.Text = "0"
+        Zero2.Text = "0"
+        Zero3.Text = "0"
+        Zero4.Text = "0"
+        Zero5.Text = "0"
+        Zero6.Text = "0"
+        Zero7.Text = "0"
+
+        ' Span defaults are 1, while zeros and offsets default to 0.
+        span0.Text = "1"
+        span1.Text = "1"
+        span2.Text = "1"
+        span3.Text = "1"
+        span4.Text = "1"
+        span5.Text = "1"
+        span6.Text = "1"
+        span7.Text = "1"
+
+        fisico_zero0.Text = "0"
+        fisico_zero1.Text = "0"
+        fisico_zero2.Text = "0"
+        fisico_zero3.Text = "0"
+        fisico_zero4.Text = "0"
+        fisico_zero5.Text = "0"
+        fisico_zero6.Text = "0"
+        fisico_zero7.Text = "0"
+
+        fisico_span0.Text = "1"
+        fisico_span1.Text = "1"
+        fisico_span2.Text = "1"
+        fisico_span3.Text = "1"
+        fisico_span4.Text = "1"
+        fisico_span5.Text = "1"
+        fisico_span6.Text = "1"
+        fisico_span7.Text = "1"
+
+
+        ' For "DAT3019" only the offset column stays usable. The scaling boxes, their copy
+        ' buttons, their labels and Write Scale are hidden, and aggiorna_scalature skips the
+        ' scaling part of the reply.
+        If dispositivo.disp = "DAT3019" Then
+            Zero0.Visible = False
+            Zero1.Visible = False
+            Zero2.Visible = False
+            Zero3.Visible = False
+            Zero4.Visible = False
+            Zero5.Visible = False
+            Zero6.Visible = False
+            Zero7.Visible = False
+
+            span0.Visible = False
+            span1.Visible = False
+            span2.Visible = False
+            span3.Visible = False
+            span4.Visible = False
+            span5.Visible = False
+            span6.Visible = False
+            span7.Visible = False
+
+            fisico_zero0.Visible = False
+            fisico_zero1.Visible = False
+            fisico_zero2.Visible = False
+            fisico_zero3.Visible = False
+            fisico_zero4.Visible = False
+            fisico_zero5.Visible = False
+            fisico_zero6.Visible = False
+            fisico_zero7.Visible = False
+
+            fisico_span0.Visible = False
+            fisico_span1.Visible = False
+            fisico_span2.Visible = False
+            fisico_span3.Visible = False
+            fisico_span4.Visible = False
+            fisico_span5.Visible = False
+            fisico_span6.Visible = False
+            fisico_span7.Visible = False
+
+            samezerof.Visible = False
+            same_span.Visible = False
+            same_zer.Visible = False
+            same_zero_span.Visible = False
+
+            wrt_scale.Visible = False
+
+            Label2.Visible = False
+            Label3.Visible = False
+            Label4.Visible = False
+            Label5.Visible = False
+
+        End If
+
+        ' Panel1 holds channels 4–7. Any count other than 4 or 8 leaves it as the designer set it,
+        ' which is visible.
+        If (dispositivo.n_analog_i) = 4 Then
+
+            Panel1.Visible = False
+
+        ElseIf (dispositivo.n_analog_i) = 8 Then
+
+            Panel1.Visible = True
+
+        End If
+        
+        ' Italian is checked first. If neither flag is set, the designer's English text stays.
+        If lingua_i = True Then
+
+            ToolTip3.SetToolTip(Me.same_offset, "Imposta l'offset di tutti i canali come il canale 0")
+            ToolTip3.SetToolTip(Me.same_zer, "Imposta lo zero reale di ingresso di tutti i canali come il canale 0")
+            ToolTip3.SetToolTip(Me.same_span, "Imposta il fondo scala reale di ingresso di tutti i canali come il canale 0")
+            ToolTip3.SetToolTip(Me.samezerof, "Imposta lo zero scalato di ingresso di tutti i canali come il canale 0")
+            ToolTip3.SetToolTip(Me.same_zero_span, "Imposta il fondo scala scalato di ingresso di tutti i canali come il canale 0")
+
+            Me.Text = "Scalatura"
+            wrt_off.Text = "Scrivi Offset"
+            wrt_scale.Text = "Scrivi Scalatura"
+            Button1.Text = "<- Indietro"
+            read_par.Text = "Leggi parametri"
+
+            Label2.Text = "Zero reale Ingresso"
+            Label3.Text = "Span reale Ingresso"
+            Label5.Text = "Zero fisico scalato"
+            Label4.Text = "Span fisico scalato"
+
+
+        ElseIf lingua_e = True Then
+
+            ToolTip3.SetToolTip(Me.same_offset, "Set the offset of all channels as channel 0")
+            ToolTip3.SetToolTip(Me.same_zer, "Set the real zero input of all channels as channel 0")
+            ToolTip3.SetToolTip(Me.same_span, "Set the real span of all channels as channel 0")
+            ToolTip3.SetToolTip(Me.samezerof, "Set the scaled zero of all channels as channel 0")
+            ToolTip3.SetToolTip(Me.same_zero_span, "Set the scaled span of all channels as channel 0")
+
+            Me.Text = "Scaling"
+            wrt_off.Text = "Write Offset"
+            wrt_scale.Text = "Write Scale"
+            Button1.Text = "<- Back"
+            read_par.Text = "Read parameters"
+
+            Label2.Text = "Real Zero of Input"
+            Label3.Text = "Real Span of Input"
+            Label5.Text = "Scaled Physical Zero"
+            Label4.Text = "Scaled Physical Span"
+
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Reads offsets and scaling from the module and shows them. Every exit before crea_comando
+    ''' leaves the boxes unchanged.
+    ''' </summary>
+    Private Sub read_par_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles read_par.Click
+        ' problema is cleared here, so the later check only sees a problem raised during this
+        ' read.
+        evento_scalatura = True
+        problema = False
+
+        inizializza()
+        ' Function code 4 reads input registers.
+        comando.funzion_ter = 4
+
+        identifica_dispositivo()
+
+        ' Unicast addresses run from 1 to 247. Address 0 is broadcast and gets no reply.
+        If comando.indirizzo_ter < 1 Or comando.indirizzo_ter > 247 Then
+
+            If (lingua_i) Then
+                MsgBox("Errore: indirizzo deve essere incluso tra 1 e 247", MsgBoxStyle.Exclamation)
+            ElseIf (lingua_e) Then
+                MsgBox("Error: address must be from 1 up to 247", MsgBoxStyle.Exclamation)
+            End If
+
+            Exit Sub
+        End If
+
+        ' Only the serial path checks the port. stop_misura is set when the port is closed.
+        If abilita_tcp = False Then
+            If Form1.SerialPort1.IsOpen = False Then
+                If lingua_i Then
+                    MsgBox("Porta Com non aperta", MsgBoxStyle.Information)
+                ElseIf lingua_e Then
+                    MsgBox("Port not open", MsgBoxStyle.Information)
+                End If
+                stop_misura = True
+                Exit Sub
+            End If
+            If problema Then
+                Exit Sub
+            End If
+        End If
+
+        crea_comando()
+        ' In TCP mode the frame goes out through invia_tcp, and seriale() is still called
+        ' afterwards, as in serial mode.
+        If abilita_tcp = False Then
+            seriale()
+        Else
+            invia_tcp(comando.vettore_crc)
+            seriale()
+        End If
+
+        ' Called unconditionally after the exchange. It reads dati_ricevuti as the exchange left
+        ' it.
+        aggiorna_scalature()
+
+    End Sub
+
+    ''' <summary>
+    ''' Decodes the reply in dati_ricevuti into the boxes. Bytes 0–2 come before the data (address,
+    ''' function, byte count), so the first register is bytes 3 (high) and 4 (low), and value = high
+    ''' * 256 + low. Eight offset registers fill bytes 3–18. From byte 19 each channel has four
+    ''' registers: real zero, real span, physical zero, physical span. Channel k therefore starts at
+    ''' byte 19 + 8k, and channel 7 ends at byte 82. This matches the write side, where offsets sit
+    ''' at 30–37 and scaling starts at 38.
+    ''' </summary>
+    Private Sub aggiorna_scalature()
+        ' These names do not match wrt_scale. Here zcf is the real zero, spanf the real span, zct
+        ' the physical zero and spank the physical span. zct is also reused for the offsets in the
+        ' first loop.
+        Dim zct0, spank0, zct1, spank1, zct2, spank2, zct3, spank3, zct4, spank4, _
+            zct5, spank5, zct6, spank6, zct7, spank7, _
+            zcf0, spanf0, zcf1, spanf1, zcf2, spanf2, zcf3, spanf3, zcf4, spanf4, _
+            zcf5, spanf5, zcf6, spanf6, zcf7, spanf7 As Single
+
+        ' i runs from 0 to 2n − 1, but only even values match a branch. i is the byte distance of
+        ' channel i/2's offset register from byte 3. With 4 channels i stops at 7, so channels 4–7
+        ' are never reached.
+        For i = 0 To (dispositivo.n_analog_i * 2) - 1
+
+            If (i = 0) Then
+                ' Example: bytes 1 and 44 give 300, which type 3 shows as 30.0. Bytes 255 and 56
+                ' give 65336, which becomes −200 and shows as −2.00 for type 1.
+                zct0 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
+                ' Values above 32768 are taken as two's-complement negatives.
+                If zct0 > 32768 Then zct0 = zct0 - 65536
+                ' The offset unit depends on tipo. Types 1 and 2 are in hundredths and types 3 and
+                ' 8–22 in tenths. Types 5 and 6 are in thousandths, but only on the three listed
+                ' modules. Every other type is shown raw. wrt_off multiplies by the same factors,
+                ' so both tables must change together.
+                Select Case tipo(0)
+                    Case 1, 2
+                        zct0 = zct0 / 100
+                    Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
+                        zct0 = zct0 / 10
+                    Case 5, 6
+                        If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
+                            zct0 = zct0 / 1000
+                        End If
+                End Select
+
+                ' formato is read right after this call, so formattazione must run before
+                ' ToString.
+                formattazione(tipo(0))
+                Offset0.Text = zct0.ToString(formato)
+            End If
+
+            If (i = 2) Then
+                zct1 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
+                If zct1 > 32768 Then zct1 = zct1 - 65536
+                Select Case tipo(1)
+                    Case 1, 2
+                        zct1 = zct1 / 100
+                    Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
+                        zct1 = zct1 / 10
+                    Case 5, 6
+                        If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
+                            zct1 = zct1 / 1000
+                        End If
+                End Select
+
+                formattazione(tipo(1))
+                Offset1.Text = zct1.ToString(formato)
+            End If
+
+            If (i = 4) Then
+                zct2 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
+                If zct2 > 32768 Then zct2 = zct2 - 65536
+                Select Case tipo(2)
+                    Case 1, 2
+                        zct2 = zct2 / 100
+                    Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
+                        zct2 = zct2 / 10
+                    Case 5, 6
+                        If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
+                            zct2 = zct2 / 1000
+                        End If
+                End Select
+
+                formattazione(tipo(2))
+                Offset2.Text = zct2.ToString(formato)
+            End If
+
+            If (i = 6) Then
+                zct3 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
+                If zct3 > 32768 Then zct3 = zct3 - 65536
+                Select Case tipo(3)
+                    Case 1, 2
+                        zct3 = zct3 / 100
+                    Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
+                        zct3 = zct3 / 10
+                    Case 5, 6
+                        If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
+                            zct3 = zct3 / 1000
+                        End If
+                End Select
+
+                formattazione(tipo(3))
+                Offset3.Text = zct3.ToString(formato)
+            End If
+
+            If (dispositivo.n_analog_i = 8) Then
+                If (i = 8) Then
+                    zct4 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
+                    If zct4 > 32768 Then zct4 = zct4 - 65536
+                    ' Channels 4–7 take their type from tipo2(0..3), not from tipo.
+                    Select Case tipo2(0)
+                        Case 1, 2
+                            zct4 = zct4 / 100
+                        Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
+                            zct4 = zct4 / 10
+                        Case 5, 6
+                            If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
+                                zct4 = zct4 / 1000
+                            End If
+                    End Select
+
+                    formattazione(tipo2(0))
+                    Offset4.Text = zct4.ToString(formato)
+                End If
+
+                If (i = 10) Then
+                    zct5 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
+                    If zct5 > 32768 Then zct5 = zct5 - 65536
+                    Select Case tipo2(1)
+                        Case 1, 2
+                            zct5 = zct5 / 100
+                        Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
+                            zct5 = zct5 / 10
+                        Case 5, 6
+                            If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
+                                zct5 = zct5 / 1000
+                            End If
+                    End Select
+
+                    formattazione(tipo2(1))
+                    Offset5.Text = zct5.ToString(formato)
+                End If
+
+                If (i = 12) Then
+                    zct6 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
+                    If zct6 > 32768 Then zct6 = zct6 - 65536
+                    Select Case tipo2(2)
+                        Case 1, 2
+                            zct6 = zct6 / 100
+                        Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
+                            zct6 = zct6 / 10
+                        Case 5, 6
+                            If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
+                                zct6 = zct6 / 1000
+                            End If
+                    End Select
+
+                    formattazione(tipo2(2))
+                    Offset6.Text = zct6.ToString(formato)
+                End If
+
+                If (i = 14) Then
+                    zct7 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
+                    If zct7 > 32768 Then zct7 = zct7 - 65536
+                    Select Case tipo2(3)
+                        Case 1, 2
+                            zct7 = zct7 / 100
+                        Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
+                            zct7 = zct7 / 10
+                        Case 5, 6
+                            If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
+                                zct7 = zct7 / 1000
+                            End If
+                    End Select
+
+                    formattazione(tipo2(3))
+                    Offset7.Text = zct7.ToString(formato)
+                End If
+            End If
+        Next
+
+        ' Scaling registers are shown as raw integers with no type-dependent divisor.
+        If dispositivo.disp <> "DAT3019" Then
+            For i = 0 To (dispositivo.n_analog_i * 2) - 1
+
+                If (i = 0) Then
+
+                    ' Channel 0 uses bytes 19–26. Each later branch adds i to a base that grows by
+                    ' 6, so channel k starts at 19 + 8k. For example, i = 2 starts at 27 and i =
+                    ' 14 at 75.
+                    zcf0 = Val(dati_ricevuti(i + 19)) * 256 + Val(dati_ricevuti(i + 20))
+                    If zcf0 > 32768 Then zcf0 = zcf0 - 65536
+                    Zero0.Text = zcf0.ToString
+                    spanf0 = Val(dati_ricevuti(i + 21)) * 256 + Val(dati_ricevuti(i + 22))
+                    If spanf0 > 32768 Then spanf0 = spanf0 - 65536
+                    span0.Text = spanf0.ToString
+                    zct0 = Val(dati_ricevuti(i + 23)) * 256 + Val(dati_ricevuti(i + 24))
+                    If zct0 > 32768 Then zct0 = zct0 - 65536
+                    fisico_zero0.Text = zct0.ToString
+                    spank0 = Val(dati_ricevuti(i + 25)) * 256 + Val(dati_ricevuti(i + 26))
+                    If spank0 > 32768 Then spank0 = spank0 - 65536
+                    fisico_span0.Text = spank0.ToString
+
+
+                End If
+
+                If (i = 2) Then
+                    zcf1 = Val(dati_ricevuti(i + 25)) * 256 + Val(dati_ricevuti(i + 26))
+                    If zcf1 > 32768 Then zcf1 = zcf1 - 65536
+                    Zero1.Text = zcf1.ToString
+                    spanf1 = Val(dati_ricevuti(i + 27)) * 256 + Val(dati_ricevuti(i + 28))
+                    If spanf1 > 32768 Then spanf1 = spanf1 - 65536
+                    span1.Text = spanf1.ToString
+                    zct1 = Val(dati_ricevuti(i + 29)) * 256 + Val(dati_ricevuti(i + 30))
+                    If zct1 > 32768 Then zct1 = zct1 - 65536
+                    fisico_zero1.Text = zct1.ToString
+                    spank1 = Val(dati_ricevuti(i + 31)) * 256 + Val(dati_ricevuti(i + 32))
+                    If spank1 > 32768 Then spank1 = spank1 - 65536
+                    fisico_span1.Text = spank1.ToString
+
+                End If
+
+                If (i = 4) Then
+                    zcf2 = Val(dati_ricevuti(i + 31)) * 256 + Val(dati_ricevuti(i + 32))
+                    If zcf2 > 32768 Then zcf2 = zcf2 - 65536
+                    Zero2.Text = zcf2.ToString
+                    spanf2 = Val(dati_ricevuti(i + 33)) * 256 + Val(dati_ricevuti(i + 34))
+                    If spanf2 > 32768 Then spanf2 = spanf2 - 65536
+                    span2.Text = spanf2.ToString
+                    zct2 = Val(dati_ricevuti(i + 35)) * 256 + Val(dati_ricevuti(i + 36))
+                    If zct2 > 32768 Then zct2 = zct2 - 65536
+                    fisico_zero2.Text = zct2.ToString
+                    spank2 = Val(dati_ricevuti(i + 37)) * 256 + Val(dati_ricevuti(i + 38))
+                    If spank2 > 32768 Then spank2 = spank2 - 65536
+                    fisico_span2.Text = spank2.ToString
+
+                End If
+
+                If (i = 6) Then
+                    zcf3 = Val(dati_ricevuti(i + 37)) * 256 + Val(dati_ricevuti(i + 38))
+                    If zcf3 > 32768 Then zcf3 = zcf3 - 65536
+                    Zero3.Text = zcf3.ToString
+                    spanf3 = Val(dati_ricevuti(i + 39)) * 256 + Val(dati_ricevuti(i + 40))
+                    If spanf3 > 32768 Then spanf3 = spanf3 - 65536
+                    span3.Text = spanf3.ToString
+                    zct3 = Val(dati_ricevuti(i + 41)) * 256 + Val(dati_ricevuti(i + 42))
+                    If zct3 > 32768 Then zct3 = zct3 - 65536
+                    fisico_zero3.Text = zct3.ToString
+                    spank3 = Val(dati_ricevuti(i + 43)) * 256 + Val(dati_ricevuti(i + 44))
+                    If spank3 > 32768 Then spank3 = spank3 - 65536
+                    fisico_span3.Text = spank3.ToString
+
+                End If
+
+                If (dispositivo.n_analog_i = 8) Then
+                    If (i = 8) Then
+                        zcf4 = Val(dati_ricevuti(i + 43)) * 256 + Val(dati_ricevuti(i + 44))
+                        If zcf4 > 32768 Then zcf4 = zcf4 - 65536
+                        Zero4.Text = zcf4.ToString
+                        spanf4 = Val(dati_ricevuti(i + 45)) * 256 + Val(dati_ricevuti(i + 46))
+                        If spanf4 > 32768 Then spanf4 = spanf4 - 65536
+                        span4.Text = spanf4.ToString
+                        zct4 = Val(dati_ricevuti(i + 47)) * 256 + Val(dati_ricevuti(i + 48))
+                        If zct4 > 32768 Then zct4 = zct4 - 65536
+                        fisico_zero4.Text = zct4.ToString
+                        spank4 = Val(dati_ricevuti(i + 49)) * 256 + Val(dati_ricevuti(i + 50))
+                        If spank4 > 32768 Then spank4 = spank4 - 65536
+                        fisico_span4.Text = spank4.ToString
+
+                    End If
+
+                    If (i = 10) Then
+                        zcf5 = Val(dati_ricevuti(i + 49)) * 256 + Val(dati_ricevuti(i + 50))
+                        If zcf5 > 32768 Then zcf5 = zcf5 - 65536
+                        Zero5.Text = zcf5.ToString
+                        spanf5 = Val(dati_ricevuti(i + 51)) * 256 + Val(dati_ricevuti(i + 52))
+                        If spanf5 > 32768 Then spanf5 = spanf5 - 65536
+                        span5.Text = spanf5.ToString
+                        zct5 = Val(dati_ricevuti(i + 53)) * 256 + Val(dati_ricevuti(i + 54))
+                        If zct5 > 32768 Then zct5 = zct5 - 65536
+                        fisico_zero5.Text = zct5.ToString
+                        spank5 = Val(dati_ricevuti(i + 55)) * 256 + Val(dati_ricevuti(i + 56))
+                        If spank5 > 32768 Then spank5 = spank5 - 65536
+                        fisico_span5.Text = spank5.ToString
+
+                    End If
+
+                    If (i = 12) Then
+                        zcf6 = Val(dati_ricevuti(i + 55)) * 256 + Val(dati_ricevuti(i + 56))
+                        If zcf6 > 32768 Then zcf6 = zcf6 - 65536
+                        Zero6.Text = zcf6.ToString
+                        spanf6 = Val(dati_ricevuti(i + 57)) * 256 + Val(dati_ricevuti(i + 58))
+                        If spanf6 > 32768 Then spanf6 = spanf6 - 65536
+                        span6.Text = spanf6.ToString
+                        zct6 = Val(dati_ricevuti(i + 59)) * 256 + Val(dati_ricevuti(i + 60))
+                        If zct6 > 32768 Then zct6 = zct6 - 65536
+                        fisico_zero6.Text = zct6.ToString
+                        spank6 = Val(dati_ricevuti(i + 61)) * 256 + Val(dati_ricevuti(i + 62))
+                        If spank6 > 32768 Then spank6 = spank6 - 65536
+                        fisico_span6.Text = spank6.ToString
+
+                    End If
+
+                    If (i = 14) Then
+                        zcf7 = Val(dati_ricevuti(i + 61)) * 256 + Val(dati_ricevuti(i + 62))
+                        If zcf7 > 32768 Then zcf7 = zcf7 - 65536
+                        Zero7.Text = zcf7.ToString
+                        spanf7 = Val(dati_ricevuti(i + 63)) * 256 + Val(dati_ricevuti(i + 64))
+                        If spanf7 > 32768 Then spanf7 = spanf7 - 65536
+                        span7.Text = spanf7.ToString
+                        zct7 = Val(dati_ricevuti(i + 65)) * 256 + Val(dati_ricevuti(i + 66))
+                        If zct7 > 32768 Then zct7 = zct7 - 65536
+                        fisico_zero7.Text = zct7.ToString
+                        spank7 = Val(dati_ricevuti(i + 67)) * 256 + Val(dati_ricevuti(i + 68))
+                        If spank7 > 32768 Then spank7 = spank7 - 65536
+                        fisico_span7.Text = spank7.ToString
+
+                    End If
+
+                End If
+
+            Next
+
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Writes the eight offset registers at address 30 in one frame. Text boxes are converted
+    ''' implicitly to Single, so empty or non-numeric text raises an exception here before anything
+    ''' is sent.
+    ''' </summary>
+    Private Sub wrt_off_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wrt_off.Click
+        ' d(8) has indices 0–8, and only 0–7 are used.
+        Dim d(8) As Single
+
+        d(0) = Offset0.Text.ToString
+        d(1) = Offset1.Text.ToString
+        d(2) = Offset2.Text.ToString
+        d(3) = Offset3.Text.ToString
+        d(4) = Offset4.Text.ToString
+        d(5) = Offset5.Text.ToString
+        d(6) = Offset6.Text.ToString
+        d(7) = Offset7.Text.ToString
+
+        '2)durante la scrittura converto d(i) sulla base del tipo
+        For r = 0 To (dispositivo.n_analog_i) - 1
+            ' This is the inverse of the divisors in aggiorna_scalature. For example, −2.5 entered
+            ' for a type 1 channel becomes −250.
+            If r < 4 Then
+                Select Case tipo(r)
+                    Case 1, 2
+                        d(r) = d(r) * 100
+                    Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
+                        d(r) = d(r) * 10
+                    Case 5, 6
+                        If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
+                            d(r) = d(r) * 1000
+                        End If
+                End Select
+            Else
+                If dispositivo.n_analog_i = 8 Then
+                    ' Channels 4–7 use tipo2(r − 4).
+                    Select Case tipo2(r - 4)
+                        Case 1, 2
+                            d(r) = d(r) * 100
+                        Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
+                            d(r) = d(r) * 10
+                        Case 5, 6
+                            If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
+                                d(r) = d(r) * 1000
+                            End If
+                    End Select
+                End If
+            End If
+        Next
+
+        inizializza()
+        With comando
+            ' The target address is the text of Device.true_add. Val gives 0 for non-numeric text,
+            ' and the range check below rejects 0.
+            .indirizzo_ter = Val(Device.true_add.Text.ToString)
+            ' Function code 16 writes multiple registers.
+            .funzion_ter = 16
+            .start_hi_ter = 0
+            ' The frame always covers 8 registers (16 bytes), even on four-channel modules. For
+            ' those modules, bytes 8–15 are not assigned below.
+            .start_low_ter = 30
+            .n_reg_hi_ter = 0
+            .n_reg_low_ter = 8
+            .byte_count_ter = 16
+
+            ' This uses the same even-i pattern as the read: channel i/2 goes into bite_val(i) as
+            ' the high byte and bite_val(i + 1) as the low byte.
+            For i = 0 To (dispositivo.n_analog_i * 2) - 1
+
+                If i = 0 Then
+                    ' Negative values are shifted by 65536 into unsigned 16-bit form. For example,
+                    ' −250 becomes 65286, giving high 255 and low 6. After scaling, a value must
+                    ' lie within −32768..65535 for both bytes to fall in 0..255.
+                    If d(0) >= 0 Then
+                        .bite_val(i) = Int(d(0) / 256)
+                        .bite_val(i + 1) = d(0) - .bite_val(i) * 256
+                    Else
+                        d(0) = d(0) + 65536
+                        .bite_val(i) = Int(d(0) / 256)
+                        .bite_val(i + 1) = d(0) - .bite_val(i) * 256
+                    End If
+                End If
+
+                If i = 2 Then
+                    If d(1) >= 0 Then
+                        .bite_val(i) = Int(d(1) / 256)
+                        .bite_val(i + 1) = d(1) - .bite_val(i) * 256
+                    Else
+                        d(1) = d(1) + 65536
+                        .bite_val(i) = Int(d(1) / 256)
+                        .bite_val(i + 1) = d(1) - .bite_val(i) * 256
+                    End If
+                    
+                End If
+
+                If i = 4 Then
+                    If d(2) >= 0 Then
+                        .bite_val(i) = Int(d(2) / 256)
+                        .bite_val(i + 1) = d(2) - .bite_val(i) * 256
+                    Else
+                        d(2) = d(2) + 65536
+                        .bite_val(i) = Int(d(2) / 256)
+                        .bite_val(i + 1) = d(2) - .bite_val(i) * 256
+                    End If
+
+                End If
+
+                If i = 6 Then
+                    If d(3) >= 0 Then
+                        .bite_val(i) = Int(d(3) / 256)
+                        .bite_val(i + 1) = d(3) - .bite_val(i) * 256
+                    Else
+                        d(3) = d(3) + 65536
+                        .bite_val(i) = Int(d(3) / 256)
+                        .bite_val(i + 1) = d(3) - .bite_val(i) * 256
+                    End If
+
+                End If
+
+                If dispositivo.n_analog_i = 8 Then
+                    If i = 8 Then
+                        If d(4) >= 0 Then
+                            .bite_val(i) = Int(d(4) / 256)
+                            .bite_val(i + 1) = d(4) - .bite_val(i) * 256
+                        Else
+                            d(4) = d(4) + 65536
+                            .bite_val(i) = Int(d(4) / 256)
+                            .bite_val(i + 1) = d(4) - .bite_val(i) * 256
+                        End If
+
+                    End If
+
+                    If i = 10 Then
+                        If d(5) >= 0 Then
+                            .bite_val(i) = Int(d(5) / 256)
+                            .bite_val(i + 1) = d(5) - .bite_val(i) * 256
+                        Else
+                            d(5) = d(5) + 65536
+                            .bite_val(i) = Int(d(5) / 256)
+                            .bite_val(i + 1) = d(5) - .bite_val(i) * 256
+                        End If
+
+                    End If
+
+                    If i = 12 Then
+                        If d(6) >= 0 Then
+                            .bite_val(i) = Int(d(6) / 256)
+                            .bite_val(i + 1) = d(6) - .bite_val(i) * 256
+                        Else
+                            d(6) = d(6) + 65536
+                            .bite_val(i) = Int(d(6) / 256)
+                            .bite_val(i + 1) = d(6) - .bite_val(i) * 256
+                        End If
+
+                    End If
+
+                    If i = 14 Then
+                        If d(7) >= 0 Then
+                            .bite_val(i) = Int(d(7) / 256)
+                            .bite_val(i + 1) = d(7) - .bite_val(i) * 256
+                        Else
+                            d(7) = d(7) + 65536
+                            .bite_val(i) = Int(d(7) / 256)
+                            .bite_val(i + 1) = d(7) - .bite_val(i) * 256
+                        End If
+
+                    End If
+
+                End If
+
+            Next
+
+            ' The address is checked after the data bytes are built. An out-of-range address sends
+            ' nothing.
+            If .indirizzo_ter < 1 Or .indirizzo_ter > 247 Then
+                MsgBox("Error: address must be from 1 up to 247", MsgBoxStyle.Exclamation)
+                Exit Sub
+            End If
+
+            If abilita_tcp = False Then
+                If Form1.SerialPort1.IsOpen = False Then
+                    MsgBox("Port not open", MsgBoxStyle.Information)
+                    stop_misura = True
+                    Exit Sub
+                End If
+            End If
+
+            crea_comando()
+            If abilita_tcp = False Then
+                seriale()
+            Else
+                invia_tcp(comando.vettore_crc)
+                seriale()
+            End If
+
+
+        End With
+
+    End Sub
+
+    ''' <summary>
+    ''' Writes the four scaling registers of every channel, two channels per frame of 8 registers.
+    ''' The frames go to 38 (channels 0–1) and 46 (channels 2–3), and on eight-channel modules also
+    ''' to 54 (channels 4–5) and 62 (channels 6–7). Inside each channel the order is real zero, real
+    ''' span, physical zero, physical span, the same order read back from byte 19. All 32 boxes are
+    ''' converted to Single first, hidden ones included, which is why Load fills them.
+    ''' </summary>
+    Private Sub wrt_scale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wrt_scale.Click
+        ' Here zct is the real zero, spank the real span, zcf the physical zero and spanf the
+        ' physical span. This naming is the reverse of aggiorna_scalature.
+        Dim zct(8), spank(8), zcf(8), spanf(8) As Single
+
+        zct(0) = Zero0.Text.ToString
+        zct(1) = Zero1.Text.ToString
+        zct(2) = Zero2.Text.ToString
+        zct(3) = Zero3.Text.ToString
+        zct(4) = Zero4.Text.ToString
+        zct(5) = Zero5.Text.ToString
+        zct(6) = Zero6.Text.ToString
+        zct(7) = Zero7.Text.ToString
+
+
+        spank(0) = span0.Text.ToString
+        spank(1) = span1.Text.ToString
+        spank(2) = span2.Text.ToString
+        spank(3) = span3.Text.ToString
+        spank(4) = span4.Text.ToString
+        spank(5) = span5.Text.ToString
+        spank(6) = span6.Text.ToString
+        spank(7) = span7.Text.ToString
+
+
+        zcf(0) = fisico_zero0.Text.ToString
+        zcf(1) = fisico_zero1.Text.ToString
+        zcf(2) = fisico_zero2.Text.ToString
+        zcf(3) = fisico_zero3.Text.ToString
+        zcf(4) = fisico_zero4.Text.ToString
+        zcf(5) = fisico_zero5.Text.ToString
+        zcf(6) = fisico_zero6.Text.ToString
+        zcf(7) = fisico_zero7.Text.ToString
+
+        
+        spanf(0) = fisico_span0.Text.ToString
+        spanf(1) = fisico_span1.Text.ToString
+        spanf(2) = fisico_span2.Text.ToString
+        spanf(3) = fisico_span3.Text.ToString
+        spanf(4) = fisico_span4.Text.ToString
+        spanf(5) = fisico_span5.Text.ToString
+        spanf(6) = fisico_span6.Text.ToString
+        spanf(7) = fisico_span7.Text.ToString
+
+
+        inizializza()
+        With comando
+            .indirizzo_ter = Val(Device.true_add.Text.ToString)
+            .funzion_ter = 16
+            .start_hi_ter = 0
+            ' Register 38 follows directly after the eight offset registers 30–37.
+            .start_low_ter = 38
+            .n_reg_hi_ter = 0
+            .n_reg_low_ter = 8
+            ' 16 bytes = 2 channels × 4 registers × 2 bytes.
+            .byte_count_ter = 16
+
+
+            ' Only i = 0 and i = 2 do work. i = 0 fills bytes 0–7 for the first channel of the
+            ' pair, and i = 2 fills bytes 8–15 for the second.
+            For i = 0 To 3
+
+                If i = 0 Then
+                    If zct(0) >= 0 Then
+                        .bite_val(i) = Int(zct(0) / 256)
+                        .bite_val(i + 1) = zct(0) - .bite_val(i) * 256
+                    Else
+                        zct(0) = zct(0) + 65536
+                        .bite_val(i) = Int(zct(0) / 256)
+                        .bite_val(i + 1) = zct(0) - .bite_val(i) * 256
+                    End If
+
+                    If spank(0) >= 0 Then
+                        .bite_val(i + 2) = Int(spank(0) / 256)
+                        .bite_val(i + 3) = spank(0) - .bite_val(i + 2) * 256
+                    Else
+                        spank(0) = spank(0) + 65536
+                        .bite_val(i + 2) = Int(spank(0) / 256)
+                        .bite_val(i + 3) = spank(0) - .bite_val(i + 2) * 256
+                    End If
+
+                    If zcf(0) >= 0 Then
+                        .bite_val(i + 4) = Int(zcf(0) / 256)
+                        .bite_val(i + 5) = zcf(0) - .bite_val(i + 4) * 256
+                    Else
+                        zcf(0) = zcf(0) + 65536
+                        .bite_val(i + 4) = Int(zcf(0) / 256)
+                        .bite_val(i + 5) = zcf(0) - .bite_val(i + 4) * 256
+                    End If
+
+                    If spanf(0) >= 0 Then
+                        .bite_val(i + 6) = Int(spanf(0) / 256)
+                        .bite_val(i + 7) = spanf(0) - .bite_val(i + 6) * 256
+                    Else
+                        spanf(0) = spanf(0) + 65536
+                        .bite_val(i + 6) = Int(spanf(0) / 256)
+                        .bite_val(i + 7) = spanf(0) - .bite_val(i + 6) * 256
+                    End If
+
+                End If
+
+                If i = 2 Then
+
+                    ' i is borrowed as byte base 8 for the second channel. It is reset to 2 at the
+                    ' end, so the loop goes on to 3, which matches no branch, and then ends.
+                    i = 8
+                    If zct(1) >= 0 Then
+                        .bite_val(i) = Int(zct(1) / 256)
+                        .bite_val(i + 1) = zct(1) - .bite_val(i) * 256
+                    Else
+                        zct(1) = zct(1) + 65536
+                        .bite_val(i) = Int(zct(1) / 256)
+                        .bite_val(i + 1) = zct(1) - .bite_val(i) * 256
+                    End If
+
+                    If spank(1) >= 0 Then
+                        .bite_val(i + 2) = Int(spank(1) / 256)
+                        .bite_val(i + 3) = spank(1) - .bite_val(i + 2) * 256
+                    Else
+                        spank(1) = spank(1) + 65536
+                        .bite_val(i + 2) = Int(spank(1) / 256)
+                        .bite_val(i + 3) = spank(1) - .bite_val(i + 2) * 256
+                    End If
+
+                    If zcf(1) >= 0 Then
+                        .bite_val(i + 4) = Int(zcf(1) / 256)
+                        .bite_val(i + 5) = zcf(1) - .bite_val(i + 4) * 256
+                    Else
+                        zcf(1) = zcf(1) + 65536
+                        .bite_val(i + 4) = Int(zcf(1) / 256)
+                        .bite_val(i + 5) = zcf(1) - .bite_val(i + 4) * 256
+                    End If
+
+                    If spanf(1) >= 0 Then
+                        .bite_val(i + 6) = Int(spanf(1) / 256)
+                        .bite_val(i + 7) = spanf(1) - .bite_val(i + 6) * 256
+                    Else
+                        spanf(1) = spanf(1) + 65536
+                        .bite_val(i + 6) = Int(spanf(1) / 256)
+                        .bite_val(i + 7) = spanf(1) - .bite_val(i + 6) * 256
+                    End If
+
+                    i = 2
+                End If
+
+            Next
+
+            If .indirizzo_ter < 1 Or .indirizzo_ter > 247 Then
+                If (lingua_i) Then
+                    MsgBox("Errore: indirizzo deve essere incluso tra 1 e 247", MsgBoxStyle.Exclamation)
+                    Exit Sub
+                ElseIf (lingua_e) Then
+                    MsgBox("Error: address must be from 1 up to 247", MsgBoxStyle.Exclamation)
+                    Exit Sub
+                End If
+                Exit Sub
+            End If
+
+            If abilita_tcp = False Then
+                If Form1.SerialPort1.IsOpen = False Then
+                    If lingua_i Then
+                        MsgBox("Porta Com non aperta", MsgBoxStyle.Information)
+                    ElseIf lingua_e Then
+                        MsgBox("Port not open", MsgBoxStyle.Information)
+                    End If
+                    stop_misura = True
+                    Exit Sub
+                End If
+            End If
+
+            ' Each frame is a separate write preceded by delay(500). A failure partway can leave
+            ' earlier channel pairs already written to the device.
+            delay(500)
+
+            crea_comando()
+            If abilita_tcp = False Then
+                seriale()
+            Else
+                invia_tcp(comando.vettore_crc)
+                seriale()
+            End If
+
+            delay(500)
+
+            ' Reset before building the frame at 46.
+            inizializza()
+            With comando
+                .indirizzo_ter = Val(Device.true_add.Text.ToString)
+                .funzion_ter = 16
+                .start_hi_ter = 0
+                .start_low_ter = 46
+                .n_reg_hi_ter = 0
+                .n_reg_low_ter = 8
+                .byte_count_ter = 16
+
+
+                For i = 0 To 3
+
+                    If i = 0 Then
+                        If zct(2) >= 0 Then
+                            .bite_val(i) = Int(zct(2) / 256)
+                            .bite_val(i + 1) = zct(2) - .bite_val(i) * 256
+                        Else
+                            zct(2) = zct(2) + 65536
+                            .bite_val(i) = Int(zct(2) / 256)
+                            .bite_val(i + 1) = zct(2) - .bite_val(i) * 256
+                        End If
+
+                        If spank(2) >= 0 Then
+                            .bite_val(i + 2) = Int(spank(2) / 256)
+                            .bite_val(i + 3) = spank(2) - .bite_val(i + 2) * 256
+                        Else
+                            spank(2) = spank(2) + 65536
+                            .bite_val(i + 2) = Int(spank(2) / 256)
+                            .bite_val(i + 3) = spank(2) - .bite_val(i + 2) * 256
+                        End If
+
+                        If zcf(2) >= 0 Then
+                            .bite_val(i + 4) = Int(zcf(2) / 256)
+                            .bite_val(i + 5) = zcf(2) - .bite_val(i + 4) * 256
+                        Else
+                            zcf(2) = zcf(2) + 65536
+                            .bite_val(i + 4) = Int(zcf(2) / 256)
+                            .bite_val(i + 5) = zcf(2) - .bite_val(i + 4) * 256
+                        End If
+
+                        If spanf(2) >= 0 Then
+                            .bite_val(i + 6) = Int(spanf(2) / 256)
+                            .bite_val(i + 7) = spanf(2) - .bite_val(i + 6) * 256
+                        Else
+                            spanf(2) = spanf(2) + 65536
+                            .bite_val(i + 6) = Int(spanf(2) / 256)
+                            .bite_val(i + 7) = spanf(2) - .bite_val(i + 6) * 256
+                        End If
+
+                    End If
+
+                    If i = 2 Then
+
+                        i = 8
+                        If zct(3) >= 0 Then
+                            .bite_val(i) = Int(zct(3) / 256)
+                            .bite_val(i + 1) = zct(3) - .bite_val(i) * 256
+                        Else
+                            zct(3) = zct(3) + 65536
+                            .bite_val(i) = Int(zct(3) / 256)
+                            .bite_val(i + 1) = zct(3) - .bite_val(i) * 256
+                        End If
+
+                        If spank(3) >= 0 Then
+                            .bite_val(i + 2) = Int(spank(3) / 256)
+                            .bite_val(i + 3) = spank(3) - .bite_val(i + 2) * 256
+                        Else
+                            spank(3) = spank(3) + 65536
+                            .bite_val(i + 2) = Int(spank(3) / 256)
+                            .bite_val(i + 3) = spank(3) - .bite_val(i + 2) * 256
+                        End If
+
+                        If zcf(3) >= 0 Then
+                            .bite_val(i + 4) = Int(zcf(3) / 256)
+                            .bite_val(i + 5) = zcf(3) - .bite_val(i + 4) * 256
+                        Else
+                            zcf(3) = zcf(3) + 65536
+                            .bite_val(i + 4) = Int(zcf(3) / 256)
+                            .bite_val(i + 5) = zcf(3) - .bite_val(i + 4) * 256
+                        End If
+
+                        If spanf(3) >= 0 Then
+                            .bite_val(i + 6) = Int(spanf(3) / 256)
+                            .bite_val(i + 7) = spanf(3) - .bite_val(i + 6) * 256
+                        Else
+                            spanf(3) = spanf(3) + 65536
+                            .bite_val(i + 6) = Int(spanf(3) / 256)
+                            .bite_val(i + 7) = spanf(3) - .bite_val(i + 6) * 256
+                        End If
+
+                        i = 2
+                    End If
+
+                Next
+
+                delay(500)
+
+                crea_comando()
+                If abilita_tcp = False Then
+                    seriale()
+                Else
+                    invia_tcp(comando.vettore_crc)
+                    seriale()
+                End If
+
+                ' The third and fourth frames are only sent to eight-channel modules, although
+                ' channels 4–7 were still converted above.
+                If dispositivo.n_analog_i = 8 Then
+
+                    ' There is no inizializza before this frame. The header fields and all 16 data
+                    ' bytes are set again below, so none of the frame at 46 is left in them.
+                    .indirizzo_ter = Val(Device.true_add.Text.ToString)
+                    .funzion_ter = 16
+                    .start_hi_ter = 0
+                    .start_low_ter = 54
+                    .n_reg_hi_ter = 0
+                    .n_reg_low_ter = 8
+                    .byte_count_ter = 16
+
+                    For i = 0 To 3
+
+                        If i = 0 Then
+                            If zct(4) >= 0 Then
+                                .bite_val(i) = Int(zct(4) / 256)
+                                .bite_val(i + 1) = zct(4) - .bite_val(i) * 256
+                            Else
+                                zct(4) = zct(4) + 65536
+                                .bite_val(i) = Int(zct(4) / 256)
+                                .bite_val(i + 1) = zct(4) - .bite_val(i) * 256
+                            End If
+
+                            If spank(4) >= 0 Then
+                                .bite_val(i + 2) = Int(spank(4) / 256)
+                                .bite_val(i + 3) = spank(4) - .bite_val(i + 2) * 256
+                            Else
+                                spank(4) = spank(4) + 65536
+                                .bite_val(i + 2) = Int(spank(4) / 256)
+                                .bite_val(i + 3) = spank(4) - .bite_val(i + 2) * 256
+                            End If
+
+                            If zcf(4) >= 0 Then
+                                .bite_val(i + 4) = Int(zcf(4) / 256)
+                                .bite_val(i + 5) = zcf(4) - .bite_val(i + 4) * 256
+                            Else
+                                zcf(4) = zcf(4) + 65536
+                                .bite_val(i + 4) = Int(zcf(4) / 256)
+                                .bite_val(i + 5) = zcf(4) - .bite_val(i + 4) * 256
+                            End If
+
+                            If spanf(4) >= 0 Then
+                                .bite_val(i + 6) = Int(spanf(4) / 256)
+                                .bite_val(i + 7) = spanf(4) - .bite_val(i + 6) * 256
+                            Else
+                                spanf(4) = spanf(4) + 65536
+                                .bite_val(i + 6) = Int(spanf(4) / 256)
+                                .bite_val(i + 7) = spanf(4) - .bite_val(i + 6) * 256
+                            End If
+
+                        End If
+
+                        If i = 2 Then
+
+                            i = 8
+                            If zct(5) >= 0 Then
+                                .bite_val(i) = Int(zct(5) / 256)
+                                .bite_val(i + 1) = zct(5) - .bite_val(i) * 256
+                            Else
+                                zct(5) = zct(5) + 65536
+                                .bite_val(i) = Int(zct(5) / 256)
+                                .bite_val(i + 1) = zct(5) - .bite_val(i) * 256
+                            End If
+
+                            If spank(5) >= 0 Then
+                                .bite_val(i + 2) = Int(spank(5) / 256)
+                                .bite_val(i + 3) = spank(5) - .bite_val(i + 2) * 256
+                            Else
+                                spank(5) = spank(5) + 65536
+                                .bite_val(i + 2) = Int(spank(5) / 256)
+                                .bite_val(i + 3) = spank(5) - .bite_val(i + 2) * 256
+                            End If
+
+                            If zcf(5) >= 0 Then
+                                .bite_val(i + 4) = Int(zcf(5) / 256)
+                                .bite_val(i + 5) = zcf(5) - .bite_val(i + 4) * 256
+                            Else
+                                zcf(5) = zcf(5) + 65536
+                                .bite_val(i + 4) = Int(zcf(5) / 256)
+                                .bite_val(i + 5) = zcf(5) - .bite_val(i + 4) * 256
+                            End If
+
+                            If spanf(5) >= 0 Then
+                                .bite_val(i + 6) = Int(spanf(5) / 256)
+                                .bite_val(i + 7) = spanf(5) - .bite_val(i + 6) * 256
+                            Else
+                                spanf(5) = spanf(5) + 65536
+                                .bite_val(i + 6) = Int(spanf(5) / 256)
+                                .bite_val(i + 7) = spanf(5) - .bite_val(i + 6) * 256
+                            End If
+
+                            i = 2
+                        End If
+
+                    Next
+
+                    delay(500)
+
+                    crea_comando()
+                    If abilita_tcp = False Then
+                        seriale()
+                    Else
+                        invia_tcp(comando.vettore_crc)
+                        seriale()
+                    End If
+
+                    delay(500)
+
+                    inizializza()
+                    ' This nested With is on the same comando and changes only scope.
+                    With comando
+                        .indirizzo_ter = Val(Device.true_add.Text.ToString)
+                        .funzion_ter = 16
+                        .start_hi_ter = 0
+                        .start_low_ter = 62
+                        .n_reg_hi_ter = 0
+                        .n_reg_low_ter = 8
+                        .byte_count_ter = 16
+
+                        For i = 0 To 3
+
+                            If i = 0 Then
+                                If zct(6) >= 0 Then
+                                    .bite_val(i) = Int(zct(6) / 256)
+                                    .bite_val(i + 1) = zct(6) - .bite_val(i) * 256
+                                Else
+                                    zct(6) = zct(6) + 65536
+                                    .bite_val(i) = Int(zct(6) / 256)
+                                    .bite_val(i + 1) = zct(6) - .bite_val(i) * 256
+                                End If
+
+                                If spank(6) >= 0 Then
+                                    .bite_val(i + 2) = Int(spank(6) / 256)
+                                    .bite_val(i + 3) = spank(6) - .bite_val(i + 2) * 256
+                                Else
+                                    spank(6) = spank(6) + 65536
+                                    .bite_val(i + 2) = Int(spank(6) / 256)
+                                    .bite_val(i + 3) = spank(6) - .bite_val(i + 2) * 256
+                                End If
+
+                                If zcf(6) >= 0 Then
+                                    .bite_val(i + 4) = Int(zcf(6) / 256)
+                                    .bite_val(i + 5) = zcf(6) - .bite_val(i + 4) * 256
+                                Else
+                                    zcf(6) = zcf(6) + 65536
+                                    .bite_val(i + 4) = Int(zcf(6) / 256)
+                                    .bite_val(i + 5) = zcf(6) - .bite_val(i + 4) * 256
+                                End If
+
+                                If spanf(6) >= 0 Then
+                                    .bite_val(i + 6) = Int(spanf(6) / 256)
+                                    .bite_val(i + 7) = spanf(6) - .bite_val(i + 6) * 256
+                                Else
+                                    spanf(6) = spanf(6) + 65536
+                                    .bite_val(i + 6) = Int(spanf(6) / 256)
+                                    .bite_val(i + 7) = spanf(6) - .bite_val(i + 6) * 256
+                                End If
+
+                            End If
+
+                            If i = 2 Then
+
+                                i = 8
+                                If zct(7) >= 0 Then
+                                    .bite_val(i) = Int(zct(7) / 256)
+                                    .bite_val(i + 1) = zct(7) - .bite_val(i) * 256
+                                Else
+                                    zct(7) = zct(7) + 65536
+                                    .bite_val(i) = Int(zct(7) / 256)
+                                    .bite_val(i + 1) = zct(7) - .bite_val(i) * 256
+                                End If
+
+                                If spank(7) >= 0 Then
+                                    .bite_val(i + 2) = Int(spank(7) / 256)
+                                    .bite_val(i + 3) = spank(7) - .bite_val(i + 2) * 256
+                                Else
+                                    spank(7) = spank(7) + 65536
+                                    .bite_val(i + 2) = Int(spank(7) / 256)
+                                    .bite_val(i + 3) = spank(7) - .bite_val(i + 2) * 256
+                                End If
+
+                                If zcf(7) >= 0 Then
+                                    .bite_val(i + 4) = Int(zcf(7) / 256)
+                                    .bite_val(i + 5) = zcf(7) - .bite_val(i + 4) * 256
+                                Else
+                                    zcf(7) = zcf(7) + 65536
+                                    .bite_val(i + 4) = Int(zcf(7) / 256)
+                                    .bite_val(i + 5) = zcf(7) - .bite_val(i + 4) * 256
+                                End If
+
+                                If spanf(7) >= 0 Then
+                                    .bite_val(i + 6) = Int(spanf(7) / 256)
+                                    .bite_val(i + 7) = spanf(7) - .bite_val(i + 6) * 256
+                                Else
+                                    spanf(7) = spanf(7) + 65536
+                                    .bite_val(i + 6) = Int(spanf(7) / 256)
+                                    .bite_val(i + 7) = spanf(7) - .bite_val(i + 6) * 256
+                                End If
+
+                                i = 2
+                            End If
+
+                        Next
+
+                        delay(500)
+                        crea_comando()
+                        If abilita_tcp = False Then
+                            seriale()
+                        Else
+                            invia_tcp(comando.vettore_crc)
+                            seriale()
+                        End If
+
+                    End With
+                End If
+            End With
+        End With
+
+    End Sub
+
+    ''' <summary>
+    ''' Copies channel 0's text unchanged to channels 1–7, including hidden boxes on four-channel
+    ''' modules. Nothing is checked or sent until a Write button is used.
+    ''' </summary>
+    Private Sub same_offset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles same_offset.Click
+        Dim str As String
+
+        str = Offset0.Text.ToString
+
+        Offset1.Text = str
+        Offset2.Text = str
+        Offset3.Text = str
+        Offset4.Text = str
+        Offset5.Text = str
+        Offset6.Text = str
+        Offset7.Text = str
+
+    End Sub
+
+    ''' <summary>
+    ''' Same copy for the real zero column. The other copy handlers below follow the same pattern.
+    ''' </summary>
+    Private Sub same_zer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles same_zer.Click
+
+        Dim str As String
+
+        str = Zero0.Text.ToString
+
+        Zero1.Text = str
+        Zero2.Text = str
+        Zero3.Text = str
+        Zero4.Text = str
+        Zero5.Text = str
+        Zero6.Text = str
+        Zero7.Text = str
+
+    End Sub
+
+    Private Sub same_span_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles same_span.Click
+        Dim str As String
+
+        str = span0.Text.ToString
+
+        span1.Text = str
+        span2.Text = str
+        span3.Text = str
+        span4.Text = str
+        span5.Text = str
+        span6.Text = str
+        span7.Text = str
+    End Sub
+
+    Private Sub samezerof_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles samezerof.Click
+        Dim str As String
+
+        str = fisico_zero0.Text.ToString
+
+        fisico_zero1.Text = str
+        fisico_zero2.Text = str
+        fisico_zero3.Text = str
+        fisico_zero4.Text = str
+        fisico_zero5.Text = str
+        fisico_zero6.Text = str
+        fisico_zero7.Text = str
+    End Sub
+
+    Private Sub same_zero_span_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles same_zero_span.Click
+
+        Dim str As String
+
+        str = fisico_span0.Text.ToString
+
+        fisico_span1.Text = str
+        fisico_span2.Text = str
+        fisico_span3.Text = str
+        fisico_span4.Text = str
+        fisico_span5.Text = str
+        fisico_span6.Text = str
+        fisico_span7.Text = str
+
+    End Sub
+
+    ''' <summary>
+    ''' Close does not end this handler, so Device.Enc0 is checked after the form closes.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Close()
+        Device.Enc0.Checked = True
+    End Sub
+End Class
+End Namespace

@@ -1,0 +1,82 @@
+Namespace Modbus
+Partial Class Taratura
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cont_max_6 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_mez_6 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_min_6 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_max_5 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_mez_5 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_min_5 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_max_4 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_mez_4 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_min_4 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_max_3 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_mez_3 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_min_3 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_max_2 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_mez_2 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_min_2 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_max_1 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_mez_1 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_min_1 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_max_0 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_mez_0 As System.Windows.Forms.TextBox
+    Friend WithEvents cont_min_0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Tara_log As System.Windows.Forms.TextBox
+    Friend WithEvents v_alim As System.Windows.Forms.TextBox
+    Friend WithEvents misura_val_alim As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents eti_cons_max As System.Windows.Forms.Label
+    Friend WithEvents eti_cons_24 As System.Windows.Forms.Label
+    Friend WithEvents eti_cons_min As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Txt_cons_max As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_cons_24 As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_cons_min As System.Windows.Forms.TextBox
+    Friend WithEvents chk_contr_consumi As System.Windows.Forms.CheckBox
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Check_canale_7 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check_canale_6 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check_canale_5 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check_canale_4 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check_canale_3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check_canale_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check_canale_1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check_canale_0 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check_cjc As System.Windows.Forms.CheckBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Misura_tamb As System.Windows.Forms.TextBox
+    Friend WithEvents valore_cjc As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents ch_hi7 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_int7 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_lo7 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_hi6 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_int6 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_lo6 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_hi5 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_int5 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_lo5 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_hi4 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_int4 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_lo4 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_hi3 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_int3 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_lo3 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_hi2 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_int2 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_lo2 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_hi1 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_int1 As System.Windows.Forms.RadioButton
+    Friend WithEvents ch_lo1 As System.Windows.Forms.RadioButton
+
+End Class
+End Namespace

@@ -1,0 +1,358 @@
+Imports System.IO.Ports
+
+Namespace Modbus
+Partial Public Class Taratura
+    Inherits System.Windows.Forms.Form
+
+    Public Sub preset_cal(ByVal tipo As Byte, ByVal valore As Double)
+        'tipo 0 TC-B, tipo 1 TC-C, entrambi non vengono caricati se la misura è <200; Per le termocoppie viene impostato
+        'come funzione sul calibratore thermoelements channel 1
+        If (tipo = 0 And valore > 200) Then
+            tipo = 16
+        End If
+        Select Case tipo
+            Case 0
+                id_name = 1
+                comando_cal = &H80
+                data1 = 0 : data2 = 0 : data3 = 0 : data4 = 0
+            Case 1
+                id_name = 1
+                comando_cal = &H80
+                data1 = 2 : data2 = 0 : data3 = 0 : data4 = 0
+            Case 2
+                'microVolt
+                id_name = 1
+                comando_cal = &H80
+                data1 = 3 : data2 = 0 : data3 = 0 : data4 = 0
+            Case 3
+                'Ohm
+                id_name = 1
+                comando_cal = &H80
+                data1 = 4 : data2 = 0 : data3 = 0 : data4 = 0
+            Case 4
+                'centesimi di Ohm
+                id_name = 1
+                comando_cal = &H80
+                data1 = 5 : data2 = 0 : data3 = 0 : data4 = 0
+            Case 5
+                'PT1000
+                id_name = 1 : comando_cal = &H80 : data1 = &H9 : data2 = &HF : data3 = 0 : data4 = &H40
+            Case 6
+                'Pt1000 Lg395
+                id_name = 1 : comando_cal = &H80 : data1 = &H9 : data2 = &H17 : data3 = 0 : data4 = &H40
+            Case 7
+                '100 Cu
+                id_name = 1 : comando_cal = &H80 : data1 = &H9 : data2 = &H19 : data3 = 0 : data4 = &H40
+            Case 8
+                'B
+                id_name = 1 : comando_cal = &H80 : data1 = &H8 : data2 = &H0 : data3 = 0 : data4 = &H40
+            Case 9
+                'C
+                id_name = 1 : comando_cal = &H80 : data1 = &H8 : data2 = &H1 : data3 = 0 : data4 = &H40
+            Case 10
+                'E
+                id_name = 1 : comando_cal = &H80 : data1 = &H8 : data2 = &H2 : data3 = 0 : data4 = &H40
+            Case 11
+                'J
+                id_name = 1 : comando_cal = &H80 : data1 = &H8 : data2 = &H4 : data3 = 0 : data4 = &H40
+            Case 12
+                'K
+                id_name = 1 : comando_cal = &H80 : data1 = &H8 : data2 = &H5 : data3 = 0 : data4 = &H40
+            Case 13
+                'L
+                id_name = 1 : comando_cal = &H80 : data1 = &H8 : data2 = &H6 : data3 = 0 : data4 = &H40
+            Case 14
+                'T
+                id_name = 1 : comando_cal = &H80 : data1 = &H8 : data2 = &H9 : data3 = 0 : data4 = &H40
+            Case 15
+                'U
+                id_name = 1 : comando_cal = &H80 : data1 = &H8 : data2 = &HA : data3 = 0 : data4 = &H40
+            Case 16
+                id_name = 1 : comando_cal = &H80 : data1 = &H1 : data2 = 0 : data3 = 0 : data4 = 0 'Reset ident
+        End Select
+        ' crc_cal is read right after this call. Changing a data byte between the two calls would
+        ' send a checksum for other bytes.
+        calcola_crc_cal(data1, data2, data3, data4)
+        PutCal200(id_name, comando_cal, data1, data2, data3, data4, crc_cal)
+        ' In verify mode the value and type come from the screen again, not from the arguments,
+        ' and PutCalVal applies its own over-200 test.
+        If (ver_strum.Visible) Then 'calibrazione verifica
+            PutCalVal(Val(misura_calibratore.Text.ToString), sel_cal.SelectedIndex)
+        Else 'calibrazione strumento
+            valore_in_cal = valore
+            tipo_in_cal = tipo
+            PutCalVal(valore_in_cal, tipo_in_cal)
+        End If
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Dim numero As Double = 0
+        numero = Val(misura_calibratore.Text.ToString)
+        If (scelta_mcal200.Checked) Then
+            uso_microcal200 = True
+            Try 'configurazione e apertura seriale calibratore microcal200
+                If Seriale_calibratore.IsOpen() Then
+                    Seriale_calibratore.Close()
+                End If
+                ' PortName cannot be set while the port is open, hence the Close above. With no
+                ' COM port selected, SelectedItem is Nothing, ToString throws, and the message is
+                ' shown instead.
+                Seriale_calibratore.PortName = cmb_com_mcal.SelectedItem.ToString
+                Seriale_calibratore.BaudRate = 9600
+                Seriale_calibratore.DataBits = 8
+                ' Code page 28591 maps every byte 0–255 to a single char. The ASCII encoding used
+                ' for the Calys port turns bytes above 127 into '?'.
+                Seriale_calibratore.Encoding = System.Text.Encoding.GetEncoding(28591)
+                Seriale_calibratore.Parity = IO.Ports.Parity.None
+                Seriale_calibratore.StopBits = IO.Ports.StopBits.One
+                Seriale_calibratore.Handshake = IO.Ports.Handshake.None
+                Seriale_calibratore.DtrEnable = False
+            Catch ex As Exception ' in caso di errore visualizziamo il problema
+                MsgBox(ex.Message)
+                Exit Sub
+            End Try
+            preset_cal(sel_cal.SelectedIndex, numero)
+            Seriale_calibratore.Close()
+        End If
+        ' Both check boxes can be ticked. Then both calibrators are driven in turn and
+        ' uso_microcal200 ends up False.
+        If (scelta_calys1200.Checked) Then
+            uso_microcal200 = False
+            Try 'configurazione e apertura seriale calibratore calys1200
+                If Seriale_calibratore.IsOpen() Then
+                    Seriale_calibratore.Close()
+                End If
+                Seriale_calibratore.PortName = cmb_com_calys.SelectedItem.ToString
+                Seriale_calibratore.BaudRate = 115200
+                Seriale_calibratore.DataBits = 8
+                Seriale_calibratore.Encoding = System.Text.Encoding.ASCII
+                Seriale_calibratore.Parity = IO.Ports.Parity.None
+                Seriale_calibratore.StopBits = IO.Ports.StopBits.One
+                Seriale_calibratore.Handshake = IO.Ports.Handshake.None
+                Seriale_calibratore.DtrEnable = False
+            Catch ex As Exception ' in caso di errore visualizziamo il problema
+                MsgBox(ex.Message)
+                Exit Sub
+            End Try
+            ' The Calys is put in remote, set, then returned to local, with 500 ms between steps.
+            Conf_calys("REM")
+            delay(500)
+            Set_calys(numero, sel_cal.SelectedIndex)
+            delay(500)
+            Conf_calys("LOC")
+            Seriale_calibratore.Close()
+        End If
+    End Sub
+
+    Public Sub PutCalVal(ByVal numero As Double, ByVal tipo_ingr As Byte)
+        ' This must match the same swap in preset_cal. In the instrument branch tipo arrives here
+        ' already as 16 and is scaled ×100.
+        If (tipo_ingr = 0 And numero > 200) Then
+            tipo_ingr = 16
+        End If
+        Select Case tipo_ingr
+            Case 0  'millivolt
+                numero = numero * 1000
+            Case 1 'decamillivolt
+                numero = numero * 10000
+            Case 2 'microVolt
+                numero = numero * 10000
+            Case 3
+                'Ohm
+                numero = numero * 1000
+            Case 4
+                'Centesimi di Ohm
+                numero = numero * 100
+            Case 5
+                'PT100
+                numero = numero * 10
+            Case 6
+                'PT1000
+                numero = numero * 10
+            Case 7
+                'Pt1000 Lg395
+                numero = numero * 10
+            Case 8
+                '100 Cu
+                numero = numero * 10
+            Case 9
+                'B
+                numero = numero * 10
+            Case 10
+                'C
+                numero = numero * 10
+            Case 11
+                'E
+                numero = numero * 10
+            Case 12
+                'J
+                numero = numero * 10
+            Case 13
+                'K
+                numero = numero * 10
+            Case 14
+                'L
+                numero = numero * 10
+            Case 15
+                'N
+                numero = numero * 10
+            Case 16   'Cerco Reset Ident
+                numero = numero * 100
+        End Select
+        If (numero < 0) Then
+            ' Two's complement for 32 bits, big-endian. Example: -1.5 mV in case 0 becomes -1500,
+            ' then 4294965796, sent as FF FF FA 24. The magnitude after scaling must stay below
+            ' 4294967296, or a data byte gets more than 255 and the assignment throws.
+            numero = 4294967296 - Math.Abs(numero)
+            data1 = Int(numero / 16777216)
+            data2 = Int((numero - (data1 * 16777216.0)) / 65536)
+            data3 = Int((numero - ((data1 * 16777216.0) + (data2 * 65536.0))) / 256)
+            data4 = Int(numero - ((data1 * 16777216.0) + (data2 * 65536.0) + (data3 * 256.0)))
+        Else
+            ' Int floors each step, so any fraction left after scaling is dropped. Example: 25.37
+            ' in a ×10 case gives 253.7 and is sent as 0, 0, 0, 253.
+            data1 = Int(numero / 16777216)
+            data2 = Int((numero - (data1 * 16777216.0)) / 65536)
+            data3 = Int((numero - ((data1 * 16777216.0) + (data2 * 65536.0))) / 256)
+            data4 = Int((numero) - ((data1 * 16777216.0) + (data2 * 65536.0) + (data3 * 256.0)))
+        End If
+        calcola_crc_cal(data1, data2, data3, data4)
+        PutCal200(&H1, &H81, data1, data2, data3, data4, crc_cal)
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        MisuraCJC_cal.Text = "" 'facciamo il reset del campo per la misura e/o per lo stato
+        ' uso_microcal200 is set only by Button4. Before any output has been sent it is False and
+        ' the Calys path is used.
+        If (uso_microcal200) Then 'se sto usando un microcal200
+
+            GetTamb()
+            MisuraCJC_cal.Text = valore_tamb.ToString & " °C"
+        Else 'se sto usando un calys1200
+            read_calys()
+            MisuraCJC_cal.Text = misura_calys
+        End If
+    End Sub
+    Public Function GetTamb() As Single
+        id_name = 1 : comando_cal = &H82 : data1 = &H1 : data2 = 0 : data3 = 0 : data4 = 0
+        calcola_crc_cal(data1, data2, data3, data4)
+        PutCal200(id_name, comando_cal, data1, data2, data3, data4, crc_cal)
+
+        'inizio procedura configurazione uscita 22 C
+        id_name = 1 : comando_cal = &H80 : data1 = &H8 : data2 = &H1 : data3 = 0 : data4 = &HC0
+        calcola_crc_cal(data1, data2, data3, data4)
+        PutCal200(id_name, comando_cal, data1, data2, data3, data4, crc_cal)
+        id_name = 1 : comando_cal = &H80 : data1 = &H8 : data2 = &H1 : data3 = 0 : data4 = 0
+        calcola_crc_cal(data1, data2, data3, data4)
+        PutCal200(id_name, comando_cal, data1, data2, data3, data4, crc_cal)
+        id_name = 1 : comando_cal = &H80 : data1 = &H8 : data2 = &H1 : data3 = 0 : data4 = &HC0
+        calcola_crc_cal(data1, data2, data3, data4)
+        PutCal200(id_name, comando_cal, data1, data2, data3, data4, crc_cal)
+        'fine procedura di configurazione
+        id_name = 1 : comando_cal = &H1 : data1 = &H8 : data2 = &H1 : data3 = 0 : data4 = &HC0
+        calcola_crc_cal(data1, data2, data3, data4)
+        delay(1000)
+        PutCal200(id_name, comando_cal, data1, data2, data3, data4, crc_cal)
+        ' inizio decodifica risposta calibratore
+        valore_tamb = (controllo1 * 16777216.0 + controllo2 * 65536.0 + controllo3 * 256.0 + controllo4) / 100.0
+        ' A raw reply under 100 is taken as whole degrees instead. Example: 22 gives 0.22, then
+        ' 22.
+        If (valore_tamb < 1) Then
+            valore_tamb = valore_tamb * 100
+        End If
+
+        ' This repeats the opening 0x82 frame with data1 = 0, so it closes the sequence that
+        ' started with data1 = 1.
+        id_name = 1 : comando_cal = &H82 : data1 = &H0 : data2 = 0 : data3 = 0 : data4 = 0
+        calcola_crc_cal(data1, data2, data3, data4)
+        PutCal200(id_name, comando_cal, data1, data2, data3, data4, crc_cal)
+        Return valore_tamb
+    End Function
+
+    Public Sub Switch(ByVal Contatti As String, ByVal banco As Byte)
+        'Contatti = 45C46C lA disposizione da 1 a 20
+
+        'open 45A46A75A
+        Try
+            If Not Seriale_switch.IsOpen() Then
+                Seriale_switch.Open()
+            End If
+            Seriale_switch.ReadTimeout = 3000
+            Seriale_switch.WriteTimeout = 3000
+            Dim comando As String = ""
+            Dim eseguito As Boolean = False
+            Dim Ch0 As String
+            ' Inizio primo banco 
+            If (banco = 0) Then
+                For i As Integer = 1 To Len(Contatti)
+                    Select Case (Mid(Contatti, i, 1))
+                        Case "A"
+                            ' The two characters before the letter are the channel. A letter in
+                            ' position 1 or 2 makes Mid start below 1 and throw, which ends in the
+                            ' error message.
+                            Ch0 = Mid(Contatti, i - 2, 2)
+                            comando = "rout:open (@1" & Ch0 & ")" & vbCrLf
+                            eseguito = True
+                        Case "C"
+                            Ch0 = Mid(Contatti, i - 2, 2)
+                            comando = "rout:close (@1" & Ch0 & ")" & vbCrLf
+                            eseguito = True
+                    End Select
+                    If (eseguito) Then
+                        ' A failed write is swallowed and the loop goes on with the next group.
+                        Try : Seriale_switch.Write(comando) : Catch ex As Exception : End Try
+                    End If
+                    eseguito = False
+                    ' The 8 ms wait runs for every character, not every command. A full
+                    ' 60-character string waits about 480 ms.
+                    delay(8)
+                Next
+            End If 'fine primo banco
+            'inizio secondo banco
+            If (banco = 1) Then
+                For i As Integer = 1 To Len(Contatti)
+                    Select Case (Mid(Contatti, i, 1))
+                        Case "A"
+                            Ch0 = Mid(Contatti, i - 2, 2)
+                            comando = "rout:open (@2" & Ch0 & ")" & vbCrLf
+                            eseguito = True
+                        Case "C"
+                            Ch0 = Mid(Contatti, i - 2, 2)
+                            comando = "rout:close (@2" & Ch0 & ")" & vbCrLf : eseguito = True
+                    End Select
+                    If (eseguito) Then
+                        Try : Seriale_switch.Write(comando) : Catch ex As Exception : End Try
+                    End If
+                    eseguito = False
+                    delay(8)
+                Next
+            End If 'fine secondo banco
+            ' After an exception the port stays open. The IsOpen test at the top then skips Open
+            ' on the next call.
+            Seriale_switch.Close()
+        Catch ex As Exception
+            MsgBox("Errore di comunicazione unità switch", MsgBoxStyle.Critical)
+        End Try
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        ' Index 0 opens and index 1 closes all 20 channels on both banks. Any other selection does
+        ' nothing.
+        If (select_chan.SelectedIndex = 0) Then
+            Switch("01A02A03A04A05A06A07A08A09A10A11A12A13A14A15A16A17A18A19A20A", 0)
+            Switch("01A02A03A04A05A06A07A08A09A10A11A12A13A14A15A16A17A18A19A20A", 1)
+        ElseIf (select_chan.SelectedIndex = 1) Then
+            Switch("01C02C03C04C05C06C07C08C09C10C11C12C13C14C15C16C17C18C19C20C", 0)
+            Switch("01C02C03C04C05C06C07C08C09C10C11C12C13C14C15C16C17C18C19C20C", 1)
+        End If
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        My.Forms.Device.button_single_poll_Click(Me, EventArgs.Empty)
+    End Sub
+
+    Private Sub avvia_taratura_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles avvia_taratura.Click
+        start_taratura()
+    End Sub
+End Class
+End Namespace
