@@ -126,5 +126,9 @@ L1:
 L0:
     End Sub
 
+    Private Sub riempimento_campi()
+        Throw New NotImplementedException("riempimento_campi: issue 4 (Device poll)")
+    End Sub
+
 End Class
 End Namespace

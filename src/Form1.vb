@@ -605,7 +605,7 @@ Public Class Form1
     End Sub
 
     'chiusura del programma premendo il pulsante esci
-    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.Closing
+    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
         ' Cancelling keeps this form alive; the program ends by closing Introduzione instead.
         e.Cancel = True   'rimane in attesa al primo form

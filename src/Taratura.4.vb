@@ -354,5 +354,30 @@ Partial Public Class Taratura
     Private Sub avvia_taratura_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles avvia_taratura.Click
         start_taratura()
     End Sub
+    Private Sub Conf_calys(ByVal stato As String)
+        Throw New NotImplementedException("Conf_calys: issue 5 (Taratura instruments)")
+    End Sub
+    Private Sub Set_calys(ByVal numero As Double, ByVal tipo As Integer)
+        Throw New NotImplementedException("Set_calys: issue 5 (Taratura instruments)")
+    End Sub
+    Private Sub read_calys()
+        Throw New NotImplementedException("read_calys: issue 5 (Taratura instruments)")
+    End Sub
+    Private Sub calcola_crc_cal(ByVal d1 As Byte, ByVal d2 As Byte, ByVal d3 As Byte, ByVal d4 As Byte)
+        Throw New NotImplementedException("calcola_crc_cal: issue 5 (Taratura instruments)")
+    End Sub
+    Private Sub PutCal200(ByVal id As Byte, ByVal cmd As Byte, ByVal d1 As Byte, ByVal d2 As Byte, ByVal d3 As Byte, ByVal d4 As Byte, ByVal crc As Byte)
+        Throw New NotImplementedException("PutCal200: issue 5 (Taratura instruments)")
+    End Sub
+    Private Sub Conf_mult(ByVal stato As String, ByVal funzione As String)
+        Throw New NotImplementedException("Conf_mult: issue 5 (Taratura instruments)")
+    End Sub
+    Private Sub GetMult()
+        Throw New NotImplementedException("GetMult: issue 5 (Taratura instruments)")
+    End Sub
+    Private Sub start_taratura()
+        Throw New NotImplementedException("start_taratura: issue 6 (automatic calibration)")
+    End Sub
+
 End Class
 End Namespace

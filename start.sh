@@ -1,0 +1,25 @@
+#!/usr/bin/env bash
+# Builds the program and its stand-ins, starts the stand-ins on COM links and a TCP port in the
+# program's directory, then starts the program there (under Xvfb when there is no display).
+# The stand-ins stop when the program ends.
+set -e
+cd "$(dirname "$0")"
+dotnet build src/App.vbproj
+dotnet build stubs/Stubs.vbproj
+gcc -shared -fPIC -o stubs/ptyfix.so stubs/ptyfix.c -ldl
+stubs="$PWD/stubs"
+cd src/bin/Debug/net48
+# COM name of the program = stand-in's argument
+coms=()
+standins=()
+pids=()
+trap 'kill "${pids[@]}" 2>/dev/null; rm -f "${coms[@]}" "${coms[@]/%/.dev}"' EXIT
+for com in "${coms[@]}"; do
+    socat pty,link="$com",raw,echo=0 pty,link="$com.dev",raw,echo=0 & pids+=($!)
+done
+sleep 1
+if [ ${#standins[@]} -gt 0 ]; then
+    mono "$stubs/bin/Debug/net48/Stubs.exe" "${standins[@]}" & pids+=($!)
+fi
+if [ -z "${DISPLAY:-}" ]; then set -- xvfb-run -a; fi
+LD_PRELOAD="$stubs/ptyfix.so" "$@" mono App.exe

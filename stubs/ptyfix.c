@@ -1,0 +1,31 @@
+/* Stand-in for a serial cable's modem lines. Preloaded (LD_PRELOAD) into Mono so that a
+ * pseudo-terminal from socat can serve as a COM port: Mono sets DTR/RTS when it opens a port,
+ * and a pseudo-terminal has no modem lines, so those ioctls fail and the open throws.
+ * This lets TIOCMGET/TIOCMSET/TIOCMBIS/TIOCMBIC succeed (lines read as all off) and passes
+ * every other call to the real ioctl.
+ * Build: gcc -shared -fPIC -o ptyfix.so ptyfix.c -ldl */
+#define _GNU_SOURCE
+#include <dlfcn.h>
+#include <stdarg.h>
+#include <sys/ioctl.h>
+
+int ioctl(int fd, unsigned long request, ...)
+{
+    static int (*real_ioctl)(int, unsigned long, ...);
+    va_list ap;
+    void *arg;
+    int rc;
+
+    va_start(ap, request);
+    arg = va_arg(ap, void *);
+    va_end(ap);
+    if (!real_ioctl)
+        real_ioctl = (int (*)(int, unsigned long, ...))dlsym(RTLD_NEXT, "ioctl");
+    rc = real_ioctl(fd, request, arg);
+    if (rc < 0 && (request == TIOCMGET || request == TIOCMSET || request == TIOCMBIS || request == TIOCMBIC)) {
+        if (request == TIOCMGET && arg)
+            *(int *)arg = 0;
+        return 0;
+    }
+    return rc;
+}

@@ -1,0 +1,78 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Linq
+Imports System.Reflection
+Imports System.Windows.Forms
+
+' The program keeps its state in shared modules and default form instances: one test at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs a piece of the program and answers the message boxes it opens: each is closed at once
+''' and its text kept, so that a test can see what the program told the user.
+''' </summary>
+Public Module Dialogs
+    Public Function Messages(ByVal action As Action) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If f.GetType().Name = "MessageBoxForm" Then
+                        seen.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                        f.Close()
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Stop()
+            timer.Dispose()
+        End Try
+        Return seen
+    End Function
+End Module
+
+''' <summary>
+''' Starts the stand-in program (stubs/) with the given arguments, after linking each COM name
+''' in the working directory, where the program opens its ports, to a pseudo-terminal pair whose
+''' other end is NAME.dev. Dispose stops it and removes the links.
+''' </summary>
+Public Class StandIn
+    Implements IDisposable
+
+    Private ReadOnly processi As New List(Of Process)
+    Private ReadOnly link As New List(Of String)
+
+    Public Sub New(ByVal coms() As String, ByVal ParamArray args() As String)
+        For Each com As String In coms
+            link.Add(com)
+            link.Add(com & ".dev")
+            processi.Add(Process.Start(New ProcessStartInfo("socat", String.Format("pty,link={0},raw,echo=0 pty,link={0}.dev,raw,echo=0", com)) With {.UseShellExecute = False}))
+            Dim attesa As Integer = 0
+            While Not (File.Exists(com) And File.Exists(com & ".dev")) And attesa < 100
+                Threading.Thread.Sleep(50)
+                attesa += 1
+            End While
+        Next
+        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Stubs.exe")
+        Dim stub As Process = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & String.Join(" ", args)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        processi.Add(stub)
+        If stub.StandardOutput.ReadLine() <> "ready" Then Throw New InvalidOperationException("stand-in did not start: " & String.Join(" ", args))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each p As Process In processi
+            Try
+                p.Kill()
+                p.WaitForExit()
+            Catch
+            End Try
+        Next
+        For Each l As String In link
+            If File.Exists(l) Or Directory.Exists(l) Then File.Delete(l)
+        Next
+    End Sub
+End Class
