@@ -390,16 +390,17 @@ Public Class Form_rampa_calys1200
     End Sub
     ''' <summary>
     ''' Sets one fixed value with no ramp, using the same setup sequence as the ramp methods; here
-    ''' numero also decides the resistance range.
+    ''' numero also decides the resistance range. Given porta (Taratura's calibrator port, set up
+    ''' by its caller), it goes there instead of COM6.
     ''' </summary>
-    Public Sub Set_valore_calys(ByVal tipo_ingr As Byte, ByVal numero As Double)
+    Public Sub Set_valore_calys(ByVal tipo_ingr As Byte, ByVal numero As Double, Optional ByVal porta As SerialPort = Nothing)
         Dim comando_calys As String = ""
         Dim in_str As String = ""
         Dim un_str As String = ""
         Dim Val_str As String = ""
         Dim conv_str As String = ""
         Try
-            If Seriale_calibratore1.IsOpen = False Then
+            If porta Is Nothing AndAlso Seriale_calibratore1.IsOpen = False Then
                 If Seriale_calibratore1.IsOpen Then Seriale_calibratore1.Close()
                 Seriale_calibratore1.PortName = "COM6"
                 Seriale_calibratore1.BaudRate = 115200
@@ -414,6 +415,7 @@ Public Class Form_rampa_calys1200
         Catch ex As Exception
             MsgBox(ex.Message, vbOKOnly Or vbCritical)
         End Try
+        If porta Is Nothing Then porta = Seriale_calibratore1
 
         Select Case tipo_ingr
             Case 0, 16
@@ -451,14 +453,14 @@ Public Class Form_rampa_calys1200
                 Val_str = numero.ToString
         End Select
         Try
-            Conf_calys("REM")
+            Conf_calys("REM", porta)
             Call delay(500)
-            If Seriale_calibratore1.IsOpen = False Then
-                Seriale_calibratore1.Open()
+            If porta.IsOpen = False Then
+                porta.Open()
             End If
-            Seriale_calibratore1.ReadTimeout = 3000
-            Seriale_calibratore1.WriteTimeout = 3000
-            Seriale_calibratore1.DiscardOutBuffer()
+            porta.ReadTimeout = 3000
+            porta.WriteTimeout = 3000
+            porta.DiscardOutBuffer()
             If tipo_ingr = 0 Then comando_calys = "SOUR:VOLT:RANG 100MV" & ControlChars.Lf
             If tipo_ingr = 1 Then comando_calys = "SOUR:VOLT:RANG 10V" & ControlChars.Lf
             If tipo_ingr = 16 Then comando_calys = "SOUR:VOLT:RANG 1V" & ControlChars.Lf
@@ -490,33 +492,33 @@ Public Class Form_rampa_calys1200
                 If tipo_ingr = 13 Then comando_calys = "SOUR:TC:TYPE B" & ControlChars.Lf
                 If tipo_ingr = 14 Then comando_calys = "SOUR:TC:TYPE N" & ControlChars.Lf
                 If tipo_ingr = 15 Then comando_calys = "SOUR:TC:TYPE E" & ControlChars.Lf
-                Seriale_calibratore1.DiscardOutBuffer()
-                Seriale_calibratore1.Write(comando_calys) 'e quindi inviamo il comando in base all'ingresso
+                porta.DiscardOutBuffer()
+                porta.Write(comando_calys) 'e quindi inviamo il comando in base all'ingresso
 
 
                 comando_calys = ""
                 Call delay(50)
                 comando_calys = "SOUR:TC:RJUN:TYPE INT" & ControlChars.Lf
-                Seriale_calibratore1.DiscardOutBuffer()
-                Seriale_calibratore1.Write(comando_calys) 'e quindi inviamo il comando in base all'ingresso
+                porta.DiscardOutBuffer()
+                porta.Write(comando_calys) 'e quindi inviamo il comando in base all'ingresso
                 comando_calys = ""
                 Call delay(50)
             End If
 
-            Seriale_calibratore1.DiscardOutBuffer()
-            Seriale_calibratore1.Write(comando_calys) 'e quindi inviamo il comando in base all'ingresso
+            porta.DiscardOutBuffer()
+            porta.Write(comando_calys) 'e quindi inviamo il comando in base all'ingresso
             comando_calys = ""
             Call delay(50)
             comando_calys = "SOUR:" & in_str & conv_str & ControlChars.Lf
-            Seriale_calibratore1.DiscardOutBuffer()
-            Seriale_calibratore1.Write(comando_calys) 'e quindi inviamo il comando in base all'ingresso
+            porta.DiscardOutBuffer()
+            porta.Write(comando_calys) 'e quindi inviamo il comando in base all'ingresso
             comando_calys = ""
             Call delay(50)
             numero = Double.Parse(Val_str)
             Val_str = numero.ToString("G", New System.Globalization.CultureInfo("en-US"))
             comando_calys = "SOUR:" & in_str & Val_str & " " & un_str & ControlChars.Lf
-            Seriale_calibratore1.DiscardOutBuffer()
-            Seriale_calibratore1.Write(comando_calys) 'e quindi inviamo il comando in base all'ingresso
+            porta.DiscardOutBuffer()
+            porta.Write(comando_calys) 'e quindi inviamo il comando in base all'ingresso
             If tipo_ingr = 0 Or tipo_ingr = 16 Then
                 Call delay(2000)
             Else
@@ -542,24 +544,26 @@ Public Class Form_rampa_calys1200
 
     End Sub
     ''' <summary>
-    ''' Conf_calys sends stato followed by LF. Open here uses whatever settings the port already
-    ''' has, so callers set up COM6 first. Any error shows one generic message and is swallowed, so
-    ''' the caller carries on with its own writes.
+    ''' Conf_calys sends stato followed by LF, on porta when given, else on Seriale_calibratore1.
+    ''' Open here uses whatever settings the port already has, so callers set it up first. Any
+    ''' error shows one generic message and is swallowed, so the caller carries on with its own
+    ''' writes.
     ''' </summary>
-    Public Sub Conf_calys(ByVal stato As String)
+    Public Sub Conf_calys(ByVal stato As String, Optional ByVal porta As SerialPort = Nothing)
         'configura pagware in ritmo rem
         Dim msgATxString As String = ""
+        If porta Is Nothing Then porta = Seriale_calibratore1
         Try
-            If Seriale_calibratore1.IsOpen = False Then
-                Seriale_calibratore1.Open()
+            If porta.IsOpen = False Then
+                porta.Open()
             End If
-            Seriale_calibratore1.ReadTimeout = 3000
-            Seriale_calibratore1.WriteTimeout = 3000
-            Seriale_calibratore1.DiscardOutBuffer()
+            porta.ReadTimeout = 3000
+            porta.WriteTimeout = 3000
+            porta.DiscardOutBuffer()
             msgATxString = ""
             msgATxString = stato & ControlChars.Lf ' tutti i comandi terminano con LF
-            Seriale_calibratore1.DiscardOutBuffer()
-            Seriale_calibratore1.Write(msgATxString) 'e quindi inviamo il comando in base all'ingresso
+            porta.DiscardOutBuffer()
+            porta.Write(msgATxString) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
 
         Catch exception As System.Exception

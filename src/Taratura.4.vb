@@ -347,6 +347,89 @@ Partial Public Class Taratura
         End If
     End Sub
 
+    ''' <summary>
+    ''' Fills the lists of the form. sel_cal follows the type codes 0..16 of preset_cal and
+    ''' Set_valore_calys (the thermocouple and RTD names are the Calys ones). The instrument ports
+    ''' are those the form names: multimeter COM 3, supply COM 4, Microcal200 COM5, Calys COM6
+    ''' (as Form_rampa_calys1200), switch unit COM7.
+    ''' </summary>
+    Private Sub Taratura_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        sel_cal.Items.AddRange(New Object() {"mV", "V", "mA", "Ohm", "Ohm/100", "Pt100", "Pt1000", "Ni100", "TC J", "TC K", "TC T", "TC R", "TC S", "TC B", "TC N", "TC E", "mV 1V"})
+        select_chan.Items.AddRange(New Object() {"Apri", "Chiudi"})
+        Sel_taratura.Items.AddRange(New Object() {"Taratura manuale", "Taratura automatica", "Test strumenti"})
+        tipo_out.Items.AddRange(New Object() {"VOLT", "CURR"})
+        tipo_out_tarman.Items.AddRange(New Object() {"VOLT", "CURR"})
+        selezione_cliente.Items.Add("Standard")
+        For i As Integer = 1 To 16
+            cmb_com_mcal.Items.Add("COM" & i)
+            cmb_com_calys.Items.Add("COM" & i)
+        Next
+        sel_cal.SelectedIndex = 0
+        select_chan.SelectedIndex = 0
+        tipo_out.SelectedIndex = 0
+        tipo_out_tarman.SelectedIndex = 0
+        selezione_cliente.SelectedIndex = 0
+        cmb_com_mcal.SelectedItem = "COM5"
+        cmb_com_calys.SelectedItem = "COM6"
+        Seriale_multimetro.PortName = "COM3"
+        Serialealimentatore.PortName = "COM4"
+        Seriale_switch.PortName = "COM7"
+    End Sub
+
+    ''' <summary>
+    ''' Manual or automatic calibration hides the instrument tests, so that preset_cal sets the
+    ''' calibrator to the value it is given; "Test strumenti" shows them, and preset_cal then takes
+    ''' the value and type typed there.
+    ''' </summary>
+    Private Sub Sel_taratura_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Sel_taratura.SelectedIndexChanged
+        tara_man = (Sel_taratura.SelectedIndex = 0)
+        tara_auto = (Sel_taratura.SelectedIndex = 1)
+        ver_strum.Visible = (Sel_taratura.SelectedIndex = 2)
+    End Sub
+
+    ''' <summary>
+    ''' Test_multimetro: sets the multimeter to the function chosen in tipo_out and shows one
+    ''' reading in TextBox1.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Conf_mult("REM", tipo_out.Text)
+        delay(200)
+        GetMult()
+        TextBox1.Text = Math.Round(misura_multimetro / 1000, 3).ToString
+    End Sub
+
+    ''' <summary>
+    ''' Start_multimetro: reads the multimeter over and over until it is clicked again.
+    ''' </summary>
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        avvia_mult = Not avvia_mult
+        While avvia_mult And Visible
+            Button1_Click(Me, EventArgs.Empty)
+            delay(300)
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' Test_alim: sets the supply to the voltage in v_alim, switches its output on and shows the
+    ''' current it gives, in mA.
+    ''' </summary>
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        Try
+            apri_porta(Serialealimentatore)
+            Serialealimentatore.Write("VOLT " & Replace(v_alim.Text, ",", ".") & vbCrLf)
+            delay(50)
+            Serialealimentatore.Write("OUTP ON" & vbCrLf)
+            stato_alim = True
+            delay(500)
+            Serialealimentatore.DiscardInBuffer()
+            Serialealimentatore.Write("MEAS:CURR?" & vbCrLf)
+            valore_lettura_alim = Val(Serialealimentatore.ReadLine()) * 1000
+            misura_val_alim.Text = valore_lettura_alim.ToString
+        Catch ex As Exception
+            MsgBox("Errore di comunicazione alimentatore", MsgBoxStyle.Critical)
+        End Try
+    End Sub
+
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         My.Forms.Device.button_single_poll_Click(Me, EventArgs.Empty)
     End Sub
@@ -354,27 +437,107 @@ Partial Public Class Taratura
     Private Sub avvia_taratura_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles avvia_taratura.Click
         start_taratura()
     End Sub
+    ''' <summary>
+    ''' Sends stato (REM or LOC) to the Calys on Seriale_calibratore, which Button4 has set up.
+    ''' </summary>
     Private Sub Conf_calys(ByVal stato As String)
-        Throw New NotImplementedException("Conf_calys: issue 5 (Taratura instruments)")
+        Form_rampa_calys1200.Conf_calys(stato, Seriale_calibratore)
     End Sub
+
+    ''' <summary>
+    ''' Sets the Calys on Seriale_calibratore to numero, tipo being the sel_cal index.
+    ''' </summary>
     Private Sub Set_calys(ByVal numero As Double, ByVal tipo As Integer)
-        Throw New NotImplementedException("Set_calys: issue 5 (Taratura instruments)")
+        Form_rampa_calys1200.Set_valore_calys(tipo, numero, Seriale_calibratore)
     End Sub
+
+    ''' <summary>
+    ''' Asks the Calys for the temperature of its internal reference junction and leaves it in
+    ''' misura_calys, e.g. "23.5 °C".
+    ''' </summary>
     Private Sub read_calys()
-        Throw New NotImplementedException("read_calys: issue 5 (Taratura instruments)")
+        Try
+            apri_porta(Seriale_calibratore)
+            Seriale_calibratore.DiscardInBuffer()
+            Seriale_calibratore.Write("SOUR:TC:RJUN:TEMP?" & ControlChars.Lf)
+            misura_calys = Val(Seriale_calibratore.ReadLine()).ToString & " °C"
+        Catch ex As Exception
+            MsgBox("Errore di comunicazione calibratore", MsgBoxStyle.Critical)
+        End Try
     End Sub
+
+    ''' <summary>
+    ''' crc_cal is the CRC-16 (shift and xor, as calcola_crc computes it for Modbus) of the four
+    ''' data bytes of a Microcal200 frame.
+    ''' </summary>
     Private Sub calcola_crc_cal(ByVal d1 As Byte, ByVal d2 As Byte, ByVal d3 As Byte, ByVal d4 As Byte)
-        Throw New NotImplementedException("calcola_crc_cal: issue 5 (Taratura instruments)")
+        calcola_crc(New Byte() {d1, d2, d3, d4}, 4)
+        crc_cal = comando.crc1 * 256 + comando.crc2
     End Sub
-    Private Sub PutCal200(ByVal id As Byte, ByVal cmd As Byte, ByVal d1 As Byte, ByVal d2 As Byte, ByVal d3 As Byte, ByVal d4 As Byte, ByVal crc As Byte)
-        Throw New NotImplementedException("PutCal200: issue 5 (Taratura instruments)")
+
+    ''' <summary>
+    ''' Sends the 8-byte frame id, cmd, d1..d4, crc (high byte first) to the Microcal200. Command 1
+    ''' is a read: the reply is a frame of the same form, and its four data bytes are left in
+    ''' controllo1..4.
+    ''' </summary>
+    Private Sub PutCal200(ByVal id As Byte, ByVal cmd As Byte, ByVal d1 As Byte, ByVal d2 As Byte, ByVal d3 As Byte, ByVal d4 As Byte, ByVal crc As UShort)
+        Dim risposta(7) As Byte
+        Try
+            apri_porta(Seriale_calibratore)
+            Seriale_calibratore.DiscardInBuffer()
+            Seriale_calibratore.Write(New Byte() {id, cmd, d1, d2, d3, d4, CByte(crc >> 8), CByte(crc And &HFF)}, 0, 8)
+            If cmd = 1 Then
+                For i As Integer = 0 To 7
+                    risposta(i) = CByte(Seriale_calibratore.ReadByte())
+                Next
+                controllo1 = risposta(2) : controllo2 = risposta(3) : controllo3 = risposta(4) : controllo4 = risposta(5)
+            End If
+            delay(50)
+        Catch ex As Exception
+            MsgBox("Errore di comunicazione calibratore", MsgBoxStyle.Critical)
+        End Try
     End Sub
+
+    ''' <summary>
+    ''' Puts the multimeter on Seriale_multimetro in stato (REM or LOC) and sets its function
+    ''' (VOLT or CURR).
+    ''' </summary>
     Private Sub Conf_mult(ByVal stato As String, ByVal funzione As String)
-        Throw New NotImplementedException("Conf_mult: issue 5 (Taratura instruments)")
+        Try
+            apri_porta(Seriale_multimetro)
+            Seriale_multimetro.Write("SYST:" & stato & vbCrLf)
+            delay(50)
+            Seriale_multimetro.Write("CONF:" & funzione & vbCrLf)
+        Catch ex As Exception
+            MsgBox("Errore di comunicazione multimetro", MsgBoxStyle.Critical)
+        End Try
     End Sub
+
+    ''' <summary>
+    ''' Takes one reading from the multimeter: valore_multimetro in volts or amperes, and
+    ''' misura_multimetro in thousandths of them.
+    ''' </summary>
     Private Sub GetMult()
-        Throw New NotImplementedException("GetMult: issue 5 (Taratura instruments)")
+        Try
+            apri_porta(Seriale_multimetro)
+            Seriale_multimetro.DiscardInBuffer()
+            Seriale_multimetro.Write("READ?" & vbCrLf)
+            valore_multimetro = Val(Seriale_multimetro.ReadLine())
+            misura_multimetro = valore_multimetro * 1000
+        Catch ex As Exception
+            MsgBox("Errore di comunicazione multimetro", MsgBoxStyle.Critical)
+        End Try
     End Sub
+
+    ''' <summary>
+    ''' Opens an instrument's port if it is closed, with the 3 s timeouts the calibrator code uses.
+    ''' </summary>
+    Private Sub apri_porta(ByVal porta As SerialPort)
+        If Not porta.IsOpen Then porta.Open()
+        porta.ReadTimeout = 3000
+        porta.WriteTimeout = 3000
+    End Sub
+
     Private Sub start_taratura()
         Throw New NotImplementedException("start_taratura: issue 6 (automatic calibration)")
     End Sub
