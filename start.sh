@@ -10,8 +10,8 @@ gcc -shared -fPIC -o stubs/ptyfix.so stubs/ptyfix.c -ldl
 stubs="$PWD/stubs"
 cd src/bin/Debug/net48
 # COM name of the program = stand-in's argument
-coms=()
-standins=()
+coms=(COM3 COM4 COM5 COM6 COM7)
+standins=(mult=COM3 alim=COM4 mcal=COM5 calys=COM6 switch=COM7)
 pids=()
 trap 'kill "${pids[@]}" 2>/dev/null; rm -f "${coms[@]}" "${coms[@]/%/.dev}"' EXIT
 for com in "${coms[@]}"; do

@@ -9,6 +9,11 @@ Module Program
             Dim nome As String = arg.Substring(0, i)
             Dim valore As String = arg.Substring(i + 1)
             Select Case nome
+                Case "calys" : Dim strumento As New Calys(valore & ".dev")
+                Case "mcal" : Dim strumento As New Mcal200(valore & ".dev")
+                Case "mult" : Dim strumento As New Multimetro(valore & ".dev")
+                Case "alim" : Dim strumento As New Alimentatore(valore & ".dev")
+                Case "switch" : Dim strumento As New UnitaSwitch(valore & ".dev")
                 Case Else
                     Console.Error.WriteLine("unknown stand-in: " & nome)
                     Environment.Exit(2)
