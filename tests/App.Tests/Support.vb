@@ -38,7 +38,8 @@ End Module
 ''' <summary>
 ''' Starts the stand-in program (stubs/) with the given arguments, after linking each COM name
 ''' in the working directory, where the program opens its ports, to a pseudo-terminal pair whose
-''' other end is NAME.dev. Dispose stops it and removes the links.
+''' other end is NAME.dev. Dispose stops it and removes the links. With no arguments it only
+''' links the names, for stand-ins that a test hosts itself.
 ''' </summary>
 Public Class StandIn
     Implements IDisposable
@@ -57,6 +58,7 @@ Public Class StandIn
                 attesa += 1
             End While
         Next
+        If args.Length = 0 Then Return
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Stubs.exe")
         Dim stub As Process = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & String.Join(" ", args)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         processi.Add(stub)
