@@ -19,7 +19,7 @@ for com in "${coms[@]}"; do
 done
 sleep 1
 if [ ${#standins[@]} -gt 0 ]; then
-    mono "$stubs/bin/Debug/net48/Stubs.exe" "${standins[@]}" & pids+=($!)
+    LD_PRELOAD="$stubs/ptyfix.so" mono "$stubs/bin/Debug/net48/Stubs.exe" "${standins[@]}" & pids+=($!)
 fi
 if [ -z "${DISPLAY:-}" ]; then set -- xvfb-run -a; fi
 LD_PRELOAD="$stubs/ptyfix.so" "$@" mono App.exe
