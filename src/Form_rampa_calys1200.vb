@@ -735,9 +735,7 @@ Public Class Form_rampa_calys1200
         delay(1000)
         For max = 1 To CDbl(Val(numero_cicli.Text))
             For max_up = 1 To CDbl(Val(Txt_durata.Text))
-                ' CDbl throws InvalidCastException on empty or non-numeric text, and nothing in
-                ' this handler catches it. Txt_misura must hold a number before the first pass.
-                misura = CSng(CDbl(Txt_misura.Text))
+                misura = CSng(Val(Txt_misura.Text))
                 Button2.PerformClick()
                 delay(10)
                 Taratura.Button7.PerformClick()
@@ -759,7 +757,7 @@ Public Class Form_rampa_calys1200
                     Case 7
                         Txt_misura.Text = Device.Misura_7.Text
                 End Select
-                If Math.Abs(CSng(CDbl(Txt_misura.Text)) - misura) > CDbl(txt_toll.Text) Then
+                If Math.Abs(CSng(Val(Txt_misura.Text)) - misura) > CDbl(txt_toll.Text) Then
                     Txt_misura.BackColor = Color.Red
                     Exit Sub
                 Else
@@ -768,7 +766,7 @@ Public Class Form_rampa_calys1200
                 Button3.PerformClick()
             Next
             For max_down = CDbl(Val(Txt_durata.Text)) To 0 Step -1
-                misura = CSng(CDbl(Txt_misura.Text))
+                misura = CSng(Val(Txt_misura.Text))
                 Button2.PerformClick()
                 delay(10)
                 Taratura.Button7.PerformClick()
@@ -790,7 +788,7 @@ Public Class Form_rampa_calys1200
                     Case 7
                         Txt_misura.Text = Device.Misura_7.Text
                 End Select
-                If Math.Abs(CSng(CDbl(Txt_misura.Text)) - misura) > CDbl(txt_toll.Text) Then
+                If Math.Abs(CSng(Val(Txt_misura.Text)) - misura) > CDbl(txt_toll.Text) Then
                     Txt_misura.BackColor = Color.Red
                     Exit Sub
                 Else
