@@ -77,4 +77,65 @@ namespace Modbus
             return ModbusASCII.GetCheckSum(data, dataOffset, dataSize, ref dest, destOffset);
         }
     }
+
+    /// <summary>
+    /// ASCII framing: ':' followed by each byte as two hex characters, the LRC as two more, then
+    /// CR LF.
+    /// </summary>
+    static class ModbusASCII
+    {
+        public static byte[] BuildMessage(byte[] data)
+        {
+            byte[] msg = new byte[data.Length * 2 + 5];
+            uint j = 0;
+
+            msg[j++] = 0x3A;
+            foreach (byte b in data)
+            {
+                msg[j++] = GetASCIIChar(b >> 4);
+                msg[j++] = GetASCIIChar(b & 0x0F);
+            }
+            GetCheckSum(data, 0, (uint)data.Length, ref msg, j);
+            msg[j + 2] = 0x0D;
+            msg[j + 3] = 0x0A;
+
+            return msg;
+        }
+
+        /// <summary>
+        /// LRC (two's complement of the byte sum) of dataSize bytes from dataOffset, written as two
+        /// hex characters into dest at destOffset.
+        /// </summary>
+        public static uint GetCheckSum(byte[] data, uint dataOffset, uint dataSize, ref byte[] dest, uint destOffset)
+        {
+            byte lrc = 0;
+
+            for (uint i = dataOffset; i < dataOffset + dataSize; i++)
+            {
+                lrc += data[i];
+            }
+            lrc = (byte)(-lrc);
+
+            dest[destOffset] = GetASCIIChar(lrc >> 4);
+            dest[destOffset + 1] = GetASCIIChar(lrc & 0x0F);
+
+            return lrc;
+        }
+
+        /// <summary>
+        /// The value of one hex character ('0'-'9', 'A'-'F', 'a'-'f'); any other character gives 0.
+        /// </summary>
+        public static byte getHalfByteFromASCIIChar(byte c)
+        {
+            if (c >= '0' && c <= '9') return (byte)(c - '0');
+            if (c >= 'A' && c <= 'F') return (byte)(c - 'A' + 10);
+            if (c >= 'a' && c <= 'f') return (byte)(c - 'a' + 10);
+            return 0;
+        }
+
+        private static byte GetASCIIChar(int halfByte)
+        {
+            return (byte)"0123456789ABCDEF"[halfByte];
+        }
+    }
 }
