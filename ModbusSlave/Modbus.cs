@@ -155,15 +155,13 @@ namespace Modbus
             f[fi++] = (byte)FunctionCode.READ_COILS;
             f[fi++] = (byte)(byteCount);          
 
-            // Packs eight bits per byte, lowest address in bit 0. The last byte is always filled
-            // to 8 bits, so up to 7 entries past the requested range are read and sent as padding.
+            // Packs eight bits per byte, lowest address in bit 0; the unused bits of the last byte
+            // stay zero.
             for (int i = address; fi < f.Length; fi++ )
             {
                 byte b = 1;
-                for (int j = 0; j < 8; j++ )
+                for (int j = 0; j < 8 && i < address + regCount; j++ )
                 {
-                    // A coil at the very end of the table can push the index past REGISTER_COUNT
-                    // when the count is not a multiple of 8.
                     f[fi] |= (byte)(data[i].coil ? b : 0);
                     b <<= 1;
                     i++;
@@ -187,7 +185,7 @@ namespace Modbus
             for (int i = address; fi < f.Length; fi++)
             {
                 byte b = 1;
-                for (int j = 0; j < 8; j++)
+                for (int j = 0; j < 8 && i < address + regCount; j++)
                 {
                     f[fi] |= (byte)(data[i].di ? b : 0);
                     b <<= 1;
@@ -367,11 +365,12 @@ namespace Modbus
 
 		private byte[] BuildExceptionMesssage(byte ec, byte fun)
 		{
-			byte[] bRet = new byte[2];
+			byte[] bRet = new byte[3];
+			bRet[0] = (byte)slaveID;
 			// Setting the top bit of the function code marks the reply as an exception, e.g. 0x03
 			// becomes 0x83.
-			bRet[0] = (byte)(fun + 0x80);
-			bRet[1] = ec;
+			bRet[1] = (byte)(fun + 0x80);
+			bRet[2] = ec;
 			return bRet;
 		}
 
