@@ -2150,7 +2150,7 @@ Partial Public Class Device
 
                 If (out_alarm.Checked = True) Then
 
-                    valoreA = 0
+                    valoreA = &HFF
                 End If
                 .funzion_ter = &H5
                 .start_hi_ter = 0

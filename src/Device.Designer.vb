@@ -334,7 +334,7 @@ Partial Class Device
         Me.Button_continuos.Name = "Button_continuos"
         Me.Button_continuos.Size = New System.Drawing.Size(148, 23)
         Me.Button_continuos.TabIndex = 17
-        Me.Button_continuos.Text = "Continuos Read"
+        Me.Button_continuos.Text = "Continuous Read"
         Me.Button_continuos.UseVisualStyleBackColor = True
         '
         'Label_principale

@@ -7,11 +7,9 @@ Partial Public Class Device
     Private components As System.ComponentModel.IContainer
 
     ''' <summary>
-    ''' valore is declared without bounds, so it is Nothing until an array is assigned or ReDim
-    ''' runs. Indexing it or reading Length before that throws NullReferenceException. Being Public,
-    ''' it can also be replaced from outside the form.
+    ''' One entry per channel, 0 to 7. Being Public, it can also be replaced from outside the form.
     ''' </summary>
-    Public valore() As Integer
+    Public valore(7) As Integer
     ''' <summary>
     ''' Single keeps about seven significant digits, so a reading of 1234.5678 is stored as roughly
     ''' 1234.568. Digits typed beyond that are lost when text is converted into these fields.

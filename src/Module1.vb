@@ -1576,7 +1576,7 @@ salta1:
                                     If lingua_i Then
                                         Device.Button_continuos.Text = "Lettura ciclica"
                                     ElseIf lingua_e Then
-                                        Device.Button_continuos.Text = "Continuos Read"
+                                        Device.Button_continuos.Text = "Continuous Read"
                                     End If
                                     Device.button_single_poll.Enabled = True
                                 End If
@@ -1766,7 +1766,7 @@ salta1:
                         If lingua_i Then
                             Device.Button_continuos.Text = "Lettura ciclica"
                         ElseIf lingua_e Then
-                            Device.Button_continuos.Text = "Continuos Read"
+                            Device.Button_continuos.Text = "Continuous Read"
                         End If
                         Device.button_single_poll.Enabled = True
                     End If
@@ -2219,7 +2219,7 @@ salta1:
                     If lingua_i Then
                         Device.Button_continuos.Text = "Lettura ciclica"
                     ElseIf lingua_e Then
-                        Device.Button_continuos.Text = "Continuos Read"
+                        Device.Button_continuos.Text = "Continuous Read"
                     End If
                     Device.button_single_poll.Enabled = True
                 End If
@@ -2255,8 +2255,8 @@ salta1:
         contatore1_3011 = 0
         contatore2_3011 = 0
         frequenza0_3011 = 0
-        frequenza0_3011 = 1
-        frequenza0_3011 = 2
+        frequenza1_3011 = 0
+        frequenza2_3011 = 0
         reset_cont_3011 = 0
         comando.funzion_ter = 4
         ' Start register 0x04B3 (1203), 0x15 = 21 registers. The reply carries 42 data bytes, so
@@ -2332,22 +2332,22 @@ salta1:
             End If
             tipo(1) = Val(dati_ricevuti(29))
             tipo(0) = Val(dati_ricevuti(30))
-            valore_pup_3011_outan_0 = Val(dati_ricevuti(31)) * 256 + Val(dati_ricevuti(32))
+            valore_pup_3011_outan_0 = Val(dati_ricevuti(37)) * 256 + Val(dati_ricevuti(38))
             If valore_pup_3011_outan_0 >= 32768 Then
                 valore_pup_3011_outan_0 = valore_pup_3011_outan_0 - 65536
             End If
 
-            valore_pup_3011_outan_1 = Val(dati_ricevuti(33)) * 256 + Val(dati_ricevuti(34))
+            valore_pup_3011_outan_1 = Val(dati_ricevuti(39)) * 256 + Val(dati_ricevuti(40))
             If valore_pup_3011_outan_1 >= 32768 Then
                 valore_pup_3011_outan_1 = valore_pup_3011_outan_1 - 65536
             End If
 
-            valore_safe_3011_outan_0 = Val(dati_ricevuti(35)) * 256 + Val(dati_ricevuti(36))
+            valore_safe_3011_outan_0 = Val(dati_ricevuti(41)) * 256 + Val(dati_ricevuti(42))
             If valore_safe_3011_outan_0 >= 32768 Then
                 valore_safe_3011_outan_0 = valore_safe_3011_outan_0 - 65536
             End If
 
-            valore_safe_3011_outan_1 = Val(dati_ricevuti(37)) * 256 + Val(dati_ricevuti(38))
+            valore_safe_3011_outan_1 = Val(dati_ricevuti(43)) * 256 + Val(dati_ricevuti(44))
             If valore_safe_3011_outan_1 >= 32768 Then
                 valore_safe_3011_outan_1 = valore_safe_3011_outan_1 - 65536
             End If
