@@ -10,8 +10,9 @@ gcc -shared -fPIC -o stubs/ptyfix.so stubs/ptyfix.c -ldl
 stubs="$PWD/stubs"
 cd src/bin/Debug/net48
 # COM name of the program = stand-in's argument
-coms=()
-standins=()
+# The DAT module: model from DAT_MODEL (default DAT3016), unit address 1, on COM1 and TCP port 5020.
+coms=(COM1)
+standins=("module=${DAT_MODEL:-DAT3016},addr=1,com=COM1,tcp=5020")
 pids=()
 trap 'kill "${pids[@]}" 2>/dev/null; rm -f "${coms[@]}" "${coms[@]/%/.dev}"' EXIT
 for com in "${coms[@]}"; do

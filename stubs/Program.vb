@@ -9,6 +9,8 @@ Module Program
             Dim nome As String = arg.Substring(0, i)
             Dim valore As String = arg.Substring(i + 1)
             Select Case nome
+                Case "module"
+                    Dim modulo As New ModuloDat(valore)
                 Case Else
                     Console.Error.WriteLine("unknown stand-in: " & nome)
                     Environment.Exit(2)
