@@ -9,6 +9,8 @@ Module Program
             Dim nome As String = arg.Substring(0, i)
             Dim valore As String = arg.Substring(i + 1)
             Select Case nome
+                Case "module"
+                    Dim modulo As New ModuloDat(valore)
                 Case "calys" : Dim strumento As New Calys(valore & ".dev")
                 Case "mcal" : Dim strumento As New Mcal200(valore & ".dev")
                 Case "mult" : Dim strumento As New Multimetro(valore & ".dev")
