@@ -1,5 +1,5 @@
 ' Stands in for a Microcal 200 calibrator on a serial line. It reads 8-byte frames: id, command,
-' four data bytes, and the CRC-16 of the data bytes (Modbus polynomial, high byte first, as
+' four data bytes, and the Modbus CRC-16 of the data bytes (ModuloDat.Crc, high byte first, as
 ' Taratura.calcola_crc_cal computes it); a frame whose CRC is wrong is dropped. Command 0x80 sets
 ' the function (data1: 0 mV, 1 mV upper range, 2 V, 3 mA, 4 and 5 Ohm, 8 thermocouple, 9 RTD; data2
 ' the sensor), 0x81 the value (a 32-bit two's complement number of the function's steps, high
@@ -28,7 +28,7 @@ Public Class Mcal200
         For i As Integer = 0 To 7
             trama(i) = CByte(porta.ReadByte())
         Next
-        If Crc(trama(2), trama(3), trama(4), trama(5)) <> trama(6) * 256 + trama(7) Then Return
+        If ModuloDat.Crc(New Byte() {trama(2), trama(3), trama(4), trama(5)}, 4) <> trama(6) * 256 + trama(7) Then Return
         Select Case trama(1)
             Case &H80
                 If trama(2) >= tipi.Length OrElse tipi(trama(2)) = "" Then Return
@@ -41,20 +41,10 @@ Public Class Mcal200
                 giunto = (trama(2) = 1)
             Case 1
                 Dim dati() As Byte = BitConverter.GetBytes(If(giunto, CInt(Math.Round(temperatura_ambiente * 100)), grezzo))
-                Dim crc_risposta As Integer = Crc(dati(3), dati(2), dati(1), dati(0))
-                porta.Write(New Byte() {trama(0), 1, dati(3), dati(2), dati(1), dati(0), CByte(crc_risposta >> 8), CByte(crc_risposta And &HFF)}, 0, 8)
+                Array.Reverse(dati)
+                Dim crc_risposta As Integer = ModuloDat.Crc(dati, 4)
+                porta.Write(New Byte() {trama(0), 1, dati(0), dati(1), dati(2), dati(3), CByte(crc_risposta >> 8), CByte(crc_risposta And &HFF)}, 0, 8)
         End Select
         mcal.valore = grezzo / passi(funzione)
     End Sub
-
-    Private Shared Function Crc(ByVal ParamArray dati() As Byte) As Integer
-        Dim valore As Integer = &HFFFF
-        For Each b As Byte In dati
-            valore = valore Xor b
-            For i As Integer = 1 To 8
-                valore = If((valore And 1) = 1, (valore >> 1) Xor &HA001, valore >> 1)
-            Next
-        Next
-        Return valore
-    End Function
 End Class
