@@ -66,7 +66,7 @@ Public Class StandIn
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each p As Process In processi
+        For Each p As Process In processi.AsEnumerable().Reverse()
             Try
                 p.Kill()
                 p.WaitForExit()

@@ -9,6 +9,10 @@ Public Class TaraturaTests
         Dim f = Global.My.MyProject.Forms.Taratura
         f.Show()
         f.Sel_taratura.SelectedIndex = 2
+        ' A port left open by an earlier test is on a link that test removed.
+        For Each p In {f.Seriale_calibratore, f.Seriale_multimetro, f.Serialealimentatore}
+            If p.IsOpen Then p.Close()
+        Next
         Return f
     End Function
 
@@ -22,7 +26,9 @@ Public Class TaraturaTests
 
     <Fact>
     Public Sub TaraturaOpensFromDeviceWithItsListsFilled()
-        Global.My.MyProject.Forms.Form1.SerialPort1.PortName = "COM1"
+        Dim f = Global.My.MyProject.Forms.Form1
+        If f.SerialPort1.IsOpen Then f.SerialPort1.Close()
+        f.SerialPort1.PortName = "COM1"
         Dim d = Global.My.MyProject.Forms.Device
         d.Show()
         d.Enable_tar.PerformClick()

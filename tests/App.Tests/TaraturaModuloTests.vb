@@ -1,0 +1,61 @@
+Imports Modbus
+
+''' <summary>
+''' Taratura's jobs that talk to the module, against the module stand-in (a DAT3016) on COM1.
+''' </summary>
+Public Class TaraturaModuloTests
+
+    Friend Const Modulo As String = "module=DAT3016,addr=1,com=COM1"
+
+    ''' <summary>
+    ''' Chooses a DAT3016 on Form1, opens COM1 there as a user does, and opens Taratura with the
+    ''' Device form's Taratura button.
+    ''' </summary>
+    Friend Shared Function Taratura() As Taratura
+        Dim f = Global.My.MyProject.Forms.Form1
+        f.Show()
+        f.ricarica_form(4)
+        If f.SerialPort1.IsOpen Then f.SerialPort1.Close()
+        If Not f.porta.Items.Contains("COM1") Then f.porta.Items.Add("COM1")
+        f.porta.SelectedItem = "COM1"
+        f.Apri_porta.Enabled = True
+        f.Apri_porta.PerformClick()
+        Global.My.MyProject.Forms.Device.Enable_tar.PerformClick()
+        Return Global.My.MyProject.Forms.Taratura
+    End Function
+
+    <Fact>
+    Public Sub ZeroSpanAndCopiaSendTheirCommandsAndLeggiPolls()
+        Using linea As New StandIn({"COM1"}, Modulo)
+            Dim t = Taratura()
+            Dim d = Global.My.MyProject.Forms.Device
+            t.Chk_tar_vers_prog.Checked = True
+            t.Chk_tar_vers_sing_ch.Checked = False
+            ' The module echoes the write of its command register 0.
+            For Each prova In {(t.Zero0, 21), (t.Span3, 34), (t.Copia_valori_taratura, 40)}
+                Assert.Empty(Dialogs.Messages(Sub() prova.Item1.PerformClick()))
+                Assert.True(t.compara_domanda_risposta())
+                Assert.Equal(prova.Item2.ToString(), dati_ricevuti(5))
+            Next
+            d.Misura_0.Text = ""
+            t.Button7.PerformClick()
+            Assert.Equal(CStr(ModuloDat.Tabella("DAT3016", 1)(14)), d.Misura_0.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SetStringaAndSetNomePezzoNameTheModule()
+        Using linea As New StandIn({"COM1"}, Modulo)
+            Dim t = Taratura()
+            Dim d = Global.My.MyProject.Forms.Device
+            ' Until a poll has read the module's address, the Device form writes to unit 0.
+            t.Button7.PerformClick()
+            For Each prova In {(t.set_stringa_prog, "<:-)"), (t.set_nome_pezzo_3000, "3016")}
+                prova.Item1.PerformClick()
+                d.name_dev.Text = ""
+                t.Button7.PerformClick()
+                Assert.Equal(prova.Item2, d.name_dev.Text)
+            Next
+        End Using
+    End Sub
+End Class
