@@ -273,14 +273,18 @@ Public Class ModuloDat
     ''' </summary>
     Private Sub Seriale(ByVal entrata As FileStream, ByVal linea As FileStream)
         Dim ricevuti As New BlockingCollection(Of Byte)
+        ' Reading ends when the line goes away (socat stopped).
         Avvia(Sub()
                   Dim buffer(255) As Byte
-                  Do
-                      Dim n As Integer = entrata.Read(buffer, 0, buffer.Length)
-                      For i As Integer = 0 To n - 1
-                          ricevuti.Add(buffer(i))
-                      Next
-                  Loop
+                  Try
+                      Do
+                          Dim n As Integer = entrata.Read(buffer, 0, buffer.Length)
+                          For i As Integer = 0 To n - 1
+                              ricevuti.Add(buffer(i))
+                          Next
+                      Loop
+                  Catch ex As IOException
+                  End Try
               End Sub)
         Do
             Dim trama As New List(Of Byte) From {ricevuti.Take()}
