@@ -76,3 +76,48 @@ Public Class StandIn
         Next
     End Sub
 End Class
+
+''' <summary>
+''' Runs the program as a user does: Form1 reached with English on the first screen and
+''' "Automatic detection COM port" unticked (so it lists COM1..COM256 and TCP-IP), and the
+''' stand-in module opened on Form1 over RTU, ASCII (COM1) or TCP (127.0.0.1, a free port).
+''' </summary>
+Public Module Programma
+    Public Function Form1() As Modbus.Form1
+        Modbus.lingua_i = False
+        Modbus.lingua_e = True
+        Dim f = Global.My.MyProject.Forms.Form1
+        If Not f.Visible Then
+            Dim intro = Global.My.MyProject.Forms.Introduzione
+            intro.Show()
+            intro.Chk_porte.Checked = False
+            Dialogs.Messages(Sub() intro.engl.PerformClick())
+        End If
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Starts the stand-in module of the given model on COM1 and on a free TCP port and opens
+    ''' Form1's link to it over linea (RTU, ASCII or TCP). Disposing the result stops the module.
+    ''' </summary>
+    Public Function Modulo(ByVal modello As String, ByVal linea As String) As StandIn
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim porta As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Dim s As New StandIn({"COM1"}, "module=" & modello & ",com=COM1,tcp=" & porta)
+        Dim f = Form1()
+        f.Chiudi_com.PerformClick()
+        f.porta.SelectedItem = If(linea = "TCP", "TCP-IP", "COM1")
+        f.tipo_modbus.SelectedIndex = If(linea = "ASCII", 1, 0)
+        f.Txt_ip.Text = "127.0.0.1"
+        f.txt_port.Text = porta.ToString()
+        f.time_com.Text = "1000"
+        Dim messaggi = Dialogs.Messages(Sub() f.Apri_porta.PerformClick())
+        If messaggi.Count > 0 Then
+            s.Dispose()
+            Throw New InvalidOperationException(String.Join("; ", messaggi))
+        End If
+        Return s
+    End Function
+End Module
