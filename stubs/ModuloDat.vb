@@ -3,8 +3,9 @@
 ' a serial line (COMn.dev, the socat pseudo-terminal whose other end the program opens as COMn)
 ' and Modbus TCP on 127.0.0.1. Every reply is computed from one register table (functions 3, 4, 6,
 ' 16 and 23 read and write the same registers) and one coil table (functions 1 and 2 read the bits
-' that 5 and 15 write). Unknown functions and addresses past the tables get exception replies.
-' It answers its own unit address and &HFF.
+' that 5 and 15 write); as on the module, the coils are bits of the registers that image them, so
+' a coil write shows in the register and back. Unknown functions and addresses past the tables get
+' exception replies. It answers the unit address in its register 6, and &HFF.
 '
 ' Argument: module=MODEL[,addr=N][,com=COMn][,tcp=PORT], e.g. module=DAT3016,addr=1,com=COM1,tcp=5020
 ' MODEL is one of the codes of Form1's Model menu; its starting table (ModuloDat.Tabella) holds
@@ -12,25 +13,29 @@
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Collections.Concurrent
+Imports System.Linq
 
 Public Class ModuloDat
-    Private ReadOnly modello As String
-    Private ReadOnly indirizzo As Byte = 1
     Private ReadOnly com As String = ""
     Private ReadOnly porta As Integer
     Private ReadOnly registri() As Integer
-    Private ReadOnly coil() As Boolean
+    ' The coil table: numero_coil coils from address primo_coil, sixteen to a register from
+    ' registro_coil, coil primo_coil in bit 0.
+    Private ReadOnly primo_coil As Integer = 0
+    Private ReadOnly registro_coil As Integer = 9
+    Private ReadOnly numero_coil As Integer = 16
     Private ReadOnly blocco As New Object()
     Private ascoltatore As TcpListener
 
     Public Sub New(ByVal impostazioni As String)
         Dim parti() As String = impostazioni.Split(","c)
-        modello = parti(0)
+        Dim modello As String = parti(0)
+        Dim indirizzo As Integer = 1
         For i As Integer = 1 To parti.Length - 1
             Dim coppia() As String = parti(i).Split("="c)
             Select Case coppia(0)
                 Case "addr"
-                    indirizzo = CByte(coppia(1))
+                    indirizzo = CInt(coppia(1))
                 Case "com"
                     com = coppia(1)
                 Case "tcp"
@@ -38,7 +43,16 @@ Public Class ModuloDat
             End Select
         Next
         registri = Tabella(modello, indirizzo)
-        ReDim coil(63)
+        Select Case Famiglia(modello)
+            Case "DIG"
+                registro_coil = 8
+                numero_coil = 48
+            Case "3011"
+                ' Out_alarm 1 and 2.
+                primo_coil = &H23
+                registro_coil = &H13
+                numero_coil = 2
+        End Select
         If com <> "" Then
             ' One stream reads and one writes, so a reply never waits on the blocked read.
             Dim entrata As New FileStream(com & ".dev", FileMode.Open, FileAccess.Read, FileShare.ReadWrite, 1)
@@ -59,41 +73,126 @@ Public Class ModuloDat
     End Sub
 
     ''' <summary>
-    ''' Starting registers of a module of the given model at unit address addr: command register 0,
-    ''' firmware, name, line settings (9600 baud, RTU, no parity), address, delay, watchdog, input
-    ''' types, and input values at the registers the Device form reads; offsets 0 and unit scaling
-    ''' (30 to 69) on the analog models; the counter block at &H4B3 on DAT3011/DAT3012.
+    ''' The model's family: AI (analog inputs), AO, AOISO, 3011 (DAT3011/3012), DIG (digital
+    ''' modules with coils from register 8) or DIGC (digital inputs with counters).
     ''' </summary>
-    Public Shared Function Tabella(ByVal modello As String, ByVal addr As Byte) As Integer()
+    Private Shared Function Famiglia(ByVal modello As String) As String
+        Select Case modello
+            Case "DAT3011", "DAT3012"
+                Return "3011"
+            Case "DAT3022", "DAT3024", "DAT3028"
+                Return "AO"
+            Case "DAT3024ISO", "DAT10024"
+                Return "AOISO"
+            Case "DAT3130", "DAT3140", "DAT3188", "DAT3138", "DAT3116", "DAT10130", "DAT10188"
+                Return "DIG"
+            Case "DAT3148", "DAT10148"
+                Return "DIGC"
+            Case Else
+                Return "AI"
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' Starting registers of a fresh module of the given model at unit address addr: firmware
+    ''' "D102" at 1-2, the model number as name at 3-4, 9600 baud RTU no parity, the address at 6,
+    ''' delay 5 ms, watchdog 10 s, input types and values, output values and, on the analog input
+    ''' models, offsets 0 and scaling 0..10000 to 0..10000 at 30 to 69; on DAT3011/DAT3012 the
+    ''' counter block at &H4B3.
+    ''' </summary>
+    Public Shared Function Tabella(ByVal modello As String, ByVal addr As Integer) As Integer()
         Dim r() As Integer
-        If modello = "DAT3011" Or modello = "DAT3012" Then
-            ReDim r(&H4CF)
-            ' Counter block read from &H4B3: frequencies, 32-bit counters (low word first), input
-            ' type, then power-up and safe values of the two analog outputs.
-            For i As Integer = 0 To 3
-                r(&H4B4 + i) = 50 * (i + 1)
-                r(&H4B8 + i * 2) = 1000 * (i + 1)
-            Next
-            r(&H4C4) = 4000
-            r(&H4C5) = 4000
-            r(&H12) = &H300 + 5
-        Else
-            ReDim r(127)
-            r(5) = 3
+        Dim famiglia_ As String = Famiglia(modello)
+        Dim i As Integer
+        Select Case famiglia_
+            Case "AI"
+                ReDim r(69)
+                Dim canali As Integer = 4
+                If modello = "DAT3014" Then canali = 1
+                If Array.IndexOf({"DAT3017-I", "DAT3017-V", "DAT3018", "DAT3018-P", "DAT3019", "DAT3017P-I", "DAT3017P-V", "DAT10015", "DAT10017-I", "DAT10017-V", "DAT10018", "DAT10019"}, modello) >= 0 Then canali = 8
+                ' A type that is on, and its values in the units of its last digit: tenths of
+                ' degrees (25.0 up) or thousandths of V or mA (5.000 up).
+                Dim codice As Integer
+                Select Case modello
+                    Case "DAT3014"
+                        codice = &H17
+                    Case "DAT3016", "DAT3018"
+                        codice = &HE
+                    Case "DAT3015-V", "DAT3017-V", "DAT10015", "DAT10017-V", "DAT3015P-V", "DAT3017P-V"
+                        codice = 4
+                    Case "DAT3015-I", "DAT3017-I"
+                        codice = 6
+                    Case "DAT10017-I", "DAT3015P-I", "DAT3017P-I"
+                        codice = 5
+                    Case "DAT10014", "DAT10019", "DAT3019"
+                        codice = 5
+                    Case Else
+                        codice = 8
+                End Select
+                Dim millesimi As Boolean = Array.IndexOf({4, 5, 6}, codice) >= 0 And Array.IndexOf({"DAT10014", "DAT10019", "DAT3019"}, modello) < 0
+                For i = 0 To canali - 1
+                    r(&HE + i) = If(millesimi, 5000 + 1000 * i, 250 + 10 * i)
+                    r(38 + i * 4 + 1) = 10000
+                    r(38 + i * 4 + 3) = 10000
+                Next
+                If Array.IndexOf({"DAT3014", "DAT3015-I", "DAT3015-V", "DAT3016", "DAT3017-I", "DAT3017-V", "DAT3018"}, modello) >= 0 Then
+                    ' One type for all channels, and the channel enable bits.
+                    r(&HA) = codice
+                    r(&HB) = (1 << canali) - 1
+                Else
+                    ' Four bits of type per channel; DAT10015 takes code 5 on channels 4-7.
+                    For i = 0 To canali - 1
+                        r(&HA + i \ 4) += If(modello = "DAT10015" And i >= 4, 5, codice) << (4 * (i Mod 4))
+                    Next
+                End If
+                ' Cold junction at 25.0 degrees.
+                If Array.IndexOf({"DAT3016", "DAT3018", "DAT3016-P", "DAT3018-P", "DAT10016", "DAT10018"}, modello) >= 0 Then r(&HD) = 250
+            Case "AO", "AOISO"
+                ReDim r(If(famiglia_ = "AOISO", 49, If(modello = "DAT3022", 23, If(modello = "DAT3024", 25, 29))))
+                ' Outputs 0-20 mA at 4.000 mA up; power-up values 4.000 mA on DAT3024ISO/DAT10024.
+                For i = 0 To If(modello = "DAT3022", 1, If(modello = "DAT3028", 7, 3))
+                    r(&HE + i) = 4000 + 1000 * i
+                    If famiglia_ = "AOISO" Then r(&H16 + i) = 4000
+                Next
+            Case "3011"
+                ReDim r(&H4C7)
+                ' Input 0 on; watchdog; both inputs of type 4 (tenths) at 25.0 and 26.0; line
+                ' settings and delay at &H12; outputs at 4.000 and 5.000 mA, power-up 4.000 mA.
+                r(8) = &H100
+                r(&HC) = 20
+                r(&H4C0) = &H404
+                r(&HE) = 250
+                r(&HF) = 260
+                r(&H12) = &H4300 + 5
+                r(&H20) = 4000
+                r(&H21) = 5000
+                r(&H4C4) = 4000
+                r(&H4C5) = 4000
+                ' Frequencies (Hz) and 32-bit counters, low word first.
+                For i = 0 To 3
+                    r(&H4B4 + i) = 50 * (i + 1)
+                    r(&H4B8 + i * 2) = 1000 * (i + 1)
+                Next
+            Case Else
+                ReDim r(23)
+                ' Inputs 0 and 2 on; watchdog at &HC (DIG) or 8 (DIGC); counters on DIGC.
+                r(&H16) = 5
+                If famiglia_ = "DIG" Then
+                    r(&HC) = 20
+                Else
+                    For i = 0 To 7
+                        r(&HE + i) = 10 * (i + 1)
+                    Next
+                End If
+        End Select
+        If famiglia_ <> "3011" Then
+            r(5) = &H43
             r(7) = 5
-            r(8) = 20
-            ' Input values, in hundredths, at 14 to 21; offsets 0 at 30 to 37; from 38 each
-            ' channel's real zero, real span, scaled zero and scaled span.
-            For i As Integer = 0 To 7
-                r(14 + i) = 1000 * (i + 1)
-                r(38 + i * 4 + 1) = 10000
-                r(38 + i * 4 + 3) = 10000
-            Next
         End If
-        ' Firmware at 1 and 2 and name at 3 and 4, two characters per register with the first in
-        ' the low byte, as the Device form writes the name.
+        If famiglia_ <> "3011" And famiglia_ <> "DIG" Then r(8) = 20
         Testo(r, 1, "D102")
-        Testo(r, 3, modello.Substring(3, 4))
+        Dim numero As String = New String(modello.Where(AddressOf Char.IsDigit).ToArray())
+        Testo(r, 3, numero.Substring(numero.Length - 4))
         r(6) = addr
         Return r
     End Function
@@ -109,7 +208,7 @@ Public Class ModuloDat
     ''' Returns the reply in the same form, or Nothing when the request is for another unit.
     ''' </summary>
     Public Function Rispondi(ByVal richiesta() As Byte) As Byte()
-        If richiesta.Length < 2 OrElse (richiesta(0) <> indirizzo And richiesta(0) <> &HFF) Then Return Nothing
+        If richiesta.Length < 2 OrElse (richiesta(0) <> registri(6) And richiesta(0) <> &HFF) Then Return Nothing
         Dim funzione As Byte = richiesta(1)
         Dim dati As New List(Of Byte) From {richiesta(0), funzione}
         Dim errore As Byte = 0
@@ -123,7 +222,7 @@ Public Class ModuloDat
                         Dim valore As Integer = Parola(richiesta, 4)
                         Select Case funzione
                             Case 1, 2
-                                errore = Verifica(inizio, valore, 2000, coil.Length)
+                                errore = Verifica(inizio - primo_coil, valore, 2000, numero_coil)
                                 If errore = 0 Then
                                     dati.Add(CByte((valore + 7) \ 8))
                                     dati.AddRange(Bit(inizio, valore))
@@ -138,9 +237,9 @@ Public Class ModuloDat
                                 If valore <> &HFF00 And valore <> 0 Then
                                     errore = 3
                                 Else
-                                    errore = Verifica(inizio, 1, 1, coil.Length)
+                                    errore = Verifica(inizio - primo_coil, 1, 1, numero_coil)
                                 End If
-                                If errore = 0 Then coil(inizio) = (valore = &HFF00)
+                                If errore = 0 Then Coil(inizio, valore = &HFF00)
                             Case 6
                                 errore = Verifica(inizio, 1, 1, registri.Length)
                                 If errore = 0 Then registri(inizio) = valore
@@ -154,11 +253,11 @@ Public Class ModuloDat
                         Dim inizio As Integer = Parola(richiesta, 2)
                         Dim quanti As Integer = Parola(richiesta, 4)
                         If funzione = 15 Then
-                            errore = Verifica(inizio, quanti, 1968, coil.Length)
+                            errore = Verifica(inizio - primo_coil, quanti, 1968, numero_coil)
                             If errore = 0 And richiesta(6) <> (quanti + 7) \ 8 Then errore = 3
                             If errore = 0 Then
                                 For i As Integer = 0 To quanti - 1
-                                    coil(inizio + i) = (richiesta(7 + i \ 8) And (1 << (i Mod 8))) <> 0
+                                    Coil(inizio + i, (richiesta(7 + i \ 8) And (1 << (i Mod 8))) <> 0)
                                 Next
                             End If
                         Else
@@ -200,7 +299,7 @@ Public Class ModuloDat
     ''' </summary>
     Private Shared Function Verifica(ByVal inizio As Integer, ByVal quanti As Integer, ByVal massimo As Integer, ByVal lunghezza As Integer) As Byte
         If quanti < 1 Or quanti > massimo Then Return 3
-        If inizio + quanti > lunghezza Then Return 2
+        If inizio < 0 Or inizio + quanti > lunghezza Then Return 2
         Return 0
     End Function
 
@@ -226,10 +325,21 @@ Public Class ModuloDat
     Private Function Bit(ByVal inizio As Integer, ByVal quanti As Integer) As Byte()
         Dim s((quanti + 7) \ 8 - 1) As Byte
         For i As Integer = 0 To quanti - 1
-            If coil(inizio + i) Then s(i \ 8) = CByte(s(i \ 8) Or (1 << (i Mod 8)))
+            Dim c As Integer = inizio + i - primo_coil
+            If (registri(registro_coil + c \ 16) >> (c Mod 16) And 1) = 1 Then s(i \ 8) = CByte(s(i \ 8) Or (1 << (i Mod 8)))
         Next
         Return s
     End Function
+
+    ''' <summary>Sets or clears coil c, a bit of the register that images it.</summary>
+    Private Sub Coil(ByVal c As Integer, ByVal acceso As Boolean)
+        c -= primo_coil
+        If acceso Then
+            registri(registro_coil + c \ 16) = registri(registro_coil + c \ 16) Or (1 << (c Mod 16))
+        Else
+            registri(registro_coil + c \ 16) = registri(registro_coil + c \ 16) And Not (1 << (c Mod 16))
+        End If
+    End Sub
 
     Private Sub Scrivi(ByVal inizio As Integer, ByVal quanti As Integer, ByVal b() As Byte, ByVal da As Integer)
         For i As Integer = 0 To quanti - 1
