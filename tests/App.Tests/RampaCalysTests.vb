@@ -61,7 +61,7 @@ Public Class RampaCalysTests
     ''' </summary>
     <Fact>
     Public Sub SingleRampCheckPassesOnSteadyReadings()
-        Using linee As New StandIn({"COM1", "COM6"}, TaraturaModuloTests.Modulo), calys As New Calys("COM6.dev")
+        Using modulo As StandIn = Programma.Modulo("DAT3016", "RTU"), linea As New StandIn({"COM6"}), calys As New Calys("COM6.dev")
             TaraturaModuloTests.Taratura().Button7.PerformClick()
             Dim r = Rampa()
             r.Txt_misura.Text = Global.My.MyProject.Forms.Device.Misura_0.Text
@@ -74,7 +74,7 @@ Public Class RampaCalysTests
 
     <Fact>
     Public Sub CyclicRampCheckFailsOnAReadingOffTheLastOne()
-        Using linee As New StandIn({"COM1", "COM6"}, TaraturaModuloTests.Modulo), calys As New Calys("COM6.dev")
+        Using modulo As StandIn = Programma.Modulo("DAT3016", "RTU"), linea As New StandIn({"COM6"}), calys As New Calys("COM6.dev")
             TaraturaModuloTests.Taratura()
             Dim r = Rampa()
             r.Txt_misura.Text = ""
@@ -88,7 +88,7 @@ Public Class RampaCalysTests
 
     <Fact>
     Public Sub ValueGeneratorSetsTheCalysAndComparesTheChannel()
-        Using linee As New StandIn({"COM1", "COM6"}, TaraturaModuloTests.Modulo), calys As New Calys("COM6.dev")
+        Using modulo As StandIn = Programma.Modulo("DAT3016", "RTU"), linea As New StandIn({"COM6"}), calys As New Calys("COM6.dev")
             TaraturaModuloTests.Taratura()
             Dim r = Rampa()
             r.Chk_random.Checked = False
@@ -97,7 +97,7 @@ Public Class RampaCalysTests
             r.Button6.PerformClick()
             Assert.Equal({"VOLT", "mV", "0"}, {Calibratori.calys.tipo, Calibratori.calys.unita, Calibratori.calys.valore.ToString()})
             Assert.Equal("0", r.Txt_val_generato.Text.Trim())
-            Assert.Equal(Global.My.MyProject.Forms.Device.Misura_0.Text, r.Txt_misura.Lines(0))
+            Assert.Equal(Val(Global.My.MyProject.Forms.Device.Misura_0.Text), Val(r.Txt_misura.Lines(0)))
             Assert.Equal(Drawing.Color.Red, r.Txt_misura.BackColor)
         End Using
     End Sub

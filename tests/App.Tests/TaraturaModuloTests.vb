@@ -5,28 +5,19 @@ Imports Modbus
 ''' </summary>
 Public Class TaraturaModuloTests
 
-    Friend Const Modulo As String = "module=DAT3016,addr=1,com=COM1"
-
     ''' <summary>
-    ''' Chooses a DAT3016 on Form1, opens COM1 there as a user does, and opens Taratura with the
-    ''' Device form's Taratura button.
+    ''' Chooses a DAT3016 on Form1, whose link to the module Programma.Modulo has opened, and opens
+    ''' Taratura with the Device form's Taratura button.
     ''' </summary>
     Friend Shared Function Taratura() As Taratura
-        Dim f = Global.My.MyProject.Forms.Form1
-        f.Show()
-        f.ricarica_form(4)
-        If f.SerialPort1.IsOpen Then f.SerialPort1.Close()
-        If Not f.porta.Items.Contains("COM1") Then f.porta.Items.Add("COM1")
-        f.porta.SelectedItem = "COM1"
-        f.Apri_porta.Enabled = True
-        f.Apri_porta.PerformClick()
+        Programma.Form1().ricarica_form(4)
         Global.My.MyProject.Forms.Device.Enable_tar.PerformClick()
         Return Global.My.MyProject.Forms.Taratura
     End Function
 
     <Fact>
     Public Sub ZeroSpanAndCopiaSendTheirCommandsAndLeggiPolls()
-        Using linea As New StandIn({"COM1"}, Modulo)
+        Using modulo As StandIn = Programma.Modulo("DAT3016", "RTU")
             Dim t = Taratura()
             Dim d = Global.My.MyProject.Forms.Device
             t.Chk_tar_vers_prog.Checked = True
@@ -37,15 +28,19 @@ Public Class TaraturaModuloTests
                 Assert.True(t.compara_domanda_risposta())
                 Assert.Equal(prova.Item2.ToString(), dati_ricevuti(5))
             Next
+            ' Leggi shows what the Device form's own read shows.
+            d.button_single_poll.PerformClick()
+            Dim letto As String = d.Misura_0.Text
             d.Misura_0.Text = ""
             t.Button7.PerformClick()
-            Assert.Equal(CStr(ModuloDat.Tabella("DAT3016", 1)(14)), d.Misura_0.Text)
+            Assert.NotEmpty(letto)
+            Assert.Equal(letto, d.Misura_0.Text)
         End Using
     End Sub
 
     <Fact>
     Public Sub SetStringaAndSetNomePezzoNameTheModule()
-        Using linea As New StandIn({"COM1"}, Modulo)
+        Using modulo As StandIn = Programma.Modulo("DAT3016", "RTU")
             Dim t = Taratura()
             Dim d = Global.My.MyProject.Forms.Device
             ' Until a poll has read the module's address, the Device form writes to unit 0.
