@@ -5,9 +5,6 @@
  * with "Inappropriate ioctl for device". Loaded with LD_PRELOAD, this library keeps the state of
  * those lines for each terminal that refuses them, so the calls succeed; every other ioctl, and
  * every one that the real call answers, goes to the real ioctl unchanged.
- * A pseudo-terminal also keeps no character framing: it stays 8 bits without parity, and glibc's
- * tcsetattr then fails with EINVAL when 7 bits or a parity are asked (Modbus ASCII: 7 bits, Mark).
- * tcsetattr below sets such a terminal to the framing it keeps, with the rest of what was asked.
  * Build: gcc -shared -fPIC -o ptyfix.so stubs/ptyfix.c -ldl
  */
 #define _GNU_SOURCE
@@ -15,7 +12,6 @@
 #include <errno.h>
 #include <stdarg.h>
 #include <sys/ioctl.h>
-#include <termios.h>
 #include <unistd.h>
 
 #define MAX_FD 4096
@@ -58,20 +54,4 @@ int ioctl(int fd, unsigned long request, ...)
     }
     errno = err;
     return r;
-}
-
-int tcsetattr(int fd, int actions, const struct termios *t)
-{
-    static int (*real_tcsetattr)(int, int, const struct termios *);
-    struct termios pty;
-    int r;
-
-    if (!real_tcsetattr)
-        real_tcsetattr = (int (*)(int, int, const struct termios *))dlsym(RTLD_NEXT, "tcsetattr");
-    r = real_tcsetattr(fd, actions, t);
-    if (r == 0 || errno != EINVAL || !isatty(fd))
-        return r;
-    pty = *t;
-    pty.c_cflag = (pty.c_cflag & ~(CSIZE | PARENB | PARODD | CMSPAR)) | CS8;
-    return real_tcsetattr(fd, actions, &pty);
 }
