@@ -5,13 +5,19 @@
  * with "Inappropriate ioctl for device". Loaded with LD_PRELOAD, this library keeps the state of
  * those lines for each terminal that refuses them, so the calls succeed; every other ioctl, and
  * every one that the real call answers, goes to the real ioctl unchanged.
+ * A pseudo-terminal also keeps no character size or parity, and glibc's tcsetattr, reading the
+ * settings back, then fails with EINVAL (e.g. 7 data bits with Mark parity for Modbus ASCII);
+ * on a pseudo-terminal that failure is reported as success.
  * Build: gcc -shared -fPIC -o ptyfix.so stubs/ptyfix.c -ldl
  */
 #define _GNU_SOURCE
 #include <dlfcn.h>
 #include <errno.h>
 #include <stdarg.h>
+#include <termios.h>
 #include <sys/ioctl.h>
+#include <sys/stat.h>
+#include <sys/sysmacros.h>
 #include <unistd.h>
 
 #define MAX_FD 4096
@@ -54,4 +60,20 @@ int ioctl(int fd, unsigned long request, ...)
     }
     errno = err;
     return r;
+}
+
+int tcsetattr(int fd, int actions, const struct termios *t)
+{
+    static int (*real_tcsetattr)(int, int, const struct termios *);
+    struct stat st;
+    int rc;
+
+    if (!real_tcsetattr)
+        real_tcsetattr = (int (*)(int, int, const struct termios *))dlsym(RTLD_NEXT, "tcsetattr");
+    rc = real_tcsetattr(fd, actions, t);
+    /* Pseudo-terminal slaves have majors 136 to 143. */
+    if (rc < 0 && errno == EINVAL && fstat(fd, &st) == 0 && S_ISCHR(st.st_mode)
+        && major(st.st_rdev) >= 136 && major(st.st_rdev) <= 143)
+        return 0;
+    return rc;
 }
