@@ -3,8 +3,9 @@
 ' setting), SOUR:<function> <value> [unit] (the value), RAMP:LOW/HIGH/TIME/DELAY and PLAY UP|DOWN
 ' (a single ramp), CRAMP:LOW/HIGH/LTIME/RTIME/HTIME/FTIME/REPEAT/DELAY and PLAY UP|DOWN, n (a cyclic
 ' ramp), RAMP:STOP and RAMP:CONTINUE (pause and go on). Times are in seconds. What it sources,
-' following a running ramp, is kept in Calibratori.calys. SOUR:TC:RJUN:TEMP? answers the
-' temperature of its internal reference junction, the room's.
+' following a running ramp, is kept in Calibratori.calys, which a value or a ramp makes
+' Calibratori.collegato. SOUR:TC:RJUN:TEMP? answers the temperature of its internal reference
+' junction, the room's.
 Public Class Calys
     Inherits StrumentoSeriale
 
@@ -37,6 +38,7 @@ Public Class Calys
             If Not Calibratori.calys.tipo.StartsWith(funzione) Then Calibratori.calys.tipo = funzione
             pezzi = Nothing
             Calibratori.calys.valore = Numero(argomenti(0))
+            Calibratori.collegato = Calibratori.calys
             Calibratori.calys.unita = If(argomenti.Length > 1, argomenti(1), If(funzione = "VOLT", "V", If(funzione = "CURR", "mA", If(funzione = "RES", "Ohm", "CEL"))))
         ElseIf nome = "RAMP:STOP" Then
             orologio.Stop()
@@ -70,6 +72,7 @@ Public Class Calys
             Next
         End If
         orologio.Restart()
+        Calibratori.collegato = Calibratori.calys
     End Sub
 
     Private Function Parametro(ByVal nome As String) As Double

@@ -5,7 +5,8 @@
 ' the sensor), 0x81 the value (a 32-bit two's complement number of the function's steps, high
 ' byte first), 0x82 with data1 = 1 turns its reading to the reference junction (the room
 ' temperature, in hundredths of °C) and with 0 back to the source. Command 1 reads: the reply is a
-' frame of the same form holding the reading. What it sources is kept in Calibratori.mcal.
+' frame of the same form holding the reading. What it sources is kept in Calibratori.mcal, which a
+' setting (0x80, 0x81) makes Calibratori.collegato.
 Public Class Mcal200
     Inherits StrumentoSeriale
 
@@ -46,5 +47,6 @@ Public Class Mcal200
                 porta.Write(New Byte() {trama(0), 1, dati(0), dati(1), dati(2), dati(3), CByte(crc_risposta >> 8), CByte(crc_risposta And &HFF)}, 0, 8)
         End Select
         mcal.valore = grezzo / passi(funzione)
+        If trama(1) = &H80 Or trama(1) = &H81 Then collegato = mcal
     End Sub
 End Class

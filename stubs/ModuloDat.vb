@@ -7,6 +7,11 @@
 ' a coil write shows in the register and back. Unknown functions and addresses past the tables get
 ' exception replies. It answers the unit address in its register 6, and &HFF.
 '
+' On the calibration bench (Taratura) its inputs are all wired to the calibrator stand-in set last
+' in this process (Calibratori.collegato): each channel whose type takes that source reads it, and
+' the Zero and Span commands (register 0) set the channel's correction; its analog outputs are
+' wired to the multimeter stand-in (Strumenti.vb). See Misura, Comando and Uscite.
+'
 ' Argument: module=MODEL[,addr=N][,com=COMn][,tcp=PORT], e.g. module=DAT3016,addr=1,com=COM1,tcp=5020
 ' MODEL is one of the codes of Form1's Model menu; its starting table (ModuloDat.Tabella) holds
 ' what such a module reports at the addresses the program reads.
@@ -26,10 +31,18 @@ Public Class ModuloDat
     Private ReadOnly numero_coil As Integer = 16
     Private ReadOnly blocco As New Object()
     Private ascoltatore As TcpListener
+    ''' <summary>The module hosted in this process, whose outputs the multimeter reads.</summary>
+    Public Shared presente As ModuloDat
+    Private ReadOnly modello As String
+    ''' <summary>
+    ''' By channel * 256 + input type: the correction {gain, offset} (reading = gain * raw + offset)
+    ''' and the point {raw, source} that the last Zero took, as Zero and Span set them.
+    ''' </summary>
+    Private ReadOnly taratura As New Dictionary(Of Integer, Double())
 
     Public Sub New(ByVal impostazioni As String)
         Dim parti() As String = impostazioni.Split(","c)
-        Dim modello As String = parti(0)
+        modello = parti(0)
         Dim indirizzo As Integer = 1
         For i As Integer = 1 To parti.Length - 1
             Dim coppia() As String = parti(i).Split("="c)
@@ -64,6 +77,7 @@ Public Class ModuloDat
             ascoltatore.Start()
             Avvia(AddressOf AccettaTcp)
         End If
+        presente = Me
     End Sub
 
     Private Shared Sub Avvia(ByVal lavoro As ThreadStart)
@@ -107,9 +121,7 @@ Public Class ModuloDat
         Select Case famiglia_
             Case "AI"
                 ReDim r(69)
-                Dim canali As Integer = 4
-                If modello = "DAT3014" Then canali = 1
-                If Array.IndexOf({"DAT3017-I", "DAT3017-V", "DAT3018", "DAT3018-P", "DAT3019", "DAT3017P-I", "DAT3017P-V", "DAT10015", "DAT10017-I", "DAT10017-V", "DAT10018", "DAT10019"}, modello) >= 0 Then canali = 8
+                Dim canali As Integer = Canali_ingresso(modello)
                 ' A type that is on, and its values in the units of its last digit: tenths of
                 ' degrees (25.0 up) or thousandths of V or mA (5.000 up).
                 Dim codice As Integer
@@ -135,7 +147,7 @@ Public Class ModuloDat
                     r(38 + i * 4 + 1) = 10000
                     r(38 + i * 4 + 3) = 10000
                 Next
-                If Array.IndexOf({"DAT3014", "DAT3015-I", "DAT3015-V", "DAT3016", "DAT3017-I", "DAT3017-V", "DAT3018"}, modello) >= 0 Then
+                If Tipo_unico(modello) Then
                     ' One type for all channels, and the channel enable bits.
                     r(&HA) = codice
                     r(&HB) = (1 << canali) - 1
@@ -146,9 +158,11 @@ Public Class ModuloDat
                     Next
                 End If
                 ' Cold junction at 25.0 degrees.
-                If Array.IndexOf({"DAT3016", "DAT3018", "DAT3016-P", "DAT3018-P", "DAT10016", "DAT10018"}, modello) >= 0 Then r(&HD) = 250
+                If Con_giunto(modello) Then r(&HD) = 250
             Case "AO", "AOISO"
-                ReDim r(If(famiglia_ = "AOISO", 49, If(modello = "DAT3022", 23, If(modello = "DAT3024", 25, 29))))
+                ' DAT3024ISO/DAT10024: past the 50 registers the poll reads, the outputs' calibration
+                ' (Uscite) at &H32-&H41.
+                ReDim r(If(famiglia_ = "AOISO", &H41, If(modello = "DAT3022", 23, If(modello = "DAT3024", 25, 29))))
                 ' Outputs 0-20 mA at 4.000 mA up; power-up values 4.000 mA on DAT3024ISO/DAT10024.
                 For i = 0 To If(modello = "DAT3022", 1, If(modello = "DAT3028", 7, 3))
                     r(&HE + i) = 4000 + 1000 * i
@@ -197,11 +211,171 @@ Public Class ModuloDat
         Return r
     End Function
 
+    Private Shared Function Canali_ingresso(ByVal modello As String) As Integer
+        If modello = "DAT3014" Then Return 1
+        If Array.IndexOf({"DAT3017-I", "DAT3017-V", "DAT3018", "DAT3018-P", "DAT3019", "DAT3017P-I", "DAT3017P-V", "DAT10015", "DAT10017-I", "DAT10017-V", "DAT10018", "DAT10019"}, modello) >= 0 Then Return 8
+        Return 4
+    End Function
+
+    ''' <summary>The input models with one type code for all channels (low byte of &HA).</summary>
+    Private Shared Function Tipo_unico(ByVal modello As String) As Boolean
+        Return Array.IndexOf({"DAT3014", "DAT3015-I", "DAT3015-V", "DAT3016", "DAT3017-I", "DAT3017-V", "DAT3018"}, modello) >= 0
+    End Function
+
+    Private Shared Function Con_giunto(ByVal modello As String) As Boolean
+        Return Array.IndexOf({"DAT3016", "DAT3018", "DAT3016-P", "DAT3018-P", "DAT10016", "DAT10018"}, modello) >= 0
+    End Function
+
     Private Shared Sub Testo(ByVal r() As Integer, ByVal da As Integer, ByVal t As String)
         For i As Integer = 0 To t.Length \ 2 - 1
             r(da + i) = AscW(t(i * 2)) + AscW(t(i * 2 + 1)) * 256
         Next
     End Sub
+
+    ''' <summary>
+    ''' Refreshes what the inputs read (analog input models): each channel whose type takes the
+    ''' connected calibrator's source reads it through its correction; the cold junction reads the
+    ''' room 1.5 °C warm, plus the offset in &HC (hundredths) as the module adds it.
+    ''' </summary>
+    Private Sub Misura()
+        If Famiglia(modello) <> "AI" Then Return
+        If Con_giunto(modello) Then registri(&HD) = CInt(Math.Round((temperatura_ambiente + 1.5) * 10 + Con_segno(registri(&HC)) / 10)) And &HFFFF
+        Dim x, grezzo As Double
+        For n As Integer = 0 To Canali_ingresso(modello) - 1
+            If Ingresso(n, x, grezzo) Then
+                Dim t() As Double = Correzione(n)
+                registri(&HE + n) = CInt(Math.Round(t(0) * grezzo + t(1))) And &HFFFF
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A write to register 0: 21-28 (20 for channel 0 of the old series) is Zero of channel 0-7,
+    ''' 31-38 (30) Span. Zero sets the channel's offset so that it reads the source it has now; Span
+    ''' then sets its gain so that it reads this source too, keeping the Zero point.
+    ''' </summary>
+    Private Sub Comando(ByVal valore As Integer)
+        Dim n As Integer = If(valore = 20 Or valore = 30, 0, (valore - 1) Mod 10)
+        Dim x, grezzo As Double
+        If valore < 20 Or valore > 38 Or n > 7 OrElse Not Ingresso(n, x, grezzo) Then Return
+        Dim t() As Double = Correzione(n)
+        If valore < 30 Then
+            t(2) = grezzo
+            t(3) = x
+        ElseIf grezzo <> t(2) Then
+            t(0) = (x - t(3)) / (grezzo - t(2))
+        End If
+        t(1) = t(3) - t(0) * t(2)
+    End Sub
+
+    Private Function Correzione(ByVal n As Integer) As Double()
+        Dim chiave As Integer = n * 256 + Codice(n)
+        If Not taratura.ContainsKey(chiave) Then taratura(chiave) = New Double() {1, 0, 0, 0}
+        Return taratura(chiave)
+    End Function
+
+    Private Function Codice(ByVal n As Integer) As Integer
+        If Tipo_unico(modello) Then Return registri(&HA) And &HFF
+        Return registri(&HA + n \ 4) >> (4 * (n Mod 4)) And &HF
+    End Function
+
+    ''' <summary>
+    ''' Channel n, wired to the connected calibrator: its source x in units of the register's last
+    ''' digit, and what the channel makes of it before correction (grezzo). A range (mV, V, mA, Ohm)
+    ''' has a gain error of 0.1 % and an offset of 3 units times n + 1, and a bow of n + 1 units at
+    ''' half scale that a correction through two points leaves; a sensor type (°C) reads exactly.
+    ''' False when the channel's type takes no such source.
+    ''' </summary>
+    Private Function Ingresso(ByVal n As Integer, ByRef x As Double, ByRef grezzo As Double) As Boolean
+        ' By type code: the source's unit, the register's decimals and the range's full scale.
+        Dim unita As String = ""
+        Dim decimali As Integer = 1
+        Dim fondo As Double = 0
+        Dim c As Integer = Codice(n)
+        Select Case modello
+            Case "DAT3016", "DAT3018", "DAT10016", "DAT10018", "DAT3016-P", "DAT3018-P"
+                Dim serie_3000 As Boolean = Tipo_unico(modello)
+                If c >= 1 And c <= 4 Then
+                    unita = "mV"
+                    fondo = {50, 100, 250, 1000}(c - 1)
+                    decimali = If(c = 4 Or (c = 3 And serie_3000), 1, 2)
+                ElseIf c >= If(serie_3000, 14, 8) Then
+                    unita = "CEL"
+                End If
+            Case "DAT10014", "DAT10019", "DAT3019"
+                If c = 1 Or c = 2 Then
+                    unita = "Ohm"
+                    fondo = If(c = 1, 500, 2000)
+                ElseIf c >= 5 Then
+                    unita = "CEL"
+                End If
+            Case "DAT3014"
+            Case Else
+                ' Voltage (0-10 V) and current (0-20 mA) inputs.
+                decimali = 3
+                If c = 4 Then unita = "V" : fondo = 10
+                If c = 5 Or c = 6 Then unita = "mA" : fondo = 20
+        End Select
+        Dim s As Sorgente = collegato
+        If unita = "" Or s Is Nothing Then Return False
+        Select Case unita
+            Case "mV", "V"
+                If Not s.tipo.StartsWith("VOLT") Then Return False
+                x = If(s.unita = "V", s.valore * 1000, s.valore) / If(unita = "V", 1000, 1)
+            Case "mA"
+                If Not s.tipo.StartsWith("CURR") Then Return False
+                x = s.valore
+            Case "Ohm"
+                If Not s.tipo.StartsWith("RES") Then Return False
+                x = s.valore
+            Case "CEL"
+                If s.unita <> "CEL" Then Return False
+                x = s.valore
+        End Select
+        x *= 10 ^ decimali
+        grezzo = x
+        If fondo > 0 Then
+            fondo *= 10 ^ decimali
+            grezzo = x * (1 + 0.001 * (n + 1)) + 3 * (n + 1) + 4 * (n + 1) * x / fondo * (1 - Math.Abs(x) / fondo)
+        End If
+        Return True
+    End Function
+
+    Public ReadOnly Property Con_uscite As Boolean
+        Get
+            Return Famiglia(modello) = "AO" Or Famiglia(modello) = "AOISO"
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' What the analog outputs give the multimeter wired to all of them (the outputs are isolated:
+    ''' the 0-20 mA ones in parallel, the 0-10 V ones in series), in mA (corrente) or V: the sum of
+    ''' the outputs of that type. Output n gives its value (thousandths, at &HE + n) with a gain
+    ''' error of 0.2 % times n + 1; on DAT3024ISO/DAT10024 first corrected by its zero and span
+    ''' corrections (signed thousandths at &H32 + 8 * type + 2n and the register after), which
+    ''' move the value linearly from zero to full scale (20 mA, 10 V).
+    ''' </summary>
+    Public Function Uscite(ByVal corrente As Boolean) As Double
+        Dim somma As Double = 0
+        SyncLock blocco
+            For n As Integer = 0 To If(modello = "DAT3022", 1, If(modello = "DAT3028", 7, 3))
+                Dim tipo As Integer = registri(&HD) >> n And 1
+                If (tipo = 0) <> corrente Then Continue For
+                Dim v As Double = registri(&HE + n)
+                If Famiglia(modello) = "AOISO" Then
+                    Dim zero As Integer = Con_segno(registri(&H32 + 8 * tipo + 2 * n))
+                    Dim span As Integer = Con_segno(registri(&H33 + 8 * tipo + 2 * n))
+                    v += zero + (span - zero) * v / If(tipo = 0, 20000, 10000)
+                End If
+                somma += v * (1 + 0.002 * (n + 1)) / 1000
+            Next
+        End SyncLock
+        Return somma
+    End Function
+
+    Private Shared Function Con_segno(ByVal parola As Integer) As Integer
+        Return If(parola >= &H8000, parola - &H10000, parola)
+    End Function
 
     ''' <summary>
     ''' Answers one request: unit address, function code and data, without checksum or header.
@@ -230,6 +404,7 @@ Public Class ModuloDat
                             Case 3, 4
                                 errore = Verifica(inizio, valore, 125, registri.Length)
                                 If errore = 0 Then
+                                    Misura()
                                     dati.Add(CByte(valore * 2))
                                     dati.AddRange(Parole(inizio, valore))
                                 End If
@@ -243,6 +418,7 @@ Public Class ModuloDat
                             Case 6
                                 errore = Verifica(inizio, 1, 1, registri.Length)
                                 If errore = 0 Then registri(inizio) = valore
+                                If errore = 0 And inizio = 0 Then Comando(valore)
                         End Select
                         If funzione = 5 Or funzione = 6 Then dati.AddRange(Sezione(richiesta, 2, 4))
                     End If
@@ -281,6 +457,7 @@ Public Class ModuloDat
                         If errore = 0 Then
                             ' The write comes first, so the read sees it.
                             Scrivi(inizio_w, quanti_w, richiesta, 11)
+                            Misura()
                             dati.Add(CByte(quanti * 2))
                             dati.AddRange(Parole(inizio, quanti))
                         End If

@@ -3,7 +3,8 @@
 ' - Alimentatore, the power supply (Test_alim): VOLT <v>, OUTP ON|OFF, MEAS:CURR? (amperes). Its
 '   load, the module, is taken as a resistance of carico ohms.
 ' - Multimetro, the multimeter (Conf_mult, GetMult): SYST:REM|LOC, CONF:VOLT|CURR (in remote only),
-'   READ? (volts or amperes). Its terminals are on the supply's output.
+'   READ? (volts or amperes). Its terminals are on the supply's output, or on the analog outputs
+'   of the module stand-in hosted in this process when it has some (ModuloDat.Uscite).
 ' - UnitaSwitch, the switch unit (Switch): rout:open|close (@bcc) opens or closes channel cc of
 '   bank b; chiusi holds the closed ones.
 Public Class Alimentatore
@@ -47,6 +48,8 @@ Public Class Multimetro
             remoto = (comando = "SYST:REM")
         ElseIf comando.StartsWith("CONF:") And remoto Then
             funzione = comando.Substring(5)
+        ElseIf comando = "READ?" And ModuloDat.presente IsNot Nothing AndAlso ModuloDat.presente.Con_uscite Then
+            Rispondi(ModuloDat.presente.Uscite(funzione = "CURR") / If(funzione = "CURR", 1000, 1))
         ElseIf comando = "READ?" Then
             Rispondi(If(funzione = "CURR", Alimentatore.corrente(), If(Alimentatore.uscita, Alimentatore.tensione, 0)))
         End If

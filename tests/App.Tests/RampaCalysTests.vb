@@ -56,49 +56,62 @@ Public Class RampaCalysTests
     End Sub
 
     ''' <summary>
-    ''' The checks read channel 0 of the module stand-in with Taratura's Leggi; that module does
-    ''' not follow the calibrator, so its reading stays put.
+    ''' The ramp window over the module stand-in fed by the Calys stand-in (one process, COM6):
+    ''' channel 0 set to ±50 mV on the Device form, ramps of 0 to 1 mV and a tolerance of 2 mV. A
+    ''' channel that follows the Calys stays within it; one that did not would read its 2.50 mV.
+    ''' The checks read the channel with Taratura's Leggi.
     ''' </summary>
+    Private Shared Function RampaSulModulo() As Form_rampa_calys1200
+        TaraturaModuloTests.Taratura().Button7.PerformClick()
+        Dim d = Global.My.MyProject.Forms.Device
+        d.Cmb_inputtype0.SelectedIndex = 0
+        d.wrt_input.PerformClick()
+        Dim r = Rampa()
+        r.txt_fine.Text = "1"
+        r.txt_toll.Text = "2"
+        Return r
+    End Function
+
     <Fact>
-    Public Sub SingleRampCheckPassesOnSteadyReadings()
-        Using modulo As StandIn = Programma.Modulo("DAT3016", "RTU"), linea As New StandIn({"COM6"}), calys As New Calys("COM6.dev")
-            TaraturaModuloTests.Taratura().Button7.PerformClick()
-            Dim r = Rampa()
-            r.Txt_misura.Text = Global.My.MyProject.Forms.Device.Misura_0.Text
+    Public Sub SingleRampCheckPassesWhileTheChannelFollowsTheCalys()
+        Using Programma.Modulo("DAT3016", "RTU", "calys=COM6")
+            Dim r = RampaSulModulo()
+            r.Txt_misura.Text = "0"
             r.Txt_durata.Text = "2"
             r.Btcontrollo_misura.PerformClick()
             Assert.Equal(Drawing.Color.LawnGreen, r.Txt_misura.BackColor)
-            Assert.InRange(Calibratori.calys.valore, 1, 10)
+            Assert.InRange(Val(r.Txt_misura.Text), 0.5, 1.1)
         End Using
     End Sub
 
     <Fact>
-    Public Sub CyclicRampCheckFailsOnAReadingOffTheLastOne()
-        Using modulo As StandIn = Programma.Modulo("DAT3016", "RTU"), linea As New StandIn({"COM6"}), calys As New Calys("COM6.dev")
-            TaraturaModuloTests.Taratura()
-            Dim r = Rampa()
+    Public Sub CyclicRampCheckPassesWhileTheChannelFollowsTheCalys()
+        Using Programma.Modulo("DAT3016", "RTU", "calys=COM6")
+            Dim r = RampaSulModulo()
             r.Txt_misura.Text = ""
             r.Txt_durata.Text = "1"
             r.numero_cicli.Text = "1"
             r.Button4.PerformClick()
-            Assert.Equal(Drawing.Color.Red, r.Txt_misura.BackColor)
-            Assert.Equal(Global.My.MyProject.Forms.Device.Misura_0.Text, r.Txt_misura.Text)
+            Assert.Equal(Drawing.Color.LawnGreen, r.Txt_misura.BackColor)
+            Assert.InRange(Val(r.Txt_misura.Text), 0, 1.1)
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The generator sets the start and then the end value; the channel reads each (1.03 mV for
+    ''' 1 mV: the channel is not calibrated).
+    ''' </summary>
     <Fact>
     Public Sub ValueGeneratorSetsTheCalysAndComparesTheChannel()
-        Using modulo As StandIn = Programma.Modulo("DAT3016", "RTU"), linea As New StandIn({"COM6"}), calys As New Calys("COM6.dev")
-            TaraturaModuloTests.Taratura()
-            Dim r = Rampa()
+        Using Programma.Modulo("DAT3016", "RTU", "calys=COM6")
+            Dim r = RampaSulModulo()
             r.Chk_random.Checked = False
             r.Txt_ripetizione.Text = "0"
             r.txt_n_misure.Text = "1"
             r.Button6.PerformClick()
-            Assert.Equal({"VOLT", "mV", "0"}, {Calibratori.calys.tipo, Calibratori.calys.unita, Calibratori.calys.valore.ToString()})
-            Assert.Equal("0", r.Txt_val_generato.Text.Trim())
-            Assert.Equal(Val(Global.My.MyProject.Forms.Device.Misura_0.Text), Val(r.Txt_misura.Lines(0)))
-            Assert.Equal(Drawing.Color.Red, r.Txt_misura.BackColor)
+            Assert.Equal({"0", "1"}, r.Txt_val_generato.Lines.Take(2).Select(Function(l) l.Trim()))
+            Assert.Equal(1.03, Val(r.Txt_misura.Lines(r.Txt_misura.Lines.Length - 2)))
+            Assert.Equal(Drawing.Color.LawnGreen, r.Txt_misura.BackColor)
         End Using
     End Sub
 End Class

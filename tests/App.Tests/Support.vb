@@ -99,15 +99,18 @@ Public Module Programma
     End Function
 
     ''' <summary>
-    ''' Starts the stand-in module of the given model on COM1 and on a free TCP port and opens
-    ''' Form1's link to it over linea (RTU, ASCII or TCP). Disposing the result stops the module.
+    ''' Starts the stand-in module of the given model on COM1 and on a free TCP port, with the
+    ''' instrument stand-ins named in strumenti (e.g. "mcal=COM5") in the same process, so that
+    ''' they share the bench, and opens Form1's link to the module over linea (RTU, ASCII or TCP).
+    ''' Disposing the result stops them.
     ''' </summary>
-    Public Function Modulo(ByVal modello As String, ByVal linea As String) As StandIn
+    Public Function Modulo(ByVal modello As String, ByVal linea As String, ByVal ParamArray strumenti() As String) As StandIn
         Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         l.Start()
         Dim porta As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
         l.Stop()
-        Dim s As New StandIn({"COM1"}, "module=" & modello & ",com=COM1,tcp=" & porta)
+        Dim coms = {"COM1"}.Concat(strumenti.Select(Function(a) a.Substring(a.IndexOf("="c) + 1))).ToArray()
+        Dim s As New StandIn(coms, {"module=" & modello & ",com=COM1,tcp=" & porta}.Concat(strumenti).ToArray())
         Dim f = Form1()
         f.Chiudi_com.PerformClick()
         f.porta.SelectedItem = If(linea = "TCP", "TCP-IP", "COM1")
