@@ -18,10 +18,10 @@ Partial Public Class Taratura
 
         If (dispositivo.disp <> "DAT10024" Or dispositivo.disp <> "DAT3024ISO") Then
             ' Only zero-point readings are unwrapped: a value above 32767 is taken as negative by
-            ' subtracting 65535, e.g. 65530 becomes -5. Mid and span readings are compared
-            ' unchanged.
+            ' subtracting 65536 (two's complement), e.g. 65531 becomes -5. Mid and span readings
+            ' are compared unchanged.
             If (punto_scala = "zero" AndAlso valore > 32767) Then
-                valore = valore - 65535
+                valore = valore - 65536
             End If
         End If
 
@@ -504,7 +504,7 @@ Partial Public Class Taratura
         End If
 
         ' Positive when the reading is above the reference. The value is computed after the
-        ' zero-point unwrapping, e.g. a raw 65530 against a reference of 0 gives -5.
+        ' zero-point unwrapping, e.g. a raw 65531 against a reference of 0 gives -5.
         differenza_mis = valore - riferimento
 
         If errore = True Then
