@@ -86,8 +86,14 @@ Partial Public Class Taratura
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim numero As Double = 0
-        numero = Val(misura_calibratore.Text.ToString)
+        imposta_calibratore(sel_cal.SelectedIndex, Val(misura_calibratore.Text.ToString))
+    End Sub
+
+    ''' <summary>
+    ''' Sets the calibrator ticked (Microcal200 or Calys1200) to numero, tipo being the sel_cal
+    ''' index: Test_cal with what is typed, and the automatic calibration with its references.
+    ''' </summary>
+    Private Sub imposta_calibratore(ByVal tipo As Integer, ByVal numero As Double)
         If (scelta_mcal200.Checked) Then
             uso_microcal200 = True
             Try 'configurazione e apertura seriale calibratore microcal200
@@ -111,7 +117,7 @@ Partial Public Class Taratura
                 MsgBox(ex.Message)
                 Exit Sub
             End Try
-            preset_cal(sel_cal.SelectedIndex, numero)
+            preset_cal(tipo, numero)
             Seriale_calibratore.Close()
         End If
         ' Both check boxes can be ticked. Then both calibrators are driven in turn and
@@ -137,7 +143,7 @@ Partial Public Class Taratura
             ' The Calys is put in remote, set, then returned to local, with 500 ms between steps.
             Conf_calys("REM")
             delay(500)
-            Set_calys(numero, sel_cal.SelectedIndex)
+            Set_calys(numero, tipo)
             delay(500)
             Conf_calys("LOC")
             Seriale_calibratore.Close()
@@ -351,7 +357,8 @@ Partial Public Class Taratura
     ''' Fills the lists of the form. sel_cal follows the type codes 0..16 of preset_cal and
     ''' Set_valore_calys (the thermocouple and RTD names are the Calys ones). The instrument ports
     ''' are those the form names: multimeter COM 3, supply COM 4, Microcal200 COM5, Calys COM6
-    ''' (as Form_rampa_calys1200), switch unit COM7.
+    ''' (as Form_rampa_calys1200), switch unit COM7. The resistance presets get the values their
+    ''' names carry.
     ''' </summary>
     Private Sub Taratura_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         sel_cal.Items.AddRange(New Object() {"mV", "V", "mA", "Ohm", "Ohm/100", "Pt100", "Pt1000", "Ni100", "TC J", "TC K", "TC T", "TC R", "TC S", "TC B", "TC N", "TC E", "mV 1V"})
@@ -371,6 +378,11 @@ Partial Public Class Taratura
         selezione_cliente.SelectedIndex = 0
         cmb_com_mcal.SelectedItem = "COM5"
         cmb_com_calys.SelectedItem = "COM6"
+        ' The resistance presets of the automatic calibration; DAT10019 has 300 Ohm as low span.
+        pres_cal_rlow100.Text = "100"
+        pres_cal_rlow500.Text = If(dispositivo.disp = "DAT10019", "300", "500")
+        pres_cal_rhi1000.Text = "1000"
+        pres_cal_rhi2000.Text = "2000"
         Seriale_multimetro.PortName = "COM3"
         Serialealimentatore.PortName = "COM4"
         Seriale_switch.PortName = "COM7"
@@ -538,8 +550,369 @@ Partial Public Class Taratura
         porta.WriteTimeout = 3000
     End Sub
 
+    ''' <summary>
+    ''' Taratura automatica: Start, e Riprendi con spuntati i soli canali da rifare. Per ogni
+    ''' livello del modello (quelli che b_riprendi conta) porta gli ingressi sul tipo del livello e
+    ''' per ogni canale spuntato imposta il calibratore, attende Txt_tempo secondi, manda lo Zero o lo
+    ''' Span, legge il canale e lo confronta con il riferimento entro Txt_lim_err (controllo_canale);
+    ''' con "Controllo misure" verifica anche il punto a metà. Le uscite (DAT10024, DAT3024ISO) si
+    ''' tarano con il multimetro. Poi, come chiedono le caselle, il giunto freddo, i consumi, il test
+    ''' fuori da INIT e la programmazione finale. Ogni passo va in Tara_log.
+    ''' </summary>
     Private Sub start_taratura()
-        Throw New NotImplementedException("start_taratura: issue 6 (automatic calibration)")
+        Dim canali() As CheckBox = {Check_canale_0, Check_canale_1, Check_canale_2, Check_canale_3, Check_canale_4, Check_canale_5, Check_canale_6, Check_canale_7}
+        Dim tipi() As ComboBox = tipi_device()
+        Dim n_canali As Integer = Math.Max(dispositivo.n_analog_i, dispositivo.n_analog_o)
+        Dim limite As Short = CShort(Val(Txt_lim_err.Text))
+        Dim livelli() As String = {"low"}
+        Select Case dispositivo.disp
+            Case "DAT10016", "DAT3016", "DAT10018", "DAT3018", "DAT10024", "DAT3024ISO"
+                livelli = {"low", "medio", "high"}
+            Case "DAT10014", "DAT10019", "DAT3019"
+                livelli = {"low", "medio"}
+        End Select
+        ' Senza una scelta preset_cal prenderebbe il valore del test strumenti.
+        If Not tara_auto And Not tara_man Then
+            MsgBox("Scegliere la taratura manuale o automatica", MsgBoxStyle.Information)
+            riprendi = False
+            Exit Sub
+        End If
+        fine_taratura = False
+        collaudo = True
+        uso_microcal200 = scelta_mcal200.Checked
+        cliente_selezionato = selezione_cliente.Text
+        Leggi_file()
+        Leggi_dati_3019_10019()
+        If Not riprendi Then
+            Tara_log.Clear()
+            annulla_colori()
+            chk_contr_consumi.BackColor = DefaultBackColor
+            Test_out_init.BackColor = DefaultBackColor
+        End If
+        Tara_log.AppendText(If(riprendi, "Ripresa", "Inizio") & " taratura " & dispositivo.disp & " con " & If(uso_microcal200, "Microcal200", "Calys1200") & vbCrLf)
+        ' I tipi che il modulo ha ora, che la programmazione finale rimette.
+        Button7_Click(Me, EventArgs.Empty)
+        If Val(dati_ricevuti(1)) <> 4 Then
+            Tara_log.AppendText("Il modulo non risponde" & vbCrLf)
+            collaudo = False
+            riprendi = False
+            Exit Sub
+        End If
+        Dim tipi_iniziali(7) As Integer
+        For canale As Integer = 0 To 7
+            tipi_iniziali(canale) = tipi(canale).SelectedIndex
+            If canale < n_canali AndAlso canali(canale).Checked Then
+                pulisci_linea(canale)
+                pulisci_esito(canale)
+                esito_tar_low(canale) = False
+                esito_tar_int(canale) = False
+                esito_tar_hi(canale) = False
+            End If
+        Next
+
+        If dispositivo.n_analog_o > 0 Then
+            tara_uscite(canali, limite)
+        Else
+            For Each livello As String In livelli
+                tara_livello(livello, canali, limite)
+            Next
+        End If
+        For canale As Integer = 0 To n_canali - 1
+            If canali(canale).Checked Then
+                Dim corretto As Boolean = esito_tar_low(canale) And (esito_tar_int(canale) Or livelli.Length < 2) And (esito_tar_hi(canale) Or livelli.Length < 3)
+                canali(canale).BackColor = If(corretto, Color.LawnGreen, Color.Red)
+            End If
+        Next
+
+        If Check_cjc.Checked And dispositivo.cjc Then tara_giunto(limite)
+        If chk_contr_consumi.Checked Then controlla_consumi()
+        If chk_prog_fin.Checked Then
+            If Chk_tar_vers_sing_ch.Checked Then
+                ripristina_prog_old_devices(dispositivo.disp)
+                set_nome_pezzo_3000_Click(Me, EventArgs.Empty)
+            Else
+                For canale As Integer = 0 To n_canali - 1
+                    tipi(canale).SelectedIndex = tipi_iniziali(canale)
+                Next
+                Device.prepara_pulsante(1)
+            End If
+            Tara_log.AppendText("Programmazione finale: " & tipi(0).Text & vbCrLf)
+        End If
+        If Test_out_init.Checked Then
+            ' Fuori da INIT il modulo deve rispondere a una lettura completa.
+            Button7_Click(Me, EventArgs.Empty)
+            Dim risponde As Boolean = Val(dati_ricevuti(1)) = 4
+            Test_out_init.BackColor = If(risponde, Color.LawnGreen, Color.Red)
+            Tara_log.AppendText("Test fuori da INIT " & If(risponde, "corretto", "errato") & vbCrLf)
+        End If
+        collaudo = False
+        riprendi = False
+        fine_taratura = True
+        Tara_log.AppendText("Fine taratura" & vbCrLf)
+    End Sub
+
+    ''' <summary>
+    ''' Le liste dei tipi del Device form, canale per canale (ingressi, o uscite dei moduli di uscita).
+    ''' </summary>
+    Private Function tipi_device() As ComboBox()
+        Return {Device.Cmb_inputtype0, Device.Cmb_inputtype1, Device.Cmb_inputtype2, Device.Cmb_inputtype3, Device.Cmb_inputtype4, Device.Cmb_inputtype5, Device.Cmb_inputtype6, Device.Cmb_inputtype7}
+    End Function
+
+    ''' <summary>
+    ''' Porta tutti i canali del modulo sulla voce indice della loro lista e lo scrive con il Device
+    ''' form (Write dei tipi), che poi rilegge il modulo.
+    ''' </summary>
+    Private Sub imposta_tipi(ByVal indice As Integer)
+        Dim tipi() As ComboBox = tipi_device()
+        For canale As Integer = 0 To Math.Max(dispositivo.n_analog_i, dispositivo.n_analog_o) - 1
+            tipi(canale).SelectedIndex = indice
+        Next
+        Device.prepara_pulsante(1)
+    End Sub
+
+    ''' <summary>
+    ''' Un livello degli ingressi: i canali sul tipo del livello, lo Zero di ogni canale spuntato con
+    ''' il calibratore sullo zero, lo Span con il calibratore sullo span, la verifica a metà, l'esito
+    ''' del livello e, con "Copia valori taratura", la copia dei valori del livello riuscito.
+    ''' </summary>
+    Private Sub tara_livello(ByVal livello As String, ByVal canali() As CheckBox, ByVal limite As Short)
+        Dim k As Integer = Array.IndexOf({"low", "medio", "high"}, livello)
+        ' Le liste dei tipi cominciano con "Disabled" o con il primo livello.
+        imposta_tipi(k + If(Device.Cmb_inputtype0.Items(0).ToString = "Disabled", 1, 0))
+        Tara_log.AppendText("Livello " & livello & ": ingressi " & Device.Cmb_inputtype0.Text & vbCrLf)
+        Dim tipo_cal As Integer
+        Dim zero, span, scala As Double
+        Dim unita As String = ""
+        Dim impostato As String = ""
+        For Each punto As String In {"zero", "span", "mezzo"}
+            If punto = "mezzo" And Not chk_misure.Checked Then Exit For
+            For canale As Integer = 0 To dispositivo.n_analog_i - 1
+                If Not canali(canale).Checked Then Continue For
+                punti_taratura(livello, canale, tipo_cal, zero, span, scala, unita)
+                Dim valore As Double = If(punto = "zero", zero, If(punto = "span", span, (zero + span) / 2))
+                ' Il calibratore si imposta solo quando il canale ne chiede un altro valore.
+                If impostato <> tipo_cal & " " & valore Then
+                    imposta_punto(tipo_cal, valore, unita)
+                    impostato = tipo_cal & " " & valore
+                End If
+                Label_umis.Text = unita & "/" & scala
+                If punto = "zero" Then tara_zero(canale)
+                If punto = "span" Then tara_span(canale)
+                If punto <> "mezzo" Then
+                    ' La risposta a una scrittura (funzione 6) ripete la domanda.
+                    If comando.rtu And Not abilita_tcp AndAlso Not compara_domanda_risposta() Then
+                        Tara_log.AppendText("Canale " & canale & ": " & punto & " non confermato dal modulo" & vbCrLf)
+                    End If
+                End If
+                assegna_reg_canale_lettura(canale)
+                Dim riferimento As Single = riferimento_canale(livello, canale, punto, valore, scala)
+                Tara_log.AppendText("Canale " & canale & ": " & If(punto = "zero", "Zero", If(punto = "span", "Span", "verifica")) & ", riferimento " & riferimento & vbCrLf)
+                controllo_canale(Val(dati_ricevuti(3)) * 256 + Val(dati_ricevuti(4)), riferimento, canale, punto, limite)
+            Next
+        Next
+        Dim tutti As Boolean = True
+        For canale As Integer = 0 To dispositivo.n_analog_i - 1
+            If Not canali(canale).Checked Then Continue For
+            Dim corretto As Boolean = esito_tar_zero(canale) And esito_tar_span(canale) And (esito_tar_mezzo(canale) Or Not chk_misure.Checked)
+            If k = 0 Then esito_tar_low(canale) = corretto
+            If k = 1 Then esito_tar_int(canale) = corretto
+            If k = 2 Then esito_tar_hi(canale) = corretto
+            visualizza_esito_tar(canale, livello)
+            tutti = tutti And corretto
+        Next
+        If Chk_copia_taratura.Checked And tutti Then
+            taratura_dispositivo(16)
+            copia_valori = True
+            If k = 0 Then valori_taratura_copiati_low = True
+            If k = 1 Then valori_taratura_copiati_int = True
+            If k = 2 Then valori_taratura_copiati_hi = True
+            Tara_log.AppendText("Livello " & livello & ": valori di taratura copiati" & vbCrLf)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' I punti di taratura di un canale a un livello: tipo del calibratore (voce di sel_cal),
+    ''' valori di zero e di span nella sua unità, e quante unità del registro del canale fanno
+    ''' un'unità del calibratore.
+    ''' </summary>
+    Private Sub punti_taratura(ByVal livello As String, ByVal canale As Byte, ByRef tipo_cal As Integer, ByRef zero As Double, ByRef span As Double, ByRef scala As Double, ByRef unita As String)
+        zero = 0
+        Select Case dispositivo.disp
+            Case "DAT10016", "DAT3016", "DAT10018", "DAT3018"
+                ' ±50, ±100 e ±250 mV, in centesimi di mV (±250 mV in decimi sui DAT3016/3018);
+                ' sopra 200 mV il calibratore passa alla portata di 1 V.
+                tipo_cal = 0 : unita = "mV" : scala = 100
+                If livello = "low" Then span = 50
+                If livello = "medio" Then span = 100
+                If livello = "high" Then
+                    tipo_cal = 16 : span = 250
+                    If dispositivo.disp = "DAT3016" Or dispositivo.disp = "DAT3018" Then scala = 10
+                End If
+            Case "DAT10014", "DAT10019", "DAT3019"
+                ' Resistenza bassa e alta ai preset del calibratore, in decimi di Ohm.
+                tipo_cal = 3 : unita = "Ohm" : scala = 10
+                If livello = "low" Then
+                    zero = Val(pres_cal_rlow100.Text) : span = Val(pres_cal_rlow500.Text)
+                Else
+                    zero = Val(pres_cal_rhi1000.Text) : span = Val(pres_cal_rhi2000.Text)
+                End If
+            Case Else
+                ' 0-10 V o 0-20 mA in millesimi; il DAT10015 ha la corrente sui canali 4-7.
+                scala = 1000
+                If dispositivo.disp.EndsWith("-I") Or (dispositivo.disp = "DAT10015" And canale >= 4) Then
+                    tipo_cal = 2 : unita = "mA" : span = 20
+                Else
+                    tipo_cal = 1 : unita = "V" : span = 10
+                End If
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Il riferimento di un canale su un punto, in unità del registro: il valore del calibratore; per
+    ''' DAT3019 e DAT10019 le letture di default del calibratore in uso (Leggi_dati_3019_10019),
+    ''' con l'Offset R del livello.
+    ''' </summary>
+    Private Function riferimento_canale(ByVal livello As String, ByVal canale As Byte, ByVal punto As String, ByVal valore As Double, ByVal scala As Double) As Single
+        If dispositivo.disp <> "DAT3019" And dispositivo.disp <> "DAT10019" Then Return CSng(valore * scala)
+        Dim valori()() As Single
+        If dispositivo.disp = "DAT3019" And uso_microcal200 Then
+            valori = {valori_default_3019_mcal_rlow100, valori_default_3019_mcal_rlow500, valori_default_3019_mcal_rhi1000, valori_default_3019_mcal_rhi2000}
+        ElseIf dispositivo.disp = "DAT3019" Then
+            valori = {valori_default_3019_calys_rlow100, valori_default_3019_calys_rlow500, valori_default_3019_calys_rhi1000, valori_default_3019_calys_rhi2000}
+        ElseIf uso_microcal200 Then
+            valori = {valori_default_10019_mcal_rlow100, valori_default_10019_mcal_rlow300, valori_default_10019_mcal_rhi1000, valori_default_10019_mcal_rhi2000}
+        Else
+            valori = {valori_default_10019_calys_rlow100, valori_default_10019_calys_rlow300, valori_default_10019_calys_rhi1000, valori_default_10019_calys_rhi2000}
+        End If
+        Dim k As Integer = If(livello = "low", 0, 2)
+        Dim offset As Single = CSng(If(livello = "low", offset_UpDownlow.Value, offset_UpDownhi.Value) * scala)
+        Dim rif_zero As Single = valori(k)(canale) + offset
+        Dim rif_span As Single = valori(k + 1)(canale) + offset
+        Return If(punto = "zero", rif_zero, If(punto = "span", rif_span, (rif_zero + rif_span) / 2))
+    End Function
+
+    ''' <summary>
+    ''' Porta il calibratore a valore (in taratura manuale lo chiede all'operatore) e attende
+    ''' Txt_tempo secondi che si assesti.
+    ''' </summary>
+    Private Sub imposta_punto(ByVal tipo_cal As Integer, ByVal valore As Double, ByVal unita As String)
+        If tara_man Then
+            MsgBox("Impostare il calibratore a " & valore & " " & unita, MsgBoxStyle.Information)
+        Else
+            imposta_calibratore(tipo_cal, valore)
+        End If
+        Tara_log.AppendText("Calibratore a " & valore & " " & unita & vbCrLf)
+        delay(CLng(Val(Txt_tempo.Text) * 1000))
+    End Sub
+
+    ''' <summary>
+    ''' Le uscite (DAT10024, DAT3024ISO) con il multimetro sulle uscite, del tipo di tipo_out_tarman
+    ''' (CURR 0-20 mA, VOLT 0-10 V) e tutte a zero. Per ogni uscita spuntata lo zero e il fondo
+    ''' scala misurati danno i valori di taratura (Val Zero, Val Span, in millesimi), scritti con
+    ''' scrivi_tar_reg da &H32 (tipo 0) o &H3A (tipo 1); poi le verifiche al minimo, a metà e al
+    ''' massimo sono i livelli low, medio e high.
+    ''' </summary>
+    Private Sub tara_uscite(ByVal canali() As CheckBox, ByVal limite As Short)
+        If Not chk_mult_tar_man.Checked Then
+            Tara_log.AppendText("Uscite non tarate senza la lettura del multimetro" & vbCrLf)
+            Exit Sub
+        End If
+        Dim tipo As Integer = If(tipo_out_tarman.Text = "VOLT", 1, 0)
+        Dim fondo As Single = If(tipo = 1, 10000, 20000)
+        Dim reg_tar As Byte = CByte(&H32 + 8 * tipo)
+        imposta_tipi(tipo)
+        For canale As Integer = 0 To dispositivo.n_analog_o - 1
+            set_reg_out10024(&HE + canale, 0)
+        Next
+        Conf_mult("REM", tipo_out_tarman.Text)
+        Tara_log.AppendText("Uscite " & Device.Cmb_inputtype0.Text & vbCrLf)
+        For canale As Integer = 0 To dispositivo.n_analog_o - 1
+            If Not canali(canale).Checked Then Continue For
+            scrivi_tar_reg(canale, reg_tar, 0)
+            scrivi_tar_reg(canale, reg_tar + 1, 0)
+            Dim misura_zero As Single = misura_uscita(canale, 0)
+            Dim misura_span As Single = misura_uscita(canale, fondo)
+            If misura_span <= misura_zero Then
+                Tara_log.AppendText("Uscita " & canale & ": nessuna misura dal multimetro" & vbCrLf)
+                Continue For
+            End If
+            ' Le correzioni che portano le due misure su zero e fondo scala.
+            Dim guadagno As Single = (misura_span - misura_zero) / fondo
+            Dim val_zero As Short = CShort(-misura_zero / guadagno)
+            Dim val_span As Short = CShort((fondo - misura_zero) / guadagno - fondo)
+            scrivi_tar_reg(canale, reg_tar, If(val_zero < 0, val_zero + 65536, val_zero))
+            scrivi_tar_reg(canale, reg_tar + 1, If(val_span < 0, val_span + 65536, val_span))
+            visualizza_zero_10024(canale, val_zero)
+            visualizza_span_10024(canale, val_span)
+            Tara_log.AppendText("Uscita " & canale & ": zero " & val_zero & ", span " & val_span & vbCrLf)
+            controllo_canale(misura_uscita(canale, 0), 0, canale, "zero", limite)
+            esito_tar_low(canale) = esito_tar_zero(canale)
+            controllo_canale(misura_uscita(canale, fondo / 2), fondo / 2, canale, "mezzo", limite)
+            esito_tar_int(canale) = esito_tar_mezzo(canale)
+            controllo_canale(misura_uscita(canale, fondo), fondo, canale, "span", limite)
+            esito_tar_hi(canale) = esito_tar_span(canale)
+            visualizza_esito_tar(canale, "low")
+            visualizza_esito_tar(canale, "medio")
+            visualizza_esito_tar(canale, "high")
+            set_reg_out10024(&HE + canale, 0)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Porta l'uscita a valore (millesimi), attende Txt_tempo secondi e rende la lettura del
+    ''' multimetro in millesimi di mA o di V.
+    ''' </summary>
+    Private Function misura_uscita(ByVal canale As Byte, ByVal valore As Single) As Single
+        set_reg_out10024(&HE + canale, valore)
+        delay(CLng(Val(Txt_tempo.Text) * 1000))
+        GetMult()
+        Return If(tipo_out_tarman.Text = "VOLT", misura_multimetro, misura_multimetro * 1000)
+    End Function
+
+    ''' <summary>
+    ''' Giunto freddo: la temperatura del calibratore (Misura_temp: il suo giunto di riferimento
+    ''' è nell'ambiente) contro la misura CJC del modulo; l'offset CJC del modulo prende la
+    ''' differenza, poi la misura deve stare entro Txt_lim_err decimi di grado.
+    ''' </summary>
+    Private Sub tara_giunto(ByVal limite As Short)
+        Button5_Click(Me, EventArgs.Empty)
+        Dim t_amb As Single = If(uso_microcal200, valore_tamb, CSng(Val(Replace(misura_calys & "", ",", "."))))
+        Misura_tamb.Text = t_amb.ToString
+        Button7_Click(Me, EventArgs.Empty)
+        Device.offset_cjc.Text = (CSng(Device.offset_cjc.Text) + t_amb - CSng(Device.val_cjc.Text)).ToString("0.00")
+        Device.prepara_pulsante(10)
+        valore_cjc.Text = Device.offset_cjc.Text
+        esito_giunto = Math.Abs(CSng(Device.val_cjc.Text) - t_amb) * 10 <= limite
+        Check_cjc.BackColor = If(esito_giunto, Color.LawnGreen, Color.Red)
+        Tara_log.AppendText("Giunto freddo: ambiente " & t_amb & ", CJC " & Device.val_cjc.Text & " con offset " & valore_cjc.Text & If(esito_giunto, " corretto", " errato") & vbCrLf)
+    End Sub
+
+    ''' <summary>
+    ''' Consumi (alimentatore COM 4): la corrente del modulo alla tensione minima, a 24 V e alla
+    ''' massima (Test_alim), entro Txt_perc_consumo % dei consumi del prodotto che Leggi_file carica
+    ''' in collaudo; l'alimentatore resta a 24 V.
+    ''' </summary>
+    Private Sub controlla_consumi()
+        Dim tensioni() As Integer = {dispositivo.voltmin, 24, dispositivo.voltmax}
+        Dim consumi() As Integer = {dispositivo.consumovmin, dispositivo.consumov24, dispositivo.consumovmax}
+        Dim etichette() As Label = {eti_cons_min, eti_cons_24, eti_cons_max}
+        Dim limiti() As Label = {Label27, Label28, Label29}
+        Dim misure() As TextBox = {Txt_cons_min, Txt_cons_24, Txt_cons_max}
+        Dim esito As Boolean = True
+        For i As Integer = 0 To 2
+            v_alim.Text = tensioni(i).ToString
+            Button6_Click(Me, EventArgs.Empty)
+            etichette(i).Text = tensioni(i) & " V"
+            limiti(i).Text = consumi(i) & " mA"
+            misure(i).Text = valore_lettura_alim.ToString
+            Dim corretto As Boolean = Math.Abs(valore_lettura_alim - consumi(i)) <= consumi(i) * Val(Txt_perc_consumo.Text) / 100
+            misure(i).BackColor = If(corretto, Color.LawnGreen, Color.Red)
+            esito = esito And corretto
+            Tara_log.AppendText("Consumo a " & tensioni(i) & " V: " & valore_lettura_alim & " mA " & If(corretto, "corretto", "errato") & vbCrLf)
+        Next
+        v_alim.Text = "24"
+        Button6_Click(Me, EventArgs.Empty)
+        chk_contr_consumi.BackColor = If(esito, Color.LawnGreen, Color.Red)
     End Sub
 
 End Class

@@ -10,7 +10,7 @@ Imports System.Drawing
 ''' </summary>
 Public Class DeviceTests
     ''' <summary>Chooses the model on Form1's Model menu and returns the Device form it opens.</summary>
-    Private Shared Function Scegli(ByVal modello As String) As Device
+    Friend Shared Function Scegli(ByVal modello As String) As Device
         Dim voce = GetType(Form1).GetProperty(modello.Replace("-", "") & "ToolStripMenuItem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         CType(voce.GetValue(Programma.Form1()), Windows.Forms.ToolStripMenuItem).PerformClick()
         Return Global.My.MyProject.Forms.Device
