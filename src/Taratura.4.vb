@@ -820,6 +820,7 @@ Partial Public Class Taratura
         Dim tipo As Integer = If(tipo_out_tarman.Text = "VOLT", 1, 0)
         Dim fondo As Single = If(tipo = 1, 10000, 20000)
         Dim reg_tar As Byte = CByte(&H32 + 8 * tipo)
+        Label_umis.Text = If(tipo = 1, "V", "mA") & "/1000"
         imposta_tipi(tipo)
         For canale As Integer = 0 To dispositivo.n_analog_o - 1
             set_reg_out10024(&HE + canale, 0)
