@@ -1,7 +1,7 @@
 ' Stand-ins for the bench's smaller instruments on serial lines, each answering what Taratura
 ' sends it (lines ending in CR LF):
 ' - Alimentatore, the power supply (Test_alim): VOLT <v>, OUTP ON|OFF, MEAS:CURR? (amperes). Its
-'   load, the module, is taken as a resistance of carico ohms.
+'   load, the module, draws a constant power of potenza watts (DAT3016's figures in prodotti.xml).
 ' - Multimetro, the multimeter (Conf_mult, GetMult): SYST:REM|LOC, CONF:VOLT|CURR (in remote only),
 '   READ? (volts or amperes). Its terminals are on the supply's output, or on the analog outputs
 '   of the module stand-in hosted in this process when it has some (ModuloDat.Uscite).
@@ -10,7 +10,7 @@
 Public Class Alimentatore
     Inherits StrumentoSeriale
 
-    Public Const carico As Double = 600
+    Public Const potenza As Double = 0.6
     Public Shared tensione As Double
     Public Shared uscita As Boolean
 
@@ -19,7 +19,7 @@ Public Class Alimentatore
     End Sub
 
     Public Shared Function corrente() As Double
-        Return If(uscita, tensione / carico, 0)
+        Return If(uscita And tensione > 0, potenza / tensione, 0)
     End Function
 
     Protected Overrides Sub Ricevi()

@@ -41,21 +41,23 @@ Public Class TaraturaAutomaticaTests
     Private Shared ReadOnly Rosso As Color = Color.Red
 
     ''' <summary>
-    ''' Three levels, the cold junction and the final programming: every box green, each step in the
+    ''' Three levels, the cold junction, the consumption and the final programming: every box green, each step in the
     ''' log, the module's types back as they were.
     ''' </summary>
     <Fact>
     Public Sub StartCalibratesEveryChannelOfAFourChannelModuleWithTheMcal200()
-        Using Programma.Modulo("DAT10016", "RTU", "mcal=COM5")
+        Using Programma.Modulo("DAT10016", "RTU", "mcal=COM5", "alim=COM4")
             Dim t = Taratura("DAT10016", "mcal", "5")
+            t.chk_contr_consumi.Checked = True
             Avvia(t.avvia_taratura)
             For Each livello In {"lo", "int", "hi"}
                 Assert.Equal({Verde, Verde, Verde, Verde}, Esiti(t, livello, 4))
             Next
             Assert.Equal({Verde, Verde, Verde, Verde, Verde}, {t.Check_canale_0.BackColor, t.Check_canale_3.BackColor, t.cont_min_2.BackColor, t.cont_mez_2.BackColor, t.Check_cjc.BackColor})
+            Assert.Equal({Verde, Verde}, {t.chk_contr_consumi.BackColor, t.Txt_cons_24.BackColor})
             Assert.Equal({"0", "25000", "12503"}, {t.cont_min_2.Text, t.cont_max_2.Text, t.cont_mez_2.Text})
             For Each passo In {"Livello low: ingressi ±50 mV", "Calibratore a 250 mV", "Canale 3: Span, riferimento 25000", "Valore misurato: 12504 corretto",
-                               "Giunto freddo: ambiente 23.5, CJC 23.5", "Programmazione finale: TC J", "Fine taratura"}
+                               "Giunto freddo: ambiente 23.5, CJC 23.5", "Consumo a 24 V: 25 mA corretto", "Programmazione finale: TC J", "Fine taratura"}
                 Assert.Contains(passo, t.Tara_log.Text)
             Next
         End Using

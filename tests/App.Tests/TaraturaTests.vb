@@ -103,7 +103,7 @@ Public Class TaraturaTests
             Dim t = Taratura()
             t.v_alim.Text = "24"
             t.Button6.PerformClick()
-            Assert.Equal((24 / Alimentatore.carico * 1000).ToString(), t.misura_val_alim.Text)
+            Assert.Equal((Alimentatore.potenza / 24 * 1000).ToString(), t.misura_val_alim.Text)
             t.tipo_out.SelectedIndex = 0
             t.Button1.PerformClick()
             Assert.Equal("24", t.TextBox1.Text)
@@ -118,7 +118,7 @@ Public Class TaraturaTests
             ferma.Start()
             t.Button3.PerformClick()
             Assert.False(t.avvia_mult)
-            Assert.Equal(Math.Round(24 / Alimentatore.carico, 3).ToString(), t.TextBox1.Text)
+            Assert.Equal(Math.Round(Alimentatore.potenza / 24, 3).ToString(), t.TextBox1.Text)
         End Using
     End Sub
 End Class
