@@ -415,12 +415,14 @@ L0:
 
     ''' <summary>
     ''' Fills the type list of channel canale from dispositivo.tipo_input (line 0 is the text before
-    ''' the first line break) and selects the line of the code the module holds.
+    ''' the first line break; DAT3011 channel 1 leaves out line 2, code 1) and selects the line of
+    ''' the code the module holds.
     ''' </summary>
     Private Sub seleziona_tipo(ByVal canale As Integer, ByVal codice As Integer)
         Dim lista As ComboBox = CType(campo("Cmb_inputtype" & canale), ComboBox)
         If lista.Items.Count = 0 Then
             For riga As Integer = 1 To UBound(dispositivo.tipo_input)
+                If dispositivo.disp = "DAT3011" And canale = 1 And riga = 2 Then Continue For
                 lista.Items.Add(dispositivo.tipo_input(riga))
             Next
         End If
@@ -456,8 +458,8 @@ L0:
                 Return New Integer() {6}
             Case "DAT3011", "DAT3012"
                 ' On DAT3011 channel 1 cannot take code 1: its line i stands for code i + 1.
-                If dispositivo.disp = "DAT3011" And canale = 1 Then Return New Integer() {0}.Concat(Enumerable.Range(2, 17)).ToArray()
-                Return Enumerable.Range(0, 19).ToArray()
+                If dispositivo.disp = "DAT3011" And canale = 1 Then Return New Integer() {0, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18}
+                Return New Integer() {0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18}
             Case Else
                 Return New Integer() {0, 1}
         End Select

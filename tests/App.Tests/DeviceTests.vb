@@ -1,6 +1,3 @@
-Imports Modbus
-Imports System.Drawing
-
 ''' <summary>
 ''' The Device form against the stand-in module, run as a user runs it: the model chosen on Form1's
 ''' Model menu, a poll shows what the module holds, each write button sends its request and the
@@ -255,6 +252,8 @@ Public Class DeviceTests
             Assert.Equal({"1000", "3000", "50", "150"}, {d.counter0.Text, d.counter2.Text, d.freq0.Text, d.freq2.Text})
             Assert.Equal({"25.0", "4.000", "5.000", "4.000"}, {d.Misura_0.Text, d.Misura_4.Text, d.Misura_5.Text, d.Sync_4.Text})
             Assert.True(Acceso(d.Dig_In0))
+            ' Code 4 on both channels; channel 1's list has no line for code 1.
+            Assert.Equal({"TC J", "TC J"}, {d.Cmb_inputtype0.Text, d.Cmb_inputtype1.Text})
             d.Sync_4.Text = "6"
             d.wrt_pup_3011_0.PerformClick()
             d.txt_safe_3011_1.Text = "2"
@@ -265,12 +264,13 @@ Public Class DeviceTests
             d.delay_dev.Text = "9"
             d.wrt_del.PerformClick()
             d.Cmb_inputtype0.SelectedIndex = 3
+            d.Cmb_inputtype1.SelectedIndex = 2
             d.wrt_input.PerformClick()
             d = Rileggi("DAT3011")
             Assert.Equal({"6.000", "2.000", "9", "9600"}, {d.Sync_4.Text, d.txt_safe_3011_1.Text, d.delay_dev.Text, d.baud_rate_dev.Text})
             Assert.Equal({False, True, True, False}, {Acceso(d.B_dig_out0), Acceso(d.B_dig_out1), Acceso(d.PUP_EV_p), Acceso(d.WDT_EN_p)})
             Assert.True(d.out_alarm.Checked)
-            Assert.Equal({"±20 mA", "0.250"}, {d.Cmb_inputtype0.Text, d.Misura_0.Text})
+            Assert.Equal({"±20 mA", "0.250", "±20 mA"}, {d.Cmb_inputtype0.Text, d.Misura_0.Text, d.Cmb_inputtype1.Text})
         End Using
     End Sub
 End Class
