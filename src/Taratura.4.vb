@@ -551,13 +551,13 @@ Partial Public Class Taratura
     End Sub
 
     ''' <summary>
-    ''' Taratura automatica: Start, e Riprendi con spuntati i soli canali da rifare. Per ogni
-    ''' livello del modello (quelli che b_riprendi conta) porta gli ingressi sul tipo del livello e
-    ''' per ogni canale spuntato imposta il calibratore, attende Txt_tempo secondi, manda lo Zero o lo
-    ''' Span, legge il canale e lo confronta con il riferimento entro Txt_lim_err (controllo_canale);
-    ''' con "Controllo misure" verifica anche il punto a metà. Le uscite (DAT10024, DAT3024ISO) si
-    ''' tarano con il multimetro. Poi, come chiedono le caselle, il giunto freddo, i consumi, il test
-    ''' fuori da INIT e la programmazione finale. Ogni passo va in Tara_log.
+    ''' Automatic calibration: Start, and Riprendi with only the channels to redo ticked. For each
+    ''' level of the model (those b_riprendi counts) it puts the inputs on the level's type and, for
+    ''' each ticked channel, sets the calibrator, waits Txt_tempo seconds, sends Zero or Span, reads
+    ''' the channel and compares it with the reference within Txt_lim_err (controllo_canale); with
+    ''' "Controllo misure" it checks the half-scale point too. The outputs (DAT10024, DAT3024ISO) are
+    ''' calibrated with the multimeter. Then, as the boxes ask, the cold junction, the consumption,
+    ''' the test out of INIT and the final programming. Every step goes to Tara_log.
     ''' </summary>
     Private Sub start_taratura()
         Dim canali() As CheckBox = {Check_canale_0, Check_canale_1, Check_canale_2, Check_canale_3, Check_canale_4, Check_canale_5, Check_canale_6, Check_canale_7}
@@ -652,15 +652,15 @@ Partial Public Class Taratura
     End Sub
 
     ''' <summary>
-    ''' Le liste dei tipi del Device form, canale per canale (ingressi, o uscite dei moduli di uscita).
+    ''' The Device form's type lists, channel by channel (inputs, or outputs of output modules).
     ''' </summary>
     Private Function tipi_device() As ComboBox()
         Return {Device.Cmb_inputtype0, Device.Cmb_inputtype1, Device.Cmb_inputtype2, Device.Cmb_inputtype3, Device.Cmb_inputtype4, Device.Cmb_inputtype5, Device.Cmb_inputtype6, Device.Cmb_inputtype7}
     End Function
 
     ''' <summary>
-    ''' Porta tutti i canali del modulo sulla voce indice della loro lista e lo scrive con il Device
-    ''' form (Write dei tipi), che poi rilegge il modulo.
+    ''' Puts every channel of the module on line indice of its list and writes it with the Device
+    ''' form (the types' Write), which then reads the module again.
     ''' </summary>
     Private Sub imposta_tipi(ByVal indice As Integer)
         Dim tipi() As ComboBox = tipi_device()
@@ -671,9 +671,10 @@ Partial Public Class Taratura
     End Sub
 
     ''' <summary>
-    ''' Un livello degli ingressi: i canali sul tipo del livello, lo Zero di ogni canale spuntato con
-    ''' il calibratore sullo zero, lo Span con il calibratore sullo span, la verifica a metà, l'esito
-    ''' del livello e, con "Copia valori taratura", la copia dei valori del livello riuscito.
+    ''' One level of the inputs: the channels on the level's type, Zero of each ticked channel with
+    ''' the calibrator at zero, Span with the calibrator at span, the half-scale check, the level's
+    ''' result and, with "Copia valori taratura", the copy of the values of a level that calibrated
+    ''' at least one channel and all of them passed.
     ''' </summary>
     Private Sub tara_livello(ByVal livello As String, ByVal canali() As CheckBox, ByVal limite As Short)
         Dim k As Integer = Array.IndexOf({"low", "medio", "high"}, livello)
@@ -711,8 +712,10 @@ Partial Public Class Taratura
             Next
         Next
         Dim tutti As Boolean = True
+        Dim tarato As Boolean = False
         For canale As Integer = 0 To dispositivo.n_analog_i - 1
             If Not canali(canale).Checked Then Continue For
+            tarato = True
             Dim corretto As Boolean = esito_tar_zero(canale) And esito_tar_span(canale) And (esito_tar_mezzo(canale) Or Not chk_misure.Checked)
             If k = 0 Then esito_tar_low(canale) = corretto
             If k = 1 Then esito_tar_int(canale) = corretto
@@ -720,7 +723,7 @@ Partial Public Class Taratura
             visualizza_esito_tar(canale, livello)
             tutti = tutti And corretto
         Next
-        If Chk_copia_taratura.Checked And tutti Then
+        If Chk_copia_taratura.Checked And tarato And tutti Then
             taratura_dispositivo(16)
             copia_valori = True
             If k = 0 Then valori_taratura_copiati_low = True
@@ -731,9 +734,9 @@ Partial Public Class Taratura
     End Sub
 
     ''' <summary>
-    ''' I punti di taratura di un canale a un livello: tipo del calibratore (voce di sel_cal),
-    ''' valori di zero e di span nella sua unità, e quante unità del registro del canale fanno
-    ''' un'unità del calibratore.
+    ''' The calibration points of a channel at a level: the calibrator's type (sel_cal line), the
+    ''' zero and span values in its unit, and how many units of the channel's register make one
+    ''' unit of the calibrator.
     ''' </summary>
     Private Sub punti_taratura(ByVal livello As String, ByVal canale As Byte, ByRef tipo_cal As Integer, ByRef zero As Double, ByRef span As Double, ByRef scala As Double, ByRef unita As String)
         zero = 0
@@ -768,9 +771,9 @@ Partial Public Class Taratura
     End Sub
 
     ''' <summary>
-    ''' Il riferimento di un canale su un punto, in unità del registro: il valore del calibratore; per
-    ''' DAT3019 e DAT10019 le letture di default del calibratore in uso (Leggi_dati_3019_10019),
-    ''' con l'Offset R del livello.
+    ''' A channel's reference at a point, in units of the register: the calibrator's value; for
+    ''' DAT3019 and DAT10019 the default readings of the calibrator in use (Leggi_dati_3019_10019),
+    ''' plus the level's Offset R.
     ''' </summary>
     Private Function riferimento_canale(ByVal livello As String, ByVal canale As Byte, ByVal punto As String, ByVal valore As Double, ByVal scala As Double) As Single
         If dispositivo.disp <> "DAT3019" And dispositivo.disp <> "DAT10019" Then Return CSng(valore * scala)
@@ -792,8 +795,8 @@ Partial Public Class Taratura
     End Function
 
     ''' <summary>
-    ''' Porta il calibratore a valore (in taratura manuale lo chiede all'operatore) e attende
-    ''' Txt_tempo secondi che si assesti.
+    ''' Sets the calibrator to valore (in manual calibration it asks the operator to) and waits
+    ''' Txt_tempo seconds for it to settle.
     ''' </summary>
     Private Sub imposta_punto(ByVal tipo_cal As Integer, ByVal valore As Double, ByVal unita As String)
         If tara_man Then
@@ -806,11 +809,11 @@ Partial Public Class Taratura
     End Sub
 
     ''' <summary>
-    ''' Le uscite (DAT10024, DAT3024ISO) con il multimetro sulle uscite, del tipo di tipo_out_tarman
-    ''' (CURR 0-20 mA, VOLT 0-10 V) e tutte a zero. Per ogni uscita spuntata lo zero e il fondo
-    ''' scala misurati danno i valori di taratura (Val Zero, Val Span, in millesimi), scritti con
-    ''' scrivi_tar_reg da &H32 (tipo 0) o &H3A (tipo 1); poi le verifiche al minimo, a metà e al
-    ''' massimo sono i livelli low, medio e high.
+    ''' The outputs (DAT10024, DAT3024ISO) with the multimeter on them, of the type tipo_out_tarman
+    ''' gives (CURR 0-20 mA, VOLT 0-10 V) and all at zero. For each ticked output the measured zero
+    ''' and full scale give the calibration values (Val Zero, Val Span, in thousandths), written
+    ''' with scrivi_tar_reg from &H32 (type 0) or &H3A (type 1); then the checks at the minimum, at
+    ''' half scale and at the maximum are the levels low, medio and high.
     ''' </summary>
     Private Sub tara_uscite(ByVal canali() As CheckBox, ByVal limite As Short)
         If Not chk_mult_tar_man.Checked Then
@@ -860,8 +863,8 @@ Partial Public Class Taratura
     End Sub
 
     ''' <summary>
-    ''' Porta l'uscita a valore (millesimi), attende Txt_tempo secondi e rende la lettura del
-    ''' multimetro in millesimi di mA o di V.
+    ''' Sets the output to valore (thousandths), waits Txt_tempo seconds and returns the
+    ''' multimeter's reading in thousandths of mA or V.
     ''' </summary>
     Private Function misura_uscita(ByVal canale As Byte, ByVal valore As Single) As Single
         set_reg_out10024(&HE + canale, valore)
@@ -871,9 +874,9 @@ Partial Public Class Taratura
     End Function
 
     ''' <summary>
-    ''' Giunto freddo: la temperatura del calibratore (Misura_temp: il suo giunto di riferimento
-    ''' è nell'ambiente) contro la misura CJC del modulo; l'offset CJC del modulo prende la
-    ''' differenza, poi la misura deve stare entro Txt_lim_err decimi di grado.
+    ''' Cold junction: the calibrator's temperature (Misura_temp: its reference junction is in the
+    ''' room) against the module's CJC reading; the module's CJC offset takes the difference, then
+    ''' the reading must be within Txt_lim_err tenths of a degree.
     ''' </summary>
     Private Sub tara_giunto(ByVal limite As Short)
         Button5_Click(Me, EventArgs.Empty)
@@ -889,9 +892,9 @@ Partial Public Class Taratura
     End Sub
 
     ''' <summary>
-    ''' Consumi (alimentatore COM 4): la corrente del modulo alla tensione minima, a 24 V e alla
-    ''' massima (Test_alim), entro Txt_perc_consumo % dei consumi del prodotto che Leggi_file carica
-    ''' in collaudo; l'alimentatore resta a 24 V.
+    ''' Consumption (supply on COM 4): the module's current at the minimum voltage, at 24 V and at
+    ''' the maximum (Test_alim), within Txt_perc_consumo % of the product's consumption that
+    ''' Leggi_file loads in collaudo; the supply stays at 24 V.
     ''' </summary>
     Private Sub controlla_consumi()
         Dim tensioni() As Integer = {dispositivo.voltmin, 24, dispositivo.voltmax}
