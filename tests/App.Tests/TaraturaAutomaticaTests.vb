@@ -1,6 +1,3 @@
-Imports Modbus
-Imports System.Drawing
-
 ''' <summary>
 ''' Taratura's automatic calibration (Start, Riprendi) against the module stand-in and the
 ''' instrument stand-ins in one process: the module's inputs read the calibrator, its Zero and Span
@@ -49,6 +46,7 @@ Public Class TaraturaAutomaticaTests
         Using Programma.Modulo("DAT10016", "RTU", "mcal=COM5", "alim=COM4")
             Dim t = Taratura("DAT10016", "mcal", "5")
             t.chk_contr_consumi.Checked = True
+            t.Chk_copia_taratura.Checked = True
             Avvia(t.avvia_taratura)
             For Each livello In {"lo", "int", "hi"}
                 Assert.Equal({Verde, Verde, Verde, Verde}, Esiti(t, livello, 4))
@@ -56,7 +54,7 @@ Public Class TaraturaAutomaticaTests
             Assert.Equal({Verde, Verde, Verde, Verde, Verde}, {t.Check_canale_0.BackColor, t.Check_canale_3.BackColor, t.cont_min_2.BackColor, t.cont_mez_2.BackColor, t.Check_cjc.BackColor})
             Assert.Equal({Verde, Verde}, {t.chk_contr_consumi.BackColor, t.Txt_cons_24.BackColor})
             Assert.Equal({"0", "25000", "12503"}, {t.cont_min_2.Text, t.cont_max_2.Text, t.cont_mez_2.Text})
-            For Each passo In {"Livello low: ingressi ±50 mV", "Calibratore a 250 mV", "Canale 3: Span, riferimento 25000", "Valore misurato: 12504 corretto",
+            For Each passo In {"Livello low: ingressi ±50 mV", "Livello high: valori di taratura copiati", "Calibratore a 250 mV", "Canale 3: Span, riferimento 25000", "Valore misurato: 12504 corretto",
                                "Giunto freddo: ambiente 23.5, CJC 23.5", "Consumo a 24 V: 25 mA corretto", "Programmazione finale: TC J", "Fine taratura"}
                 Assert.Contains(passo, t.Tara_log.Text)
             Next
@@ -80,6 +78,24 @@ Public Class TaraturaAutomaticaTests
             Assert.Equal({Verde, Verde, Verde, Verde, Verde, Verde, Verde, Verde}, Esiti(t, "lo", 8))
             Dim ripresa As String = t.Tara_log.Text.Substring(t.Tara_log.Text.IndexOf("Ripresa"))
             Assert.Equal({False, False, True, True}, {ripresa.Contains("Canale 0"), ripresa.Contains("Canale 3"), ripresa.Contains("Canale 4: Zero"), ripresa.Contains("Canale 7: verifica")})
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' With no channel ticked no level is calibrated, so "Copia valori taratura" copies nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub NoChannelTickedCopiesNoCalibrationValues()
+        Using Programma.Modulo("DAT10017-V", "RTU", "calys=COM6")
+            Dim t = Taratura("DAT10017-V", "calys", "4")
+            For Each c In {t.Check_canale_0, t.Check_canale_1, t.Check_canale_2, t.Check_canale_3, t.Check_canale_4, t.Check_canale_5, t.Check_canale_6, t.Check_canale_7}
+                c.Checked = False
+            Next
+            t.Chk_copia_taratura.Checked = True
+            Avvia(t.avvia_taratura)
+            Assert.Contains("Fine taratura", t.Tara_log.Text)
+            Assert.False(t.copia_valori)
+            Assert.DoesNotContain("copiati", t.Tara_log.Text)
         End Using
     End Sub
 
