@@ -7,7 +7,8 @@ namespace Modbus.Example
     /// <summary>
     /// Serves a Modbus slave on a serial port and shows its register table:
     /// ModbusSlave.Example.exe PORT [RTU|ASCII] [ADDRESS] [BAUD]
-    /// (defaults RTU, address 1, 9600 baud; 8 data bits, no parity, one stop bit).
+    /// (defaults RTU, address 1, 9600 baud; 8 data bits, no parity, one stop bit; in ASCII 7 data
+    /// bits with Mark parity, as the program's Modbus terminal opens the line by default).
     /// </summary>
     class Program : IDataReceiveListener
     {
@@ -40,11 +41,12 @@ namespace Modbus.Example
                 Console.Error.WriteLine("usage: ModbusSlave.Example.exe PORT [RTU|ASCII] [ADDRESS] [BAUD]");
                 return 2;
             }
-            ModbusSlave slave = (args.Length > 1 && args[1].ToUpperInvariant() == "ASCII") ? (ModbusSlave)new ModbusSlaveASCII() : new ModbusSlaveRTU();
+            bool ascii = args.Length > 1 && args[1].ToUpperInvariant() == "ASCII";
+            ModbusSlave slave = ascii ? (ModbusSlave)new ModbusSlaveASCII() : new ModbusSlaveRTU();
             slave.SlaveID = args.Length > 2 ? uint.Parse(args[2]) : 1;
 
             Program program = new Program(slave);
-            bool opened = program.connector.Open(args[0], args.Length > 3 ? int.Parse(args[3]) : 9600, 8, StopBits.One, Parity.None);
+            bool opened = program.connector.Open(args[0], args.Length > 3 ? int.Parse(args[3]) : 9600, ascii ? 7 : 8, StopBits.One, ascii ? Parity.Mark : Parity.None);
             Console.WriteLine(program.connector.GetLastStatus());
             if (!opened)
             {
