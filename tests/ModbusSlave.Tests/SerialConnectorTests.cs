@@ -3,27 +3,11 @@ using System.Collections.Concurrent;
 using System.Diagnostics;
 using System.IO;
 using System.IO.Ports;
-using System.Linq;
 using System.Threading;
 using Xunit;
 
 namespace Modbus.Tests
 {
-    /// <summary>
-    /// Runs only where socat can make the pseudo-terminal pair that stands in for the cable.
-    /// </summary>
-    public sealed class SocatFactAttribute : FactAttribute
-    {
-        public SocatFactAttribute()
-        {
-            string path = Environment.GetEnvironmentVariable("PATH") ?? "";
-            if (!path.Split(':').Any(dir => File.Exists(Path.Combine(dir, "socat"))))
-            {
-                Skip = "socat is not installed";
-            }
-        }
-    }
-
     public class SerialConnectorTests : IDataReceiveListener
     {
         readonly BlockingCollection<byte[]> received = new BlockingCollection<byte[]>();
@@ -54,7 +38,7 @@ namespace Modbus.Tests
             Assert.Contains("COM99", connector.GetLastStatus());
         }
 
-        [SocatFact]
+        [Fact]
         public void OpensAPortHandsOverWhatArrivesSendsAndCloses()
         {
             string dir = Path.Combine(Path.GetTempPath(), "ptyline" + Guid.NewGuid().ToString("N"));
