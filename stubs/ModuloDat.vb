@@ -15,10 +15,6 @@
 ' Argument: module=MODEL[,addr=N][,com=COMn][,tcp=PORT], e.g. module=DAT3016,addr=1,com=COM1,tcp=5020
 ' MODEL is one of the codes of Form1's Model menu; its starting table (ModuloDat.Tabella) holds
 ' what such a module reports at the addresses the program reads.
-Imports System.Net
-Imports System.Net.Sockets
-Imports System.Collections.Concurrent
-Imports System.Linq
 
 Public Class ModuloDat
     Private ReadOnly com As String = ""

@@ -1,5 +1,3 @@
-Imports Modbus
-
 ''' <summary>
 ''' Form1's link settings: the serial port opens and closes in RTU and in ASCII mode, the TCP
 ''' socket to 127.0.0.1 opens and closes, and a short time-out or a bad IP address is refused.

@@ -1,5 +1,3 @@
-Imports Modbus
-
 Public Class ModelTests
     <Fact>
     Public Sub ChoosingAModelLoadsItsBlock()

@@ -1,5 +1,3 @@
-Imports Modbus
-
 ''' <summary>
 ''' Taratura's "Set Test Rampa" window against the Calys stand-in hosted in the test.
 ''' </summary>

@@ -1,7 +1,3 @@
-Imports System.Linq
-Imports System.Windows.Forms
-Imports Modbus
-
 ''' <summary>
 ''' Scalatura (Device form's Scale button) on a module with scaling: read the offsets and scales,
 ''' fill channel 0 and copy it to the others with the copy buttons, write offsets and scales, and

@@ -1,9 +1,3 @@
-Imports System.Diagnostics
-Imports System.IO
-Imports System.Linq
-Imports System.Reflection
-Imports System.Windows.Forms
-
 ' The program keeps its state in shared modules and default form instances: one test at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 

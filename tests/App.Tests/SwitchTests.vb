@@ -1,6 +1,3 @@
-Imports System.Linq
-Imports Modbus
-
 ''' <summary>
 ''' The dip-switch wizard (Wizard > Dip-switch, once a model is chosen) draws the switches for an
 ''' address, a baud rate, a mode and a parity, and refuses an address outside 1..247.

@@ -1,5 +1,3 @@
-Imports Modbus
-
 ''' <summary>
 ''' Taratura's jobs that talk to the module, against the module stand-in (a DAT3016) on COM1.
 ''' </summary>

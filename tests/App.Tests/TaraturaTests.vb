@@ -1,5 +1,3 @@
-Imports Modbus
-
 ''' <summary>
 ''' The calibration form's instrument jobs, against the instrument stand-ins hosted in the test.
 ''' </summary>

@@ -1,7 +1,3 @@
-Imports System.Linq
-Imports System.Windows.Forms
-Imports Modbus
-
 ''' <summary>
 ''' The Modbus terminal (Tools > Modbus Terminal) against the stand-in module: each function sends
 ''' one request and Form1's Response box shows the module's reply; Start repeats until Stop; a bad
