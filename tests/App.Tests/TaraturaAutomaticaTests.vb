@@ -29,6 +29,13 @@ Public Class TaraturaAutomaticaTests
         Return Enumerable.Range(0, canali).Select(Function(c) t.Controls.Find("ch_" & livello & c, True)(0).BackColor).ToArray()
     End Function
 
+    ''' <summary>Unticks the channels from da to 7.</summary>
+    Private Shared Sub Togli_canali(ByVal t As Taratura, ByVal da As Integer)
+        For canale As Integer = da To 7
+            CType(t.Controls.Find("Check_canale_" & canale, True)(0), Windows.Forms.CheckBox).Checked = False
+        Next
+    End Sub
+
     ''' <summary>Clicks Start or Riprendi: the run asks the user nothing and reports no error.</summary>
     Private Shared Sub Avvia(ByVal pulsante As Windows.Forms.Button)
         Assert.Empty(Dialogs.Messages(Sub() pulsante.PerformClick()))
@@ -88,9 +95,7 @@ Public Class TaraturaAutomaticaTests
     Public Sub NoChannelTickedCopiesNoCalibrationValues()
         Using Programma.Modulo("DAT10017-V", "RTU", "calys=COM6")
             Dim t = Taratura("DAT10017-V", "calys", "4")
-            For Each c In {t.Check_canale_0, t.Check_canale_1, t.Check_canale_2, t.Check_canale_3, t.Check_canale_4, t.Check_canale_5, t.Check_canale_6, t.Check_canale_7}
-                c.Checked = False
-            Next
+            Togli_canali(t, 0)
             t.Chk_copia_taratura.Checked = True
             Avvia(t.avvia_taratura)
             Assert.Contains("Fine taratura", t.Tara_log.Text)
@@ -108,9 +113,7 @@ Public Class TaraturaAutomaticaTests
     Public Sub Dat3019IsCheckedAgainstItsDefaultReferences()
         Using Programma.Modulo("DAT3019", "RTU", "calys=COM6")
             Dim t = Taratura("DAT3019", "calys", "15")
-            For Each c In {t.Check_canale_2, t.Check_canale_3, t.Check_canale_4, t.Check_canale_5, t.Check_canale_6, t.Check_canale_7}
-                c.Checked = False
-            Next
+            Togli_canali(t, 2)
             Avvia(t.avvia_taratura)
             Assert.Equal({Verde, Verde, Verde, Rosso}, Esiti(t, "lo", 2).Concat(Esiti(t, "int", 2)))
             Assert.Equal({"20000", "20000"}, {t.cont_max_0.Text, t.cont_max_1.Text})
