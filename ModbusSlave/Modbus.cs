@@ -113,6 +113,8 @@ namespace Modbus
                 lastStatus = null;
                 return null;
             }
+            // Rozgłoszenie jest wykonywane, ale nie dostaje żadnej odpowiedzi (także wyjątku)
+            bool broadcast = GetSlaveIDAddress(data) == 0;
 
             byte[] pdu = GetPDU(data);
             byte func = pdu[0];
@@ -123,24 +125,24 @@ namespace Modbus
             if (!ValidateFunctionCode(func))
             {
                 lastStatus = "Funkcja nieobsługiwana: " + func;
-                return BuildMessage(BuildExceptionMesssage(ExceptionCode.ILLEGAL_FUNCTION, func));
+                return broadcast ? null : BuildMessage(BuildExceptionMesssage(ExceptionCode.ILLEGAL_FUNCTION, func));
             }
             // Sprawdzenie czy dane pole wielkości rejestrów nie zawiera błędnej wartości
             if (!ValidateDataValue(func, value))
             {
                 lastStatus = "Nieprawidłowa ilość użytych rejestrów";
-                return BuildMessage(BuildExceptionMesssage(ExceptionCode.ILLEGAL_DATA_VALUE, func));
+                return broadcast ? null : BuildMessage(BuildExceptionMesssage(ExceptionCode.ILLEGAL_DATA_VALUE, func));
             }
             // Sprawdzenie czy użyte rejestry/adres nie wykraczają poza rozmiar przechowywanych danych
             if (!ValidateDataAddress(func, addr, value))
             {
                 lastStatus = "Nieprawidłowa adresacja rejestrów";
-                return BuildMessage(BuildExceptionMesssage(ExceptionCode.ILLEGAL_DATA_ADDRESS, func));
+                return broadcast ? null : BuildMessage(BuildExceptionMesssage(ExceptionCode.ILLEGAL_DATA_ADDRESS, func));
             }
 
             byte[] response = ExecuteFunction(func, addr, value);
             lastStatus = null;
-            return BuildMessage(response);
+            return broadcast ? null : BuildMessage(response);
         }
 
         private byte[] ReadCoils(ushort address, ushort regCount)

@@ -59,7 +59,9 @@ namespace Modbus
                 bReceiving = true;
                 // Polling runs on its own thread, so DataReceivedEvent is called off the UI thread
                 // and handlers must marshal any control updates themselves.
+                // Background, so the thread does not keep the process alive if Close is never called.
                 transmissionThread = new Thread(new ThreadStart(() => Receive()));
+                transmissionThread.IsBackground = true;
                 transmissionThread.Start();
 
                 lastStatus = portName + " zostal otwarty";
@@ -105,24 +107,33 @@ namespace Modbus
             {
                 bReceiving = false;
 
-                while (transmissionThread.ThreadState == ThreadState.Running) ;
+                while ((transmissionThread.ThreadState & ~ThreadState.Background) == ThreadState.Running) ;
             }
         }
 
         public void Receive()
         {
-            while (bReceiving)
+            // A port error or an exception from the listener ends the polling; GetLastStatus tells
+            // why.
+            try
             {
-                if (sp.BytesToRead > 0)
+                while (bReceiving)
                 {
-                    // Reads whatever has arrived during the 50 ms pause, so one callback can hold
-                    // part of a frame or several frames.
-                    byte[] input = new byte[sp.BytesToRead];
-                    sp.Read(input, 0, input.Length);
-                    receiveHandler.DataReceivedEvent(input);
-                }
+                    if (sp.BytesToRead > 0)
+                    {
+                        // Reads whatever has arrived during the 50 ms pause, so one callback can hold
+                        // part of a frame or several frames.
+                        byte[] input = new byte[sp.BytesToRead];
+                        sp.Read(input, 0, input.Length);
+                        receiveHandler.DataReceivedEvent(input);
+                    }
 
-                Thread.Sleep(50);
+                    Thread.Sleep(50);
+                }
+            }
+            catch (Exception ex)
+            {
+                lastStatus = "Blad przy odbiorze z portu " + sp.PortName + ": " + ex.Message;
             }
         }
 

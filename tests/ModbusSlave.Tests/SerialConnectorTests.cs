@@ -11,9 +11,11 @@ namespace Modbus.Tests
     public class SerialConnectorTests : IDataReceiveListener
     {
         readonly BlockingCollection<byte[]> received = new BlockingCollection<byte[]>();
+        bool inBackground;
 
         void IDataReceiveListener.DataReceivedEvent(byte[] data)
         {
+            inBackground = Thread.CurrentThread.IsBackground;
             received.Add(data);
         }
 
@@ -38,8 +40,9 @@ namespace Modbus.Tests
             Assert.Contains("COM99", connector.GetLastStatus());
         }
 
-        [Fact]
-        public void OpensAPortHandsOverWhatArrivesSendsAndCloses()
+        // Runs test on a socat pseudo-terminal pair whose ends are port (for the connector) and
+        // port + ".dev"; test gets the port and the socat process.
+        static void OnALine(Action<string, Process> test)
         {
             string dir = Path.Combine(Path.GetTempPath(), "ptyline" + Guid.NewGuid().ToString("N"));
             Directory.CreateDirectory(dir);
@@ -52,10 +55,27 @@ namespace Modbus.Tests
                 {
                     Thread.Sleep(50);
                 }
+                test(port, socat);
+            }
+            finally
+            {
+                if (!socat.HasExited)
+                {
+                    socat.Kill();
+                }
+                socat.WaitForExit();
+                Directory.Delete(dir, true);
+            }
+        }
 
+        [Fact]
+        public void OpensAPortHandsOverWhatArrivesOnABackgroundThreadSendsAndCloses()
+        {
+            OnALine((port, socat) =>
+            {
                 SerialConnector connector = new SerialConnector(this);
                 Assert.True(connector.Open(port, 9600, 8, StopBits.One, Parity.None), connector.GetLastStatus());
-                using (FileStream line = new FileStream(other, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1))
+                using (FileStream line = new FileStream(port + ".dev", FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1))
                 {
                     ModbusSlave slave = new ModbusSlaveRTU { SlaveID = 1 };
                     byte[] request = new ModbusMasterRTU().GetFnRequest("1", 3, "0", "1");
@@ -65,6 +85,7 @@ namespace Modbus.Tests
                     byte[] data;
                     Assert.True(received.TryTake(out data, 5000), "nothing handed to the listener");
                     Assert.Equal(request, data);
+                    Assert.True(inBackground, "the polling thread would keep the process alive");
 
                     byte[] reply = slave.HandleRequest(data);
                     connector.SendData(reply);
@@ -72,13 +93,25 @@ namespace Modbus.Tests
                 }
                 Assert.True(connector.Close(), connector.GetLastStatus());
                 Assert.False(connector.Close());
-            }
-            finally
+            });
+        }
+
+        [Fact]
+        public void ReportsALineThatGoesAwayWhileReceiving()
+        {
+            OnALine((port, socat) =>
             {
+                SerialConnector connector = new SerialConnector(this);
+                Assert.True(connector.Open(port, 9600, 8, StopBits.One, Parity.None), connector.GetLastStatus());
                 socat.Kill();
                 socat.WaitForExit();
-                Directory.Delete(dir, true);
-            }
+                for (int i = 0; i < 100 && !connector.GetLastStatus().StartsWith("Blad"); i++)
+                {
+                    Thread.Sleep(50);
+                }
+                Assert.StartsWith("Blad przy odbiorze z portu " + port, connector.GetLastStatus());
+                Assert.True(connector.Close(), connector.GetLastStatus());
+            });
         }
     }
 }

@@ -100,8 +100,9 @@ namespace Modbus.Tests
             Assert.Null(Ask(slave, ascii, ID + 1, 7, 0, 1, 0, 9));
             Assert.Equal(2001, slave.GetDataRow(1).hr);
 
-            Ask(slave, ascii, 0, 6, 0, 1, 0, 9);
+            Assert.Null(Ask(slave, ascii, 0, 6, 0, 1, 0, 9));
             Assert.Equal(9, slave.GetDataRow(1).hr);
+            Assert.Null(Ask(slave, ascii, 0, 7, 0, 1, 0, 9));
         }
 
         [Theory]
