@@ -28,6 +28,7 @@ Partial Public Class Device
                 ElseIf lingua_e = True Then
                     MsgBox("Error: address must be from 1 up to 247", MsgBoxStyle.Exclamation)
                 End If
+                stop_misura = True
                 Exit Sub
             ElseIf abilita_tcp = False And Form1.SerialPort1.IsOpen = False Then
                 If lingua_i = True Then
@@ -123,6 +124,14 @@ L1:
             System.Threading.Thread.Sleep(500)
             Call button_single_poll_Click(Me, EventArgs.Empty)
         End While
+        ' However the loop ended (Stop, a bad address, a closed port), the form is given back.
+        Form1.MenuStrip1.Enabled = True
+        If lingua_i = True Then
+            Button_continuos.Text = "Lettura ciclica"
+        ElseIf lingua_e = True Then
+            Button_continuos.Text = "Continuous Read"
+        End If
+        Me.button_single_poll.Enabled = True
 L0:
     End Sub
 

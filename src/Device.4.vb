@@ -902,10 +902,10 @@ Partial Public Class Device
             End If
 
             If ((indice_pulsante = 14)) Then
-                ' The check accepts 1 to 255 inclusive. Out-of-range input returns before the
+                ' The check accepts 1 to 254 inclusive. Out-of-range input returns before the
                 ' request is built.
                 valoreA = Val(wdt_timer_dev.Text.ToString)
-                If ((valoreA < 1) Or (valoreA > 255)) Then
+                If ((valoreA < 1) Or (valoreA > 254)) Then
                     If (lingua_i = True) Then
                         MsgBox("Errore: il parametro watchdog deve essere incluso tra 1 e 254 (da 0,5 a 127 secondi)", MsgBoxStyle.Exclamation)
                         Exit Sub
@@ -945,8 +945,8 @@ Partial Public Class Device
 
             If ((indice_pulsante = 15)) Then
                 valoreA = Val(delay_dev.Text.ToString)
-                ' The check accepts 1 to 255 inclusive.
-                If ((valoreA < 1) Or (valoreA > 255)) Then
+                ' The check accepts 1 to 254 inclusive.
+                If ((valoreA < 1) Or (valoreA > 254)) Then
                     If (lingua_i = True) Then
                         MsgBox("Errore: il parametro delay deve essere incluso tra 1 e 254 (da 1 a 254 millisecondi)", MsgBoxStyle.Exclamation)
                         Exit Sub
@@ -2506,8 +2506,7 @@ Partial Public Class Device
                     Call delay(500)
                 Else
 
-                    ' A failure to reconnect or send is caught here, and the delay, seriale and
-                    ' the refresh poll below still run.
+                    ' A failure to reconnect or send is shown, and nothing is read or polled.
                     Try
                         ' The TCP link is closed and reopened for every command. A 200 ms pause
                         ' comes before the connect.
@@ -2518,6 +2517,8 @@ Partial Public Class Device
                         Call invia_tcp(comando.vettore_crc)
 
                     Catch ex As Exception
+                        MsgBox(ex.Message, MsgBoxStyle.Critical)
+                        Exit Sub
                     End Try
                     Call delay(500)
                     Call seriale()

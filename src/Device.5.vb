@@ -253,7 +253,7 @@ Partial Public Class Device
             If valore_cont_out > 20000 Or valore_cont_out < 0 Then
                 controllo_uscita = False
                 ' DAT3011 and DAT3012 report outputs 4 and 5 as channels 0 and 1. canale is ByVal,
-                ' so only the message changes; this happens only for the 0..20000 range.
+                ' so only the message changes; the 0..10000 range below does the same.
                 If (dispositivo.disp = "DAT3011" Or dispositivo.disp = "DAT3012") And canale = 4 Then
                     canale = 0
                 End If
@@ -271,6 +271,7 @@ Partial Public Class Device
         Else
             If valore_cont_out > 10000 Or valore_cont_out < 0 Then
                 controllo_uscita = False
+                If (dispositivo.disp = "DAT3011" Or dispositivo.disp = "DAT3012") And canale >= 4 Then canale = canale - 4
                 If lingua_i = True Then
                     MsgBox("Errore canale " & canale & " : il valore deve essere compreso tra 0 e 10000", MsgBoxStyle.Exclamation)
                 ElseIf lingua_e = True Then
@@ -285,7 +286,7 @@ Partial Public Class Device
     End Function
 
     Private Sub Set_uguale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_uguale.Click
-        Dim messaggio As Byte
+        Dim messaggio As Integer
         ' Channel 0's choice is copied to the other channels; channel 1 always gets it.
         messaggio = Cmb_inputtype0.SelectedIndex
         Cmb_inputtype1.SelectedIndex = messaggio

@@ -75,6 +75,38 @@ Public Class DeviceTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A continuous read that a bad address (in the DAT3011's extra read) or a port closed on Form1
+    ''' ends says so, not at every pass, and gives back the caption, the single poll and Form1's
+    ''' menus.
+    ''' </summary>
+    <Fact>
+    Public Sub ContinuousReadEndedByABadAddressOrAClosedPortGivesTheFormBack()
+        Using Modulo("DAT3011", "RTU")
+            Dim d = Scegli("DAT3011")
+            Dim f = Programma.Form1()
+            ' Ends, three seconds on, a loop that the program would not end.
+            Dim riserva As New Windows.Forms.Timer With {.Interval = 3000}
+            AddHandler riserva.Tick, Sub() stop_misura = True
+            Dim chiudi As New Windows.Forms.Timer With {.Interval = 700}
+            AddHandler chiudi.Tick, Sub()
+                                        chiudi.Stop()
+                                        f.Chiudi_com.PerformClick()
+                                    End Sub
+            For Each prova In {("248", "Error: address must be from 1 up to 247"), ("1", "Port not open")}
+                d.true_add.Text = prova.Item1
+                If prova.Item1 = "1" Then chiudi.Start()
+                riserva.Start()
+                Dim messaggi = Dialogs.Messages(Sub() d.Button_continuos.PerformClick())
+                riserva.Stop()
+                ' A port closed amid an exchange is told by that exchange too.
+                Assert.Equal({prova.Item2}, messaggi.Distinct())
+                Assert.InRange(messaggi.Count, 1, 2)
+                Assert.Equal({"Continuous Read", "True", "True"}, {d.Button_continuos.Text, d.button_single_poll.Enabled.ToString(), f.MenuStrip1.Enabled.ToString()})
+            Next
+        End Using
+    End Sub
+
     <Fact>
     Public Sub SettingsAreWrittenAndOutOfRangeValuesRefused()
         Using Modulo("DAT3022", "TCP")
@@ -127,6 +159,10 @@ Public Class DeviceTests
             Assert.Equal({"±100 mV", "±100 mV", "1.23"}, {d.Cmb_inputtype1.Text, d.Cmb_inputtype3.Text, d.offset_cjc.Text})
             ' The value the module reports (250) is now hundredths of mV.
             Assert.Equal("2.50", d.Misura_0.Text)
+            ' No choice on channel 0: the others are left with none either.
+            d.Cmb_inputtype0.SelectedIndex = -1
+            d.Set_uguale.PerformClick()
+            Assert.Equal(-1, d.Cmb_inputtype7.SelectedIndex)
         End Using
     End Sub
 
