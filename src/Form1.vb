@@ -500,10 +500,11 @@ Public Class Form1
 
             Try                                        'crea il client TCP-IP
                 tcpClient = New System.Net.Sockets.TcpClient()
-                ' BeginConnect runs asynchronously with no callback. Connected is read after the
-                ' 10 ms pause, so a connection not finished by then takes the failure branch.
-                tcpClient.Client.BeginConnect(indirizzo_ip, porta_ip, Nothing, Me)
-                delay(10)   'blocca per 10 ms il programma per verificare se la connessione e' andata a buon fine
+                ' BeginConnect runs asynchronously with no callback. Connected is read once the
+                ' connection has finished or the time-out from time_com has passed, so a
+                ' connection not finished by then takes the failure branch.
+                Dim connessione As IAsyncResult = tcpClient.Client.BeginConnect(indirizzo_ip, porta_ip, Nothing, Me)
+                connessione.AsyncWaitHandle.WaitOne(CInt(Val(time_com.Text.ToString)))   'attende la connessione fino al time-out
 
                 If tcpClient.Client.Connected Then     ' se e' connesso comportamento normale
                     staus_porta.BackColor = Color.LawnGreen
@@ -513,8 +514,7 @@ Public Class Form1
                         Lb_status.Text = "Socket Open"
                     End If
                 Else                                  'se non e' connesso genera l'errore e pulisce le variabili per il new entry
-                    ' On failure the form waits the full time-out from time_com before reporting.
-                    delay(Val(time_com.Text.ToString))
+                    tcpClient.Client.Close()
                     staus_porta.BackColor = Color.Gray
                     If lingua_i = True Then
                         Lb_status.Text = "Socket Chiuso"
@@ -525,7 +525,9 @@ Public Class Form1
                     End If
                     Apri_porta.Enabled = True
                     Chiudi_com.Enabled = False
-
+                    ' As for a bad address, the settings stay enabled so they can be changed and
+                    ' the socket opened again.
+                    Return
                 End If
 
             Catch ex As Exception
@@ -536,8 +538,8 @@ Public Class Form1
         End If
 
 
-        ' This block runs after every serial attempt, failed or not, and after every TCP attempt.
-        ' Only the invalid-IP return skips it.
+        ' This block runs after every serial attempt, failed or not, and after every TCP attempt
+        ' but a failed connection. The invalid-IP return skips it too.
         time_com.Enabled = False                 'dopo l'apertura disabilita tutti i pulsanti 
         delay_poll.Enabled = False
         vel_porta.Enabled = False

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Form1's link settings: the serial port opens and closes in RTU and in ASCII mode, the TCP
-''' socket to 127.0.0.1 opens and closes, and a short time-out or a bad IP address is refused.
+''' socket to 127.0.0.1 opens and closes, and a short time-out or a bad IP address is refused; a
+''' socket that does not connect leaves the settings free to change.
 ''' </summary>
 Public Class Form1Tests
     <Fact>
@@ -45,5 +46,13 @@ Public Class Form1Tests
         Assert.Equal({"IP address not correct"}, Dialogs.Messages(Sub() f.Apri_porta.PerformClick()))
         Assert.Equal("", f.Txt_ip.Text)
         Assert.True(f.Apri_porta.Enabled)
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        f.txt_port.Text = CType(l.LocalEndpoint, Net.IPEndPoint).Port.ToString()
+        l.Stop()
+        f.Txt_ip.Text = "127.0.0.1"
+        f.time_com.Text = "200"
+        Assert.Equal({"Error: Socket is already opened; close it and retry"}, Dialogs.Messages(Sub() f.Apri_porta.PerformClick()))
+        Assert.Equal({True, True, True, False}, {f.Apri_porta.Enabled, f.porta.Enabled, f.time_com.Enabled, f.Chiudi_com.Enabled})
     End Sub
 End Class
