@@ -111,11 +111,11 @@ Public Class Form_rampa_calys1200
             If tipo_ingr = 16 Then rampa_str = "SOUR:VOLT:RANG 1V" & ControlChars.Lf
             If tipo_ingr = 2 Then rampa_str = "SOUR:CURR:RANG 0mA" & ControlChars.Lf
             If tipo_ingr = 3 Or tipo_ingr = 4 Then
-                If valore < 40 Then
+                If fine < 40 Then
                     rampa_str = "SOUR:RES:RANG 40OHM,10mA" & ControlChars.Lf
-                ElseIf valore < 400 Then
+                ElseIf fine < 400 Then
                     rampa_str = "SOUR:RES:RANG 400OHM,10mA" & ControlChars.Lf
-                ElseIf valore > 400 Then
+                Else
                     rampa_str = "SOUR:RES:RANG 4000OHM,1mA" & ControlChars.Lf
                 End If
 
@@ -166,8 +166,7 @@ Public Class Form_rampa_calys1200
             valore = Double.Parse(Val_str)
             ' Val_str is rebuilt with the en-US culture, so this line always goes out with a point
             ' as decimal separator. For example, 12,5 under an Italian culture becomes "12.5". The
-            ' ramp limits, time and delay below use plain ToString, so they follow the current
-            ' culture.
+            ' ramp limits, time and delay below go out the same way.
             Val_str = valore.ToString("G", New System.Globalization.CultureInfo("en-US"))
             rampa_str = "SOUR:" & in_str & Val_str & " " & un_str & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
@@ -177,19 +176,19 @@ Public Class Form_rampa_calys1200
             Else
                 Call delay(800)
             End If
-            rampa_str = "RAMP:LOW " & inizio.ToString & ControlChars.Lf
+            rampa_str = "RAMP:LOW " & inizio.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
-            rampa_str = "RAMP:HIGH " & fine.ToString & ControlChars.Lf
+            rampa_str = "RAMP:HIGH " & fine.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
-            rampa_str = "RAMP:TIME " & durata.ToString & ControlChars.Lf
+            rampa_str = "RAMP:TIME " & durata.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
-            rampa_str = "RAMP:DELay " & valore.ToString & ControlChars.Lf
+            rampa_str = "RAMP:DELay " & valore.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
@@ -285,11 +284,11 @@ Public Class Form_rampa_calys1200
             If tipo_ingr = 16 Then rampa_str = "SOUR:VOLT:RANG 1V" & ControlChars.Lf
             If tipo_ingr = 2 Then rampa_str = "SOUR:CURR:RANG 0mA" & ControlChars.Lf
             If tipo_ingr = 3 Or tipo_ingr = 4 Then
-                If valore < 40 Then
+                If fine < 40 Then
                     rampa_str = "SOUR:RES:RANG 40OHM,10mA" & ControlChars.Lf
-                ElseIf valore < 400 Then
+                ElseIf fine < 400 Then
                     rampa_str = "SOUR:RES:RANG 400OHM,10mA" & ControlChars.Lf
-                ElseIf valore > 400 Then
+                Else
                     rampa_str = "SOUR:RES:RANG 4000OHM,1mA" & ControlChars.Lf
                 End If
 
@@ -340,29 +339,29 @@ Public Class Form_rampa_calys1200
             Else
                 Call delay(800)
             End If
-            rampa_str = "CRAMP:LOW " & inizio.ToString & ControlChars.Lf
+            rampa_str = "CRAMP:LOW " & inizio.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
-            rampa_str = "CRAMP:HIGH " & fine.ToString & ControlChars.Lf
+            rampa_str = "CRAMP:HIGH " & fine.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
             ' LTIMe and HTIMe get durata/1000, while RTIMe and FTIMe get durata. With the default
             ' 1000 that is 1 for the low and high times and 1000 for the rise and fall times.
-            rampa_str = "CRAMP:LTIMe " & (durata / 1000.0!).ToString & ControlChars.Lf
+            rampa_str = "CRAMP:LTIMe " & (durata / 1000.0!).ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
-            rampa_str = "CRAMP:RTIMe " & durata.ToString & ControlChars.Lf
+            rampa_str = "CRAMP:RTIMe " & durata.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
-            rampa_str = "CRAMP:HTIMe " & (durata / 1000.0!).ToString & ControlChars.Lf
+            rampa_str = "CRAMP:HTIMe " & (durata / 1000.0!).ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
-            rampa_str = "CRAMP:FTIMe " & durata.ToString & ControlChars.Lf
+            rampa_str = "CRAMP:FTIMe " & durata.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
@@ -370,7 +369,7 @@ Public Class Form_rampa_calys1200
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
-            rampa_str = "CRAMP:DELay " & valore.ToString & ControlChars.Lf
+            rampa_str = "CRAMP:DELay " & valore.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
@@ -466,14 +465,13 @@ Public Class Form_rampa_calys1200
             If tipo_ingr = 16 Then comando_calys = "SOUR:VOLT:RANG 1V" & ControlChars.Lf
             If tipo_ingr = 2 Then comando_calys = "SOUR:CURR:RANG 0mA" & ControlChars.Lf
             ' The range follows numero: below 40 gives 40 Ω at 10 mA, below 400 gives 400 Ω at 10
-            ' mA, above 400 gives 4000 Ω at 1 mA. Exactly 400 matches no branch, so no range
-            ' command is sent.
+            ' mA, 400 and above gives 4000 Ω at 1 mA.
             If tipo_ingr = 3 Or tipo_ingr = 4 Then
                 If numero < 40 Then
                     comando_calys = "SOUR:RES:RANG 40OHM,10mA" & ControlChars.Lf
                 ElseIf numero < 400 Then
                     comando_calys = "SOUR:RES:RANG 400OHM,10mA" & ControlChars.Lf
-                ElseIf numero > 400 Then
+                Else
                     comando_calys = "SOUR:RES:RANG 4000OHM,1mA" & ControlChars.Lf
                 End If
 
@@ -532,14 +530,13 @@ Public Class Form_rampa_calys1200
     End Sub
 
     ''' <summary>
-    ''' Val reads up to the first character it can't parse and always takes a point as decimal
-    ''' separator, so the default "10,00" in txt_fine gives 10. Combo_sens.SelectedIndex is passed
-    ''' on as the tipo_ingr Byte.
+    ''' A comma is read as the decimal separator, as in the default "10,00" of txt_fine, whatever
+    ''' the culture. Combo_sens.SelectedIndex is passed on as the tipo_ingr Byte.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim inizio As Single = Val(Txt_inizio.Text.ToString)
-        Dim fine As Single = Val(txt_fine.Text.ToString)
-        Dim durata As Single = Val(Txt_durata.Text.ToString)
+        Dim inizio As Single = Val(Txt_inizio.Text.ToString.Replace(",", "."))
+        Dim fine As Single = Val(txt_fine.Text.ToString.Replace(",", "."))
+        Dim durata As Single = Val(Txt_durata.Text.ToString.Replace(",", "."))
         Set_rampa_calys(Combo_sens.SelectedIndex, inizio, fine, durata)
 
     End Sub
@@ -664,8 +661,8 @@ Public Class Form_rampa_calys1200
         Button1.PerformClick()
         delay(1000)
         For max = 0 To CDbl(Val(Txt_durata.Text))
-            ' On the first pass this is whatever Txt_misura held before the ramp started; Val
-            ' returns 0 for empty text.
+            ' On the first pass this is whatever Txt_misura held before the ramp started, so that
+            ' pass only takes the first reading.
             misura = CSng(Val(Txt_misura.Text))
             ' Button2 stops the ramp and closes the port; Button3 reopens it, reconfigures COM6
             ' and continues. Each pass therefore sends REM twice and goes through delays of
@@ -696,7 +693,7 @@ Public Class Form_rampa_calys1200
             End Select
             ' CDbl follows the current culture, so the default tolerance "0,2" reads as 0.2 under
             ' a comma culture.
-            If Math.Abs(CSng(Val(Txt_misura.Text)) - misura) > CDbl(txt_toll.Text) Then
+            If max > 0 AndAlso Math.Abs(CSng(Val(Txt_misura.Text)) - misura) > CDbl(txt_toll.Text) Then
                 Txt_misura.BackColor = Color.Red
                 Exit Sub
             Else
@@ -711,9 +708,9 @@ Public Class Form_rampa_calys1200
     ''' half to even.
     ''' </summary>
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
-        Dim inizio As Single = Val(Txt_inizio.Text.ToString)
-        Dim fine As Single = Val(txt_fine.Text.ToString)
-        Dim durata As Single = Val(Txt_durata.Text.ToString)
+        Dim inizio As Single = Val(Txt_inizio.Text.ToString.Replace(",", "."))
+        Dim fine As Single = Val(txt_fine.Text.ToString.Replace(",", "."))
+        Dim durata As Single = Val(Txt_durata.Text.ToString.Replace(",", "."))
         Dim cicli As Short = CShort(Val(numero_cicli.Text.ToString))
         Set_rampa_ciclica_calys(Combo_sens.SelectedIndex, inizio, fine, durata, cicli)
 
@@ -757,7 +754,7 @@ Public Class Form_rampa_calys1200
                     Case 7
                         Txt_misura.Text = Device.Misura_7.Text
                 End Select
-                If Math.Abs(CSng(Val(Txt_misura.Text)) - misura) > CDbl(txt_toll.Text) Then
+                If (max > 1 Or max_up > 1) AndAlso Math.Abs(CSng(Val(Txt_misura.Text)) - misura) > CDbl(txt_toll.Text) Then
                     Txt_misura.BackColor = Color.Red
                     Exit Sub
                 Else
@@ -888,7 +885,6 @@ Public Class Form_rampa_calys1200
 
                         Txt_misura.AppendText(misura.ToString() & vbCrLf)
                     Next
-                    Txt_misura.AppendText(misura.ToString() & vbCrLf)
 
 
                     If Math.Abs(misura - Val_gen) > CDbl(txt_toll.Text) Then
@@ -952,9 +948,9 @@ Public Class Form_rampa_calys1200
     End Sub
 
     ''' <summary>
-    ''' Random.Next(a, b) returns an integer from a up to b−1, and CInt first rounds the bounds half
-    ''' to even. With inizio 0 and fine 10 the results are 0 to 9. Equal bounds always give that
-    ''' bound, and fine below inizio makes Next throw ArgumentOutOfRangeException. The result is
+    ''' Random.Next(a, b + 1) returns an integer from a up to b, and CInt first rounds the bounds
+    ''' half to even. With inizio 0 and fine 10 the results are 0 to 10. Equal bounds always give
+    ''' that bound, and fine below inizio makes Next throw ArgumentOutOfRangeException. The result is
     ''' also left in valore_random_calys, which is what Button6_Click reads.
     ''' </summary>
     Function genera_numero_random(ByVal min As Single, ByVal max As Single)
@@ -964,7 +960,7 @@ Public Class Form_rampa_calys1200
         Dim rndnum As New Random
 
         valore_random_calys = 0.0
-        valore_random_calys = rndnum.Next(CInt(min), CInt(max))
+        valore_random_calys = rndnum.Next(CInt(min), CInt(max) + 1)
         Return valore_random_calys
     End Function
 End Class

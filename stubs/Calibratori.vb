@@ -7,6 +7,8 @@ Public Module Calibratori
         Public tipo As String = ""
         ''' <summary>Unit of valore: mV, V, mA, Ohm or CEL (°C).</summary>
         Public unita As String = ""
+        ''' <summary>The range last asked for with :RANG (e.g. "400OHM").</summary>
+        Public portata As String = ""
         Public valore As Double
     End Class
 

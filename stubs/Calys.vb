@@ -31,6 +31,7 @@ Public Class Calys
         ElseIf Not remoto Or nome = "SOUR:TC:RJUN:TYPE" Then
         ElseIf nome.EndsWith(":RANG") Then
             Calibratori.calys.tipo = nome.Split(":"c)(1)
+            Calibratori.calys.portata = argomenti(0)
         ElseIf nome.EndsWith(":TYPE") Then
             Calibratori.calys.tipo = nome.Split(":"c)(1) & ":" & argomenti(0)
         ElseIf nome.StartsWith("SOUR:") Then

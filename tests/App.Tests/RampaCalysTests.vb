@@ -17,10 +17,15 @@ Public Class RampaCalysTests
         Return r
     End Function
 
+    ''' <summary>
+    ''' A single ramp to 10,5 mV (a comma as in the form's default), stopped and continued; a
+    ''' resistance ramp to 300 Ohm asks for the 400 Ohm range.
+    ''' </summary>
     <Fact>
     Public Sub SingleRampStopsAndContinues()
         Using links As New StandIn({"COM6"}), calys As New Calys("COM6.dev")
             Dim r = Rampa()
+            r.txt_fine.Text = "10,5"
             r.Txt_durata.Text = "4"
             r.Button1.PerformClick()
             delay(1000)
@@ -31,7 +36,11 @@ Public Class RampaCalysTests
             Assert.Equal(fermo, Calibratori.calys.valore)
             r.Button3.PerformClick()
             delay(4000)
-            Assert.Equal({"VOLT", "mV", "10"}, {Calibratori.calys.tipo, Calibratori.calys.unita, Calibratori.calys.valore.ToString()})
+            Assert.Equal({"VOLT", "mV", "10.5"}, {Calibratori.calys.tipo, Calibratori.calys.unita, Calibratori.calys.valore.ToString()})
+            r.Combo_sens.SelectedIndex = 3
+            r.txt_fine.Text = "300"
+            r.Button1.PerformClick()
+            Assert.Equal({"RES", "400OHM"}, {Calibratori.calys.tipo, Calibratori.calys.portata})
         End Using
     End Sub
 
@@ -57,7 +66,8 @@ Public Class RampaCalysTests
     ''' The ramp window over the module stand-in fed by the Calys stand-in (one process, COM6):
     ''' channel 0 set to ±50 mV on the Device form, ramps of 0 to 1 mV and a tolerance of 2 mV. A
     ''' channel that follows the Calys stays within it; one that did not would read its 2.50 mV.
-    ''' The checks read the channel with Taratura's Leggi.
+    ''' The checks read the channel with Taratura's Leggi; the first reading is compared with none,
+    ''' whatever the box held before.
     ''' </summary>
     Private Shared Function RampaSulModulo() As Form_rampa_calys1200
         TaraturaModuloTests.Taratura().Button7.PerformClick()
@@ -74,7 +84,7 @@ Public Class RampaCalysTests
     Public Sub SingleRampCheckPassesWhileTheChannelFollowsTheCalys()
         Using Programma.Modulo("DAT3016", "RTU", "calys=COM6")
             Dim r = RampaSulModulo()
-            r.Txt_misura.Text = "0"
+            r.Txt_misura.Text = "5"
             r.Txt_durata.Text = "2"
             r.Btcontrollo_misura.PerformClick()
             Assert.Equal(Drawing.Color.LawnGreen, r.Txt_misura.BackColor)
@@ -86,7 +96,7 @@ Public Class RampaCalysTests
     Public Sub CyclicRampCheckPassesWhileTheChannelFollowsTheCalys()
         Using Programma.Modulo("DAT3016", "RTU", "calys=COM6")
             Dim r = RampaSulModulo()
-            r.Txt_misura.Text = ""
+            r.Txt_misura.Text = "2.5" & vbCrLf & "2.5" & vbCrLf
             r.Txt_durata.Text = "1"
             r.numero_cicli.Text = "1"
             r.Button4.PerformClick()
