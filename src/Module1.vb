@@ -269,6 +269,7 @@ Module Module1
             End If
 Salta1:
         End While
+        reader.Close()
     End Sub
 
     ''' <summary>
@@ -474,6 +475,7 @@ Salta1:
             End If
 Salta1:
         End While
+        reader.Close()
     End Sub
 
 
@@ -531,8 +533,9 @@ Salta1:
                 vet_porte(indice_porte) = Val(valore)
             Next
             ' Only the first Length slots are sorted. The remaining slots of the 257-element array
-            ' are zero and would otherwise sort to the front.
-            Array.Sort(vet_porte, 0, AvailablePorts.Length)
+            ' are zero and would otherwise sort to the front. The names are sorted along, so each
+            ' probed name is the one listed.
+            Array.Sort(vet_porte, AvailablePorts, 0, AvailablePorts.Length)
             Dim iup As Int32
             For iup = 0 To UBound(AvailablePorts)
                 Form1.SerialPort1.PortName = AvailablePorts(iup).ToString
@@ -1008,7 +1011,7 @@ salta1:
                             comando.numero_bite = 5 + (comando.n_reg_low_ter - comando.n_reg_hi_ter) * 2
                         End If
                         If .n_reg_hi_ter > 0 Then
-                            .numero_bite = 5 + (.n_reg_hi_ter + 256 + .n_reg_low_ter) * 2
+                            .numero_bite = 5 + (.n_reg_hi_ter * 256 + .n_reg_low_ter) * 2
                         End If
                     End If
                     If .funzion_ter = 5 Or .funzion_ter = 6 Or .funzion_ter = 15 Or .funzion_ter = 16 Then
@@ -1034,7 +1037,7 @@ salta1:
                             comando.numero_bite = 5 + (comando.n_reg_low_ter - comando.n_reg_hi_ter) * 2
                         End If
                         If .n_reg_hi_ter > 0 Then
-                            .numero_bite = 3 + (.n_reg_hi_ter + 256 + .n_reg_low_ter) * 2
+                            .numero_bite = 5 + (.n_reg_hi_ter * 256 + .n_reg_low_ter) * 2
                         End If
                     End If
                 End With
@@ -1107,7 +1110,7 @@ salta1:
                             comando.numero_bite = 5 + (comando.n_reg_low_ter - comando.n_reg_hi_ter) * 2
                         End If
                         If .n_reg_hi_ter > 0 Then
-                            .numero_bite = 5 + (.n_reg_hi_ter + 256 + .n_reg_low_ter) * 2
+                            .numero_bite = 5 + (.n_reg_hi_ter * 256 + .n_reg_low_ter) * 2
                         End If
                     End If
                     If .funzion_ter = 5 Or .funzion_ter = 6 Or .funzion_ter = 15 Or .funzion_ter = 16 Then
@@ -1233,7 +1236,7 @@ salta1:
                         comando.numero_bite = 11 + (comando.n_reg_low_ter - comando.n_reg_hi_ter) * 2
                     End If
                     If .n_reg_hi_ter > 0 Then
-                        .numero_bite = 11 + (.n_reg_hi_ter + 256 + .n_reg_low_ter) * 2
+                        .numero_bite = 11 + (.n_reg_hi_ter * 256 + .n_reg_low_ter) * 2
                     End If
                 End If
                 If .funzion_ter = 5 Or .funzion_ter = 6 Or .funzion_ter = 15 Or .funzion_ter = 16 Then
@@ -1777,6 +1780,7 @@ salta1:
                     End If
                     stop_misura = True
                 End If
+                problema = True
                 Exit Sub
             End If
 
@@ -1808,6 +1812,7 @@ salta1:
                 ' Shows unit id, function and exception code, which are bytes 6 to 8 of the TCP
                 ' reply.
                 Form1.Txt_response.AppendText(dectohex(messaggio_Buffer(6), 2) & " " & dectohex(messaggio_Buffer(7), 2) & " " & dectohex(messaggio_Buffer(8), 2) & vbCrLf)
+                problema = True
                 Exit Sub
             End If
             If il = comando.numero_bite Then

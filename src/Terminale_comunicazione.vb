@@ -316,6 +316,7 @@ Public Class terminale_comunicazione
                             seriale()
 
                         Catch y As Exception
+                            problema = True
                         End Try
 
 
@@ -551,7 +552,7 @@ Public Class terminale_comunicazione
     ''' stop_misura becomes True. Send stays disabled during a run.
     ''' </summary>
     Private Sub start_comm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles start_comm.Click
-        ' Any runtime error during the run jumps to errore and leaves the sub without a message.
+        ' Any runtime error during the run jumps to errore, which shows it and ends the run.
         On Error GoTo errore
         problema = False
         device_send = False
@@ -599,8 +600,13 @@ Public Class terminale_comunicazione
             Application.DoEvents()
             send_term_Click(Me, EventArgs.Empty)
         Loop
-
+        Exit Sub
 errore:
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
+        stop_misura = True
+        Form1.MenuStrip1.Enabled = True
+        start_comm.Text = "Start"
+        send_term.Enabled = True
     End Sub
 
     Private Sub terminale_comunicazione_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

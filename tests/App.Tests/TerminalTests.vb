@@ -34,7 +34,7 @@ Public Class TerminalTests
     <InlineData("ASCII")>
     <InlineData("TCP")>
     Public Sub EachFunctionShowsTheModuleReply(ByVal linea As String)
-        Using Modulo("DAT3016", linea)
+        Using modulo As StandIn = Programma.Modulo("DAT3016", linea)
             Dim t = Terminale()
             Assert.Contains(" 01 06 00 1E 12 34", Invia(t, 6, 30, &H1234))
             Assert.Contains(" 01 10 00 1F 00 02", Invia(t, 8, 31, 2, Sub() Byte_(t, &HAB, &HCD, 0, 7)))
@@ -55,6 +55,12 @@ Public Class TerminalTests
             Assert.Equal({True, False, True, True, False, False, False, False, False, True},
                          {t.CheckBox1, t.CheckBox2, t.CheckBox3, t.CheckBox4, t.CheckBox5, t.CheckBox6, t.CheckBox7, t.CheckBox8, t.CheckBox9, t.CheckBox10}.Select(Function(c) c.Checked))
             Assert.Contains(" 01 02 01 03", Invia(t, 2, 2, 3))
+            If linea = "TCP" Then
+                ' With the module gone there is no reply, and the boxes keep the last read.
+                modulo.Dispose()
+                Assert.Equal("No Response", Invia(t, 1, 0, 10))
+                Assert.Equal({True, True, False}, {t.CheckBox1.Checked, t.CheckBox2.Checked, t.CheckBox3.Checked})
+            End If
             If linea = "RTU" Then
                 Assert.Contains(" 01 17 04 AB CD 00 09", Invia(t, 9, 31, 2,
                     Sub()
