@@ -264,8 +264,8 @@ Public Class Scalatura
                 ' Example: bytes 1 and 44 give 300, which type 3 shows as 30.0. Bytes 255 and 56
                 ' give 65336, which becomes −200 and shows as −2.00 for type 1.
                 zct0 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
-                ' Values above 32768 are taken as two's-complement negatives.
-                If zct0 > 32768 Then zct0 = zct0 - 65536
+                ' Values above 32767 are taken as two's-complement negatives.
+                If zct0 > 32767 Then zct0 = zct0 - 65536
                 ' The offset unit depends on tipo. Types 1 and 2 are in hundredths and types 3 and
                 ' 8–22 in tenths. Types 5 and 6 are in thousandths, but only on the three listed
                 ' modules. Every other type is shown raw. wrt_off multiplies by the same factors,
@@ -289,7 +289,7 @@ Public Class Scalatura
 
             If (i = 2) Then
                 zct1 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
-                If zct1 > 32768 Then zct1 = zct1 - 65536
+                If zct1 > 32767 Then zct1 = zct1 - 65536
                 Select Case tipo(1)
                     Case 1, 2
                         zct1 = zct1 / 100
@@ -307,7 +307,7 @@ Public Class Scalatura
 
             If (i = 4) Then
                 zct2 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
-                If zct2 > 32768 Then zct2 = zct2 - 65536
+                If zct2 > 32767 Then zct2 = zct2 - 65536
                 Select Case tipo(2)
                     Case 1, 2
                         zct2 = zct2 / 100
@@ -325,7 +325,7 @@ Public Class Scalatura
 
             If (i = 6) Then
                 zct3 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
-                If zct3 > 32768 Then zct3 = zct3 - 65536
+                If zct3 > 32767 Then zct3 = zct3 - 65536
                 Select Case tipo(3)
                     Case 1, 2
                         zct3 = zct3 / 100
@@ -344,7 +344,7 @@ Public Class Scalatura
             If (dispositivo.n_analog_i = 8) Then
                 If (i = 8) Then
                     zct4 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
-                    If zct4 > 32768 Then zct4 = zct4 - 65536
+                    If zct4 > 32767 Then zct4 = zct4 - 65536
                     ' Channels 4–7 take their type from tipo2(0..3), not from tipo.
                     Select Case tipo2(0)
                         Case 1, 2
@@ -363,7 +363,7 @@ Public Class Scalatura
 
                 If (i = 10) Then
                     zct5 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
-                    If zct5 > 32768 Then zct5 = zct5 - 65536
+                    If zct5 > 32767 Then zct5 = zct5 - 65536
                     Select Case tipo2(1)
                         Case 1, 2
                             zct5 = zct5 / 100
@@ -381,7 +381,7 @@ Public Class Scalatura
 
                 If (i = 12) Then
                     zct6 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
-                    If zct6 > 32768 Then zct6 = zct6 - 65536
+                    If zct6 > 32767 Then zct6 = zct6 - 65536
                     Select Case tipo2(2)
                         Case 1, 2
                             zct6 = zct6 / 100
@@ -399,7 +399,7 @@ Public Class Scalatura
 
                 If (i = 14) Then
                     zct7 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
-                    If zct7 > 32768 Then zct7 = zct7 - 65536
+                    If zct7 > 32767 Then zct7 = zct7 - 65536
                     Select Case tipo2(3)
                         Case 1, 2
                             zct7 = zct7 / 100
@@ -427,16 +427,16 @@ Public Class Scalatura
                     ' 6, so channel k starts at 19 + 8k. For example, i = 2 starts at 27 and i =
                     ' 14 at 75.
                     zcf0 = Val(dati_ricevuti(i + 19)) * 256 + Val(dati_ricevuti(i + 20))
-                    If zcf0 > 32768 Then zcf0 = zcf0 - 65536
+                    If zcf0 > 32767 Then zcf0 = zcf0 - 65536
                     Zero0.Text = zcf0.ToString
                     spanf0 = Val(dati_ricevuti(i + 21)) * 256 + Val(dati_ricevuti(i + 22))
-                    If spanf0 > 32768 Then spanf0 = spanf0 - 65536
+                    If spanf0 > 32767 Then spanf0 = spanf0 - 65536
                     span0.Text = spanf0.ToString
                     zct0 = Val(dati_ricevuti(i + 23)) * 256 + Val(dati_ricevuti(i + 24))
-                    If zct0 > 32768 Then zct0 = zct0 - 65536
+                    If zct0 > 32767 Then zct0 = zct0 - 65536
                     fisico_zero0.Text = zct0.ToString
                     spank0 = Val(dati_ricevuti(i + 25)) * 256 + Val(dati_ricevuti(i + 26))
-                    If spank0 > 32768 Then spank0 = spank0 - 65536
+                    If spank0 > 32767 Then spank0 = spank0 - 65536
                     fisico_span0.Text = spank0.ToString
 
 
@@ -444,48 +444,48 @@ Public Class Scalatura
 
                 If (i = 2) Then
                     zcf1 = Val(dati_ricevuti(i + 25)) * 256 + Val(dati_ricevuti(i + 26))
-                    If zcf1 > 32768 Then zcf1 = zcf1 - 65536
+                    If zcf1 > 32767 Then zcf1 = zcf1 - 65536
                     Zero1.Text = zcf1.ToString
                     spanf1 = Val(dati_ricevuti(i + 27)) * 256 + Val(dati_ricevuti(i + 28))
-                    If spanf1 > 32768 Then spanf1 = spanf1 - 65536
+                    If spanf1 > 32767 Then spanf1 = spanf1 - 65536
                     span1.Text = spanf1.ToString
                     zct1 = Val(dati_ricevuti(i + 29)) * 256 + Val(dati_ricevuti(i + 30))
-                    If zct1 > 32768 Then zct1 = zct1 - 65536
+                    If zct1 > 32767 Then zct1 = zct1 - 65536
                     fisico_zero1.Text = zct1.ToString
                     spank1 = Val(dati_ricevuti(i + 31)) * 256 + Val(dati_ricevuti(i + 32))
-                    If spank1 > 32768 Then spank1 = spank1 - 65536
+                    If spank1 > 32767 Then spank1 = spank1 - 65536
                     fisico_span1.Text = spank1.ToString
 
                 End If
 
                 If (i = 4) Then
                     zcf2 = Val(dati_ricevuti(i + 31)) * 256 + Val(dati_ricevuti(i + 32))
-                    If zcf2 > 32768 Then zcf2 = zcf2 - 65536
+                    If zcf2 > 32767 Then zcf2 = zcf2 - 65536
                     Zero2.Text = zcf2.ToString
                     spanf2 = Val(dati_ricevuti(i + 33)) * 256 + Val(dati_ricevuti(i + 34))
-                    If spanf2 > 32768 Then spanf2 = spanf2 - 65536
+                    If spanf2 > 32767 Then spanf2 = spanf2 - 65536
                     span2.Text = spanf2.ToString
                     zct2 = Val(dati_ricevuti(i + 35)) * 256 + Val(dati_ricevuti(i + 36))
-                    If zct2 > 32768 Then zct2 = zct2 - 65536
+                    If zct2 > 32767 Then zct2 = zct2 - 65536
                     fisico_zero2.Text = zct2.ToString
                     spank2 = Val(dati_ricevuti(i + 37)) * 256 + Val(dati_ricevuti(i + 38))
-                    If spank2 > 32768 Then spank2 = spank2 - 65536
+                    If spank2 > 32767 Then spank2 = spank2 - 65536
                     fisico_span2.Text = spank2.ToString
 
                 End If
 
                 If (i = 6) Then
                     zcf3 = Val(dati_ricevuti(i + 37)) * 256 + Val(dati_ricevuti(i + 38))
-                    If zcf3 > 32768 Then zcf3 = zcf3 - 65536
+                    If zcf3 > 32767 Then zcf3 = zcf3 - 65536
                     Zero3.Text = zcf3.ToString
                     spanf3 = Val(dati_ricevuti(i + 39)) * 256 + Val(dati_ricevuti(i + 40))
-                    If spanf3 > 32768 Then spanf3 = spanf3 - 65536
+                    If spanf3 > 32767 Then spanf3 = spanf3 - 65536
                     span3.Text = spanf3.ToString
                     zct3 = Val(dati_ricevuti(i + 41)) * 256 + Val(dati_ricevuti(i + 42))
-                    If zct3 > 32768 Then zct3 = zct3 - 65536
+                    If zct3 > 32767 Then zct3 = zct3 - 65536
                     fisico_zero3.Text = zct3.ToString
                     spank3 = Val(dati_ricevuti(i + 43)) * 256 + Val(dati_ricevuti(i + 44))
-                    If spank3 > 32768 Then spank3 = spank3 - 65536
+                    If spank3 > 32767 Then spank3 = spank3 - 65536
                     fisico_span3.Text = spank3.ToString
 
                 End If
@@ -493,64 +493,64 @@ Public Class Scalatura
                 If (dispositivo.n_analog_i = 8) Then
                     If (i = 8) Then
                         zcf4 = Val(dati_ricevuti(i + 43)) * 256 + Val(dati_ricevuti(i + 44))
-                        If zcf4 > 32768 Then zcf4 = zcf4 - 65536
+                        If zcf4 > 32767 Then zcf4 = zcf4 - 65536
                         Zero4.Text = zcf4.ToString
                         spanf4 = Val(dati_ricevuti(i + 45)) * 256 + Val(dati_ricevuti(i + 46))
-                        If spanf4 > 32768 Then spanf4 = spanf4 - 65536
+                        If spanf4 > 32767 Then spanf4 = spanf4 - 65536
                         span4.Text = spanf4.ToString
                         zct4 = Val(dati_ricevuti(i + 47)) * 256 + Val(dati_ricevuti(i + 48))
-                        If zct4 > 32768 Then zct4 = zct4 - 65536
+                        If zct4 > 32767 Then zct4 = zct4 - 65536
                         fisico_zero4.Text = zct4.ToString
                         spank4 = Val(dati_ricevuti(i + 49)) * 256 + Val(dati_ricevuti(i + 50))
-                        If spank4 > 32768 Then spank4 = spank4 - 65536
+                        If spank4 > 32767 Then spank4 = spank4 - 65536
                         fisico_span4.Text = spank4.ToString
 
                     End If
 
                     If (i = 10) Then
                         zcf5 = Val(dati_ricevuti(i + 49)) * 256 + Val(dati_ricevuti(i + 50))
-                        If zcf5 > 32768 Then zcf5 = zcf5 - 65536
+                        If zcf5 > 32767 Then zcf5 = zcf5 - 65536
                         Zero5.Text = zcf5.ToString
                         spanf5 = Val(dati_ricevuti(i + 51)) * 256 + Val(dati_ricevuti(i + 52))
-                        If spanf5 > 32768 Then spanf5 = spanf5 - 65536
+                        If spanf5 > 32767 Then spanf5 = spanf5 - 65536
                         span5.Text = spanf5.ToString
                         zct5 = Val(dati_ricevuti(i + 53)) * 256 + Val(dati_ricevuti(i + 54))
-                        If zct5 > 32768 Then zct5 = zct5 - 65536
+                        If zct5 > 32767 Then zct5 = zct5 - 65536
                         fisico_zero5.Text = zct5.ToString
                         spank5 = Val(dati_ricevuti(i + 55)) * 256 + Val(dati_ricevuti(i + 56))
-                        If spank5 > 32768 Then spank5 = spank5 - 65536
+                        If spank5 > 32767 Then spank5 = spank5 - 65536
                         fisico_span5.Text = spank5.ToString
 
                     End If
 
                     If (i = 12) Then
                         zcf6 = Val(dati_ricevuti(i + 55)) * 256 + Val(dati_ricevuti(i + 56))
-                        If zcf6 > 32768 Then zcf6 = zcf6 - 65536
+                        If zcf6 > 32767 Then zcf6 = zcf6 - 65536
                         Zero6.Text = zcf6.ToString
                         spanf6 = Val(dati_ricevuti(i + 57)) * 256 + Val(dati_ricevuti(i + 58))
-                        If spanf6 > 32768 Then spanf6 = spanf6 - 65536
+                        If spanf6 > 32767 Then spanf6 = spanf6 - 65536
                         span6.Text = spanf6.ToString
                         zct6 = Val(dati_ricevuti(i + 59)) * 256 + Val(dati_ricevuti(i + 60))
-                        If zct6 > 32768 Then zct6 = zct6 - 65536
+                        If zct6 > 32767 Then zct6 = zct6 - 65536
                         fisico_zero6.Text = zct6.ToString
                         spank6 = Val(dati_ricevuti(i + 61)) * 256 + Val(dati_ricevuti(i + 62))
-                        If spank6 > 32768 Then spank6 = spank6 - 65536
+                        If spank6 > 32767 Then spank6 = spank6 - 65536
                         fisico_span6.Text = spank6.ToString
 
                     End If
 
                     If (i = 14) Then
                         zcf7 = Val(dati_ricevuti(i + 61)) * 256 + Val(dati_ricevuti(i + 62))
-                        If zcf7 > 32768 Then zcf7 = zcf7 - 65536
+                        If zcf7 > 32767 Then zcf7 = zcf7 - 65536
                         Zero7.Text = zcf7.ToString
                         spanf7 = Val(dati_ricevuti(i + 63)) * 256 + Val(dati_ricevuti(i + 64))
-                        If spanf7 > 32768 Then spanf7 = spanf7 - 65536
+                        If spanf7 > 32767 Then spanf7 = spanf7 - 65536
                         span7.Text = spanf7.ToString
                         zct7 = Val(dati_ricevuti(i + 65)) * 256 + Val(dati_ricevuti(i + 66))
-                        If zct7 > 32768 Then zct7 = zct7 - 65536
+                        If zct7 > 32767 Then zct7 = zct7 - 65536
                         fisico_zero7.Text = zct7.ToString
                         spank7 = Val(dati_ricevuti(i + 67)) * 256 + Val(dati_ricevuti(i + 68))
-                        If spank7 > 32768 Then spank7 = spank7 - 65536
+                        If spank7 > 32767 Then spank7 = spank7 - 65536
                         fisico_span7.Text = spank7.ToString
 
                     End If

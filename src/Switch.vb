@@ -1,7 +1,7 @@
 Namespace Modbus
 Public Class switch
     Structure parametri_com
-        Dim indirizzo As Int16
+        Dim indirizzo As Int32
         Dim baud As Byte
         Dim pari As Byte
         Dim rtu As Boolean

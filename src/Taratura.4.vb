@@ -205,6 +205,8 @@ Partial Public Class Taratura
             Case 16   'Cerco Reset Ident
                 numero = numero * 100
         End Select
+        ' Rounded to a whole count first, so that 1.005 mV (1004.9999... µV) goes out as 1005.
+        numero = Math.Round(numero)
         If (numero < 0) Then
             ' Two's complement for 32 bits, big-endian. Example: -1.5 mV in case 0 becomes -1500,
             ' then 4294965796, sent as FF FF FA 24. The magnitude after scaling must stay below
@@ -215,8 +217,7 @@ Partial Public Class Taratura
             data3 = Int((numero - ((data1 * 16777216.0) + (data2 * 65536.0))) / 256)
             data4 = Int(numero - ((data1 * 16777216.0) + (data2 * 65536.0) + (data3 * 256.0)))
         Else
-            ' Int floors each step, so any fraction left after scaling is dropped. Example: 25.37
-            ' in a ×10 case gives 253.7 and is sent as 0, 0, 0, 253.
+            ' Example: 25.37 in a ×10 case gives 253.7, rounded to 254 and sent as 0, 0, 0, 254.
             data1 = Int(numero / 16777216)
             data2 = Int((numero - (data1 * 16777216.0)) / 65536)
             data3 = Int((numero - ((data1 * 16777216.0) + (data2 * 65536.0))) / 256)
@@ -305,8 +306,8 @@ Partial Public Class Taratura
                             eseguito = True
                     End Select
                     If (eseguito) Then
-                        ' A failed write is swallowed and the loop goes on with the next group.
-                        Try : Seriale_switch.Write(comando) : Catch ex As Exception : End Try
+                        ' A failed write ends in the error message below.
+                        Seriale_switch.Write(comando)
                     End If
                     eseguito = False
                     ' The 8 ms wait runs for every character, not every command. A full
@@ -327,7 +328,7 @@ Partial Public Class Taratura
                             comando = "rout:close (@2" & Ch0 & ")" & vbCrLf : eseguito = True
                     End Select
                     If (eseguito) Then
-                        Try : Seriale_switch.Write(comando) : Catch ex As Exception : End Try
+                        Seriale_switch.Write(comando)
                     End If
                     eseguito = False
                     delay(8)

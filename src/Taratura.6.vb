@@ -16,7 +16,7 @@ Partial Public Class Taratura
         ' differenza_mis is shared state, so it is cleared before any early use in this call.
         differenza_mis = 0
 
-        If (dispositivo.disp <> "DAT10024" Or dispositivo.disp <> "DAT3024ISO") Then
+        If (dispositivo.disp <> "DAT10024" And dispositivo.disp <> "DAT3024ISO") Then
             ' Only zero-point readings are unwrapped: a value above 32767 is taken as negative by
             ' subtracting 65536 (two's complement), e.g. 65531 becomes -5. Mid and span readings
             ' are compared unchanged.

@@ -599,10 +599,10 @@ Partial Public Class Taratura
         ' channel, e.g. reg 10 on channel 3 writes register 16. The high address byte is fixed at
         ' 0, so the sum must fit in the low byte.
         comando.start_low_ter = reg + canale * 2
-        ' The value is split into a high and a low byte, e.g. 1000 gives 3 and 232. Only the low
-        ' part is rounded by CInt, so 1000.6 gives 3 and 233.
-        comando.n_reg_hi_ter = CInt(Int(valoret / 256))
-        comando.n_reg_low_ter = CInt(valoret - comando.n_reg_hi_ter * 256)
+        ' The value is rounded, then split into a high and a low byte, e.g. 1000 gives 3 and 232,
+        ' and 1023.6 gives 4 and 0.
+        comando.n_reg_hi_ter = CInt(Int(CInt(valoret) / 256))
+        comando.n_reg_low_ter = CInt(valoret) - comando.n_reg_hi_ter * 256
         crea_comando()
 
         ' seriale() runs on both paths. With TCP enabled it is called after invia_tcp has sent the
@@ -628,8 +628,8 @@ Partial Public Class Taratura
         comando.start_hi_ter = 0
         comando.start_low_ter = reg
         ' Same byte split as scrivi_tar_reg, e.g. 1000 gives high 3 and low 232.
-        comando.n_reg_hi_ter = CInt(Int(valoret / 256))
-        comando.n_reg_low_ter = CInt(valoret - comando.n_reg_hi_ter * 256)
+        comando.n_reg_hi_ter = CInt(Int(CInt(valoret) / 256))
+        comando.n_reg_low_ter = CInt(valoret) - comando.n_reg_hi_ter * 256
         delay(100)  'metto la pausa per non perdere il corretto funzionamento del dispositivo
         crea_comando()
 

@@ -60,7 +60,8 @@ Partial Public Class Taratura
                     invia_tcp(comando.vettore_crc)
 
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, MsgBoxStyle.Critical)
+                    Exit Sub
                 End Try
                 delay(500)
                 'permetto un delay prima di permettere eventuali letture

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The dip-switch wizard (Wizard > Dip-switch, once a model is chosen) draws the switches for an
-''' address, a baud rate, a mode and a parity, and refuses an address outside 1..247.
+''' address, a baud rate, a mode and a parity, and refuses an address outside 1..247, however large.
 ''' </summary>
 Public Class SwitchTests
     <Fact>
@@ -26,9 +26,11 @@ Public Class SwitchTests
         Assert.Equal("00010011", String.Concat(Enumerable.Range(1, 8).Select(Function(n) acceso("B1_" & n))))
         Assert.Equal("10100100", String.Concat(Enumerable.Range(1, 8).Select(Function(n) acceso("B" & n))))
 
-        w.ind_switch.Text = "248"
-        Assert.Equal({"Error: address must be from 1 up to 247"}, Dialogs.Messages(Sub() w.Set_dip.PerformClick()))
-        Assert.Equal("1", w.ind_switch.Text)
+        For Each indirizzo In {"248", "40000"}
+            w.ind_switch.Text = indirizzo
+            Assert.Equal({"Error: address must be from 1 up to 247"}, Dialogs.Messages(Sub() w.Set_dip.PerformClick()))
+            Assert.Equal("1", w.ind_switch.Text)
+        Next
         w.Close()
     End Sub
 End Class

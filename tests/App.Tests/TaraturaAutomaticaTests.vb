@@ -140,12 +140,15 @@ Public Class TaraturaAutomaticaTests
     End Sub
     ''' <summary>
     ''' A zero reading above 32767 is negative: 65531 is -5 (two's complement), off a reference of
-    ''' 0 by more than a tolerance of 4.
+    ''' 0 by more than a tolerance of 4; but not on a DAT10024, whose readings are thousandths.
     ''' </summary>
     <Fact>
     Public Sub ANegativeZeroReadingIsItsTwosComplement()
         Dim t = Taratura("DAT10016", "mcal", "4")
         Assert.Equal(-5.0, CDbl(t.controllo_canale(65531, 0, 0, "zero", 4)))
         Assert.Equal({"-5", "Red"}, {t.cont_min_0.Text, t.cont_min_0.BackColor.Name})
+        t = Taratura("DAT10024", "mcal", "4")
+        Assert.Equal(0.0, CDbl(t.controllo_canale(40000, 40000, 0, "zero", 4)))
+        Assert.Equal({"40.000", "LawnGreen"}, {t.cont_min_0.Text, t.cont_min_0.BackColor.Name})
     End Sub
 End Class

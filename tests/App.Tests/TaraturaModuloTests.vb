@@ -36,6 +36,23 @@ Public Class TaraturaModuloTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The final programming of an old module over TCP, once written to from the Device form and
+    ''' then gone: the failed connection is shown, and no poll follows to report a closed socket.
+    ''' </summary>
+    <Fact>
+    Public Sub RipristinoOverTcpShowsAFailedConnection()
+        Dim modulo As StandIn = Programma.Modulo("DAT3016", "TCP")
+        Dim t = Taratura()
+        Dim d = Global.My.MyProject.Forms.Device
+        d.button_single_poll.PerformClick()
+        d.wrt_del.PerformClick()
+        modulo.Dispose()
+        Dim messaggi = Dialogs.Messages(Sub() t.ripristina_prog_old_devices("DAT3016"))
+        Assert.Single(messaggi)
+        Assert.NotEqual("Socket not open", messaggi(0))
+    End Sub
+
     <Fact>
     Public Sub SetStringaAndSetNomePezzoNameTheModule()
         Using modulo As StandIn = Programma.Modulo("DAT3016", "RTU")
