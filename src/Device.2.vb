@@ -106,14 +106,8 @@ L1:
             Me.button_single_poll.Enabled = False
             Form1.Chiudi_com.Enabled = True
         ElseIf Button_continuos.Text = "Stop" Then
+            ' The form is given back below the loop, which this skips.
             stop_misura = True
-            Form1.MenuStrip1.Enabled = True
-            If lingua_i = True Then
-                Button_continuos.Text = "Lettura ciclica"
-            ElseIf lingua_e = True Then
-                Button_continuos.Text = "Continuous Read"
-            End If
-            Me.button_single_poll.Enabled = True
             Form1.Chiudi_com.Enabled = True
         End If
         ' This loop runs on the UI thread. DoEvents lets a later Stop click run this handler again
