@@ -34,11 +34,11 @@ namespace Modbus
         {
             // Fixed seed 0, so every slave starts with the same pseudo-random table and test runs
             // can be repeated.
-            System.Random r = new Random(0);
+            Random r = new Random(0);
             for (int i = 0; i < REGISTER_COUNT; i++)
             {
-                data[i].di = (r.Next() % 2 == 0) ? false : true;
-                data[i].coil = (r.Next() % 2 == 0) ? false : true;
+                data[i].di = r.Next() % 2 != 0;
+                data[i].coil = r.Next() % 2 != 0;
 
                 // The +1 keeps register values in 1..65535, so a fresh table never holds zero.
                 data[i].ir = (ushort)((r.Next() % ushort.MaxValue) + 1);
@@ -125,19 +125,19 @@ namespace Modbus
             if (!ValidateFunctionCode(func))
             {
                 lastStatus = "Funkcja nieobsługiwana: " + func;
-                return broadcast ? null : BuildMessage(BuildExceptionMesssage(ExceptionCode.ILLEGAL_FUNCTION, func));
+                return broadcast ? null : BuildMessage(BuildExceptionMessage(ExceptionCode.ILLEGAL_FUNCTION, func));
             }
             // Sprawdzenie czy dane pole wielkości rejestrów nie zawiera błędnej wartości
             if (!ValidateDataValue(func, value))
             {
                 lastStatus = "Nieprawidłowa ilość użytych rejestrów";
-                return broadcast ? null : BuildMessage(BuildExceptionMesssage(ExceptionCode.ILLEGAL_DATA_VALUE, func));
+                return broadcast ? null : BuildMessage(BuildExceptionMessage(ExceptionCode.ILLEGAL_DATA_VALUE, func));
             }
             // Sprawdzenie czy użyte rejestry/adres nie wykraczają poza rozmiar przechowywanych danych
             if (!ValidateDataAddress(func, addr, value))
             {
                 lastStatus = "Nieprawidłowa adresacja rejestrów";
-                return broadcast ? null : BuildMessage(BuildExceptionMesssage(ExceptionCode.ILLEGAL_DATA_ADDRESS, func));
+                return broadcast ? null : BuildMessage(BuildExceptionMessage(ExceptionCode.ILLEGAL_DATA_ADDRESS, func));
             }
 
             byte[] response = ExecuteFunction(func, addr, value);
@@ -260,7 +260,7 @@ namespace Modbus
 
             // Only 0xFF00 turns the coil on; ValidateDataValue has already rejected anything other
             // than 0xFF00 and 0x0000.
-            data[address].coil = (value == 0xFF00 ? true : false);
+            data[address].coil = value == 0xFF00;
 
             return f;
         }        
@@ -362,10 +362,10 @@ namespace Modbus
         private ushort CombineWord(byte[] data, uint offset)
         {
             // Big-endian: the first byte is the high byte.
-            return (ushort)((((ushort)data[offset] << 8) | data[offset + 1]));
+            return (ushort)((data[offset] << 8) | data[offset + 1]);
         }
 
-		private byte[] BuildExceptionMesssage(byte ec, byte fun)
+		private byte[] BuildExceptionMessage(byte ec, byte fun)
 		{
 			byte[] bRet = new byte[3];
 			bRet[0] = (byte)slaveID;

@@ -60,7 +60,7 @@ namespace Modbus
                 // Polling runs on its own thread, so DataReceivedEvent is called off the UI thread
                 // and handlers must marshal any control updates themselves.
                 // Background, so the thread does not keep the process alive if Close is never called.
-                transmissionThread = new Thread(new ThreadStart(() => Receive()));
+                transmissionThread = new Thread(Receive);
                 transmissionThread.IsBackground = true;
                 transmissionThread.Start();
 
@@ -81,7 +81,7 @@ namespace Modbus
             {
                 try
                 {
-                    StopReceveing();
+                    StopReceiving();
                     sp.Close();
                 }
                 catch (Exception ex)
@@ -101,7 +101,7 @@ namespace Modbus
             }
         }
 
-        public void StopReceveing()
+        public void StopReceiving()
         {
             if (transmissionThread != null)
             {
