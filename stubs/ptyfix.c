@@ -8,7 +8,7 @@
  * A pseudo-terminal also keeps no character size or parity, and glibc's tcsetattr, reading the
  * settings back, then fails with EINVAL (e.g. 7 data bits with Mark parity for Modbus ASCII);
  * on a pseudo-terminal that failure is reported as success.
- * Build: gcc -shared -fPIC -o ptyfix.so stubs/ptyfix.c -ldl
+ * Build: gcc -shared -fPIC -o stubs/ptyfix.so stubs/ptyfix.c -ldl
  */
 #define _GNU_SOURCE
 #include <dlfcn.h>
