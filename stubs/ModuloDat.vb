@@ -575,7 +575,7 @@ Public Class ModuloDat
             If trama(0) = AscW(":"c) Then
                 Do While ricevuti.TryTake(b, 1000)
                     trama.Add(b)
-                    If b = 10 Then Exit Do
+                    If b = AscW(ControlChars.Lf) Then Exit Do
                 Loop
                 Dim risposta() As Byte = RispondiAscii(Text.Encoding.ASCII.GetString(trama.ToArray()))
                 If risposta IsNot Nothing Then linea.Write(risposta, 0, risposta.Length) : linea.Flush()
