@@ -46,14 +46,14 @@ Public Class Calys
         ElseIf nome = "RAMP:CONTINUE" Then
             orologio.Start()
         ElseIf nome.EndsWith(":PLAY") Then
-            Suona(nome.Split(":"c)(0), argomenti)
+            Avvia_rampa(nome.Split(":"c)(0), argomenti)
         Else
             parametri(nome) = Numero(argomenti(0))
         End If
     End Sub
 
     ''' <summary>Starts the single (RAMP) or cyclic (CRAMP) ramp that the parameters describe.</summary>
-    Private Sub Suona(ByVal rampa As String, ByVal argomenti() As String)
+    Private Sub Avvia_rampa(ByVal rampa As String, ByVal argomenti() As String)
         Dim basso As Double = Parametro(rampa & ":LOW")
         Dim alto As Double = Parametro(rampa & ":HIGH")
         Dim su As Boolean = argomenti(0).ToUpperInvariant() = "UP"
