@@ -22,7 +22,7 @@ Public Class TerminalTests
         Return righe(righe.Length - 1)
     End Function
 
-    Private Shared Sub Byte_(ByVal t As terminale_comunicazione, ByVal ParamArray b() As Integer)
+    Private Shared Sub Riempi_byte(ByVal t As terminale_comunicazione, ByVal ParamArray b() As Integer)
         t.cnt.Text = b.Length.ToString()
         For i As Integer = 0 To b.Length - 1
             CType(t.Panel_multi.Controls.Find("bite" & i, True)(0), TextBox).Text = b(i).ToString()
@@ -37,7 +37,7 @@ Public Class TerminalTests
         Using modulo As StandIn = Programma.Modulo("DAT3016", linea)
             Dim t = Terminale()
             Assert.Contains(" 01 06 00 1E 12 34", Invia(t, 6, 30, &H1234))
-            Assert.Contains(" 01 10 00 1F 00 02", Invia(t, 8, 31, 2, Sub() Byte_(t, &HAB, &HCD, 0, 7)))
+            Assert.Contains(" 01 10 00 1F 00 02", Invia(t, 8, 31, 2, Sub() Riempi_byte(t, &HAB, &HCD, 0, 7)))
             Assert.Contains(" 01 03 06 12 34 AB CD 00 07", Invia(t, 3, 30, 3))
             Assert.Contains(" 01 04 02 AB CD", Invia(t, 4, 31, 1))
             Assert.Contains(" 01 0F 00 00 00 0A", Invia(t, 7, 0, 0,
@@ -66,7 +66,7 @@ Public Class TerminalTests
                     Sub()
                         t.start_r_w23.Text = "32"
                         t.numero_r_w23.Text = "1"
-                        Byte_(t, 0, 9)
+                        Riempi_byte(t, 0, 9)
                     End Sub))
             End If
         End Using
