@@ -29,7 +29,7 @@ Public Class terminale_comunicazione
 
             inizializza()
 
-            .indirizzo_ter = Val(addr.Text.ToString())
+            .indirizzo_ter = Val(addr.Text)
 
             ' Combo index 0 is the prompt and indexes 1 to 6 equal the function codes. Indexes 7,
             ' 8 and 9 are offset below to codes 15, 16 and 23, so the order of the items added on
@@ -39,17 +39,17 @@ Public Class terminale_comunicazione
                     comando.funzion_ter = Sel_funz_combo.SelectedIndex
                     ' The start address is split into high and low bytes; for example, 300 gives
                     ' high 1 and low 44.
-                    .start_hi_ter = Int(Val(start_r.Text.ToString()) / 256)
-                    .start_low_ter = Val(start_r.Text.ToString()) - .start_hi_ter * 256
-                    regs = Val(numero_r.Text.ToString())
+                    .start_hi_ter = Int(Val(start_r.Text) / 256)
+                    .start_low_ter = Val(start_r.Text) - .start_hi_ter * 256
+                    regs = Val(numero_r.Text)
                     ' Read and single-write requests carry no byte count. Zeroing the counter
                     ' keeps the counter check further down from refusing them.
                     cnt.Text = "0"
                 Case 1, 2
                     comando.funzion_ter = Sel_funz_combo.SelectedIndex
-                    .start_hi_ter = Int(Val(start_r.Text.ToString()) / 256)
-                    .start_low_ter = Val(start_r.Text.ToString()) - .start_hi_ter * 256
-                    regs = Val(numero_r.Text.ToString())
+                    .start_hi_ter = Int(Val(start_r.Text) / 256)
+                    .start_low_ter = Val(start_r.Text) - .start_hi_ter * 256
+                    regs = Val(numero_r.Text)
                     cnt.Text = "0"
                     ' Only 16 check boxes show the result, so coil and input reads are limited to
                     ' 1 to 16. Val of empty or non-numeric text is 0 and is refused here too.
@@ -66,8 +66,8 @@ Public Class terminale_comunicazione
                 Case 7
                     numero_r.Enabled = True
                     comando.funzion_ter = Sel_funz_combo.SelectedIndex + 8
-                    .start_hi_ter = Int(Val(start_r.Text.ToString()) / 256)
-                    .start_low_ter = Val(start_r.Text.ToString()) - .start_hi_ter * 256
+                    .start_hi_ter = Int(Val(start_r.Text) / 256)
+                    .start_low_ter = Val(start_r.Text) - .start_hi_ter * 256
                     ' Each ticked box adds its bit weight, from CheckBox1 as bit 0 up to
                     ' CheckBox16 as bit 15. Ticking boxes 1 and 3 gives 5. Boxes past the coil
                     ' count are unticked by numero_c_TextChanged, so they add nothing.
@@ -125,19 +125,19 @@ Public Class terminale_comunicazione
                 ' from cnt, both typed by the user; two bytes make one register.
                 Case 8
                     comando.funzion_ter = Sel_funz_combo.SelectedIndex + 8
-                    .start_hi_ter = Int(Val(start_r.Text.ToString()) / 256)
-                    .start_low_ter = Val(start_r.Text.ToString()) - .start_hi_ter * 256
-                    regs = Val(numero_r.Text.ToString())
+                    .start_hi_ter = Int(Val(start_r.Text) / 256)
+                    .start_low_ter = Val(start_r.Text) - .start_hi_ter * 256
+                    regs = Val(numero_r.Text)
                 ' Read/write registers uses numero_r for the read quantity, and start_r_w23 and
                 ' numero_r_w23 for the write start and quantity.
                 Case 9
                     comando.funzion_ter = Sel_funz_combo.SelectedIndex + 14
-                    comando.start_hi_ter = Int(Val(start_r.Text.ToString()) / 256)
-                    comando.start_low_ter = Val(start_r.Text.ToString()) - .start_hi_ter * 256
-                    regs = Val(numero_r.Text.ToString())
-                    comando.start_hi_ter_w23 = Int(Val(start_r_w23.Text.ToString()) / 256)
-                    comando.start_low_ter_w23 = Val(start_r_w23.Text.ToString()) - .start_hi_ter_w23 * 256
-                    valore_w23 = Val(numero_r_w23.Text.ToString())
+                    comando.start_hi_ter = Int(Val(start_r.Text) / 256)
+                    comando.start_low_ter = Val(start_r.Text) - .start_hi_ter * 256
+                    regs = Val(numero_r.Text)
+                    comando.start_hi_ter_w23 = Int(Val(start_r_w23.Text) / 256)
+                    comando.start_low_ter_w23 = Val(start_r_w23.Text) - .start_hi_ter_w23 * 256
+                    valore_w23 = Val(numero_r_w23.Text)
             End Select
             ' Values above 65535 do not fit a 16-bit field and are refused before the high and low
             ' boxes are touched.
@@ -152,20 +152,20 @@ Public Class terminale_comunicazione
                     Case 6
                         If (regs) >= 0 Then
                             n_reg_h.Text = Int(regs / 256)
-                            nreg_l.Text = regs - Val(n_reg_h.Text.ToString()) * 256
+                            nreg_l.Text = regs - Val(n_reg_h.Text) * 256
                         Else
                             ' Write single register accepts a negative value and stores its 16-bit
                             ' two's complement. For example, -300 becomes 65236, sent as high 254
                             ' and low 212.
                             regs = 2 ^ 16 - (-regs)
                             n_reg_h.Text = Int(regs / 256)
-                            nreg_l.Text = regs - Val(n_reg_h.Text.ToString()) * 256
+                            nreg_l.Text = regs - Val(n_reg_h.Text) * 256
                         End If
                     Case Else
                         ' Every other function refuses a negative value instead of wrapping it.
                         If (regs) >= 0 Then
                             n_reg_h.Text = Int(regs / 256)
-                            nreg_l.Text = regs - Val(n_reg_h.Text.ToString()) * 256
+                            nreg_l.Text = regs - Val(n_reg_h.Text) * 256
                         Else
                             If lingua_i Then
                                 MsgBox("Errore: il valore inserito deve essere maggiore di 0", vbExclamation)
@@ -188,16 +188,16 @@ Public Class terminale_comunicazione
                         ' For write single coil the low box goes to the high byte on purpose. The
                         ' ON button puts 255 in numero_r, which splits into n_reg_h 0 and nreg_l
                         ' 255, and this swap sends 255 then 0 (FF 00). OFF sends 0 then 0.
-                        .n_reg_hi_ter = Val(nreg_l.Text.ToString())
-                        .n_reg_low_ter = Val(n_reg_h.Text.ToString())
+                        .n_reg_hi_ter = Val(nreg_l.Text)
+                        .n_reg_low_ter = Val(n_reg_h.Text)
                     Case 15
                         ' For function 15 the quantity is the coil count from numero_c, because
                         ' numero_r now holds the bit pattern built from the check boxes.
-                        comando.n_reg_hi_ter = Int(Val(numero_c.Text.ToString) / 256).ToString()
-                        comando.n_reg_low_ter = (Val(numero_c.Text.ToString) - .n_reg_hi_ter * 256).ToString()
+                        comando.n_reg_hi_ter = Int(Val(numero_c.Text) / 256).ToString()
+                        comando.n_reg_low_ter = (Val(numero_c.Text) - .n_reg_hi_ter * 256).ToString()
                     Case Else
-                        .n_reg_low_ter = Val(nreg_l.Text.ToString())
-                        .n_reg_hi_ter = Val(n_reg_h.Text.ToString())
+                        .n_reg_low_ter = Val(nreg_l.Text)
+                        .n_reg_hi_ter = Val(n_reg_h.Text)
                 End Select
 
                 If comando.funzion_ter = 15 Then
@@ -205,7 +205,7 @@ Public Class terminale_comunicazione
                     ' The byte count follows the coil count: up to 8 coils fit in one byte, and 9
                     ' to 16 need two. bite0 takes the low byte of the pattern and bite1 the high
                     ' one, so pattern 261 gives bite1 1 and bite0 5.
-                    If Val(numero_c.Text.ToString()) > 8 Then
+                    If Val(numero_c.Text) > 8 Then
                         cnt.Text = "2"
                         bite1.Text = Int(numero_bit_1 / 256).ToString()
                         bite0.Text = (numero_bit_1 - (Val(bite1.Text) * 256)).ToString()
@@ -224,39 +224,39 @@ Public Class terminale_comunicazione
                 End If
 
                 ' All 32 data boxes are copied on every send, whatever the function.
-                .byte_count_ter = Val(cnt.Text.ToString())
-                .bite_val(0) = Val(bite0.Text.ToString())
-                .bite_val(1) = Val(bite1.Text.ToString())
-                .bite_val(2) = Val(bite2.Text.ToString())
-                .bite_val(3) = Val(bite3.Text.ToString())
-                .bite_val(4) = Val(bite4.Text.ToString())
-                .bite_val(5) = Val(bite5.Text.ToString())
-                .bite_val(6) = Val(bite6.Text.ToString())
-                .bite_val(7) = Val(bite7.Text.ToString())
-                .bite_val(8) = Val(bite8.Text.ToString())
-                .bite_val(9) = Val(bite9.Text.ToString())
-                .bite_val(10) = Val(bite10.Text.ToString())
-                .bite_val(11) = Val(bite11.Text.ToString())
-                .bite_val(12) = Val(bite12.Text.ToString())
-                .bite_val(13) = Val(bite13.Text.ToString())
-                .bite_val(14) = Val(bite14.Text.ToString())
-                .bite_val(15) = Val(bite15.Text.ToString())
-                .bite_val(16) = Val(bite16.Text.ToString())
-                .bite_val(17) = Val(bite17.Text.ToString())
-                .bite_val(18) = Val(bite18.Text.ToString())
-                .bite_val(19) = Val(bite19.Text.ToString())
-                .bite_val(20) = Val(bite20.Text.ToString())
-                .bite_val(21) = Val(bite21.Text.ToString())
-                .bite_val(22) = Val(bite22.Text.ToString())
-                .bite_val(23) = Val(bite23.Text.ToString())
-                .bite_val(24) = Val(bite24.Text.ToString())
-                .bite_val(25) = Val(bite25.Text.ToString())
-                .bite_val(26) = Val(bite26.Text.ToString())
-                .bite_val(27) = Val(bite27.Text.ToString())
-                .bite_val(28) = Val(bite28.Text.ToString())
-                .bite_val(29) = Val(bite29.Text.ToString())
-                .bite_val(30) = Val(bite30.Text.ToString())
-                .bite_val(31) = Val(bite31.Text.ToString())
+                .byte_count_ter = Val(cnt.Text)
+                .bite_val(0) = Val(bite0.Text)
+                .bite_val(1) = Val(bite1.Text)
+                .bite_val(2) = Val(bite2.Text)
+                .bite_val(3) = Val(bite3.Text)
+                .bite_val(4) = Val(bite4.Text)
+                .bite_val(5) = Val(bite5.Text)
+                .bite_val(6) = Val(bite6.Text)
+                .bite_val(7) = Val(bite7.Text)
+                .bite_val(8) = Val(bite8.Text)
+                .bite_val(9) = Val(bite9.Text)
+                .bite_val(10) = Val(bite10.Text)
+                .bite_val(11) = Val(bite11.Text)
+                .bite_val(12) = Val(bite12.Text)
+                .bite_val(13) = Val(bite13.Text)
+                .bite_val(14) = Val(bite14.Text)
+                .bite_val(15) = Val(bite15.Text)
+                .bite_val(16) = Val(bite16.Text)
+                .bite_val(17) = Val(bite17.Text)
+                .bite_val(18) = Val(bite18.Text)
+                .bite_val(19) = Val(bite19.Text)
+                .bite_val(20) = Val(bite20.Text)
+                .bite_val(21) = Val(bite21.Text)
+                .bite_val(22) = Val(bite22.Text)
+                .bite_val(23) = Val(bite23.Text)
+                .bite_val(24) = Val(bite24.Text)
+                .bite_val(25) = Val(bite25.Text)
+                .bite_val(26) = Val(bite26.Text)
+                .bite_val(27) = Val(bite27.Text)
+                .bite_val(28) = Val(bite28.Text)
+                .bite_val(29) = Val(bite29.Text)
+                .bite_val(30) = Val(bite30.Text)
+                .bite_val(31) = Val(bite31.Text)
 
                 ' These checks run after comando is filled, so a refused request leaves its fields
                 ' in comando but sends nothing. Only addresses 1 to 247 pass.
@@ -306,7 +306,7 @@ Public Class terminale_comunicazione
                         crc2_value.Text = .crc2.ToString()
                     Else
                         ' The LRC is shown as two hex digits.
-                        lrc_value.Text = dectohex(.lrc, 2).ToString()
+                        lrc_value.Text = dectohex(.lrc, 2)
                     End If
                     If abilita_tcp = False Then
                         seriale()
@@ -448,94 +448,94 @@ Public Class terminale_comunicazione
                         ' Each label under a box shows the address of that coil, start_r plus its
                         ' position. It is blank past the number of coils read.
                         If regs >= 1 Then
-                            Label49.Text = Val(start_r.Text.ToString()).ToString()
+                            Label49.Text = Val(start_r.Text).ToString()
                         Else
                             Label49.Text = ""
                         End If
                         If regs >= 2 Then
-                            Label50.Text = (Val(start_r.Text.ToString()) + 1D).ToString()
+                            Label50.Text = (Val(start_r.Text) + 1D).ToString()
                         Else
                             Label50.Text = ""
                         End If
                         If regs >= 3 Then
-                            Label51.Text = (Val(start_r.Text.ToString()) + 2D).ToString()
+                            Label51.Text = (Val(start_r.Text) + 2D).ToString()
                         Else
                             Label51.Text = ""
                         End If
 
                         If regs >= 4 Then
-                            Label52.Text = (Val(start_r.Text.ToString()) + 3D).ToString()
+                            Label52.Text = (Val(start_r.Text) + 3D).ToString()
                         Else
                             Label52.Text = ""
                         End If
 
 
                         If regs >= 5 Then
-                            Label53.Text = (Val(start_r.Text.ToString()) + 4D).ToString()
+                            Label53.Text = (Val(start_r.Text) + 4D).ToString()
                         Else
                             Label53.Text = ""
                         End If
 
                         If regs >= 6 Then
-                            Label54.Text = (Val(start_r.Text.ToString()) + 5D).ToString()
+                            Label54.Text = (Val(start_r.Text) + 5D).ToString()
                         Else
                             Label54.Text = ""
                         End If
                         If regs >= 7 Then
-                            Label55.Text = (Val(start_r.Text.ToString()) + 6D).ToString()
+                            Label55.Text = (Val(start_r.Text) + 6D).ToString()
                         Else
                             Label55.Text = ""
                         End If
                         If regs >= 8 Then
-                            Label56.Text = (Val(start_r.Text.ToString()) + 7D).ToString()
+                            Label56.Text = (Val(start_r.Text) + 7D).ToString()
                         Else
                             Label56.Text = ""
                         End If
 
                         If regs >= 9 Then
-                            Label57.Text = (Val(start_r.Text.ToString()) + 8D).ToString()
+                            Label57.Text = (Val(start_r.Text) + 8D).ToString()
                         Else
                             Label57.Text = ""
                         End If
                         If regs >= 10 Then
-                            Label58.Text = (Val(start_r.Text.ToString()) + 9D).ToString()
+                            Label58.Text = (Val(start_r.Text) + 9D).ToString()
                         Else
                             Label58.Text = ""
                         End If
                         If regs >= 11 Then
-                            Label59.Text = (Val(start_r.Text.ToString()) + 10D).ToString()
+                            Label59.Text = (Val(start_r.Text) + 10D).ToString()
                         Else
                             Label59.Text = ""
                         End If
 
                         If regs >= 12 Then
-                            Label60.Text = (Val(start_r.Text.ToString()) + 11D).ToString()
+                            Label60.Text = (Val(start_r.Text) + 11D).ToString()
                         Else
                             Label60.Text = ""
                         End If
 
 
                         If regs >= 13 Then
-                            Label61.Text = (Val(start_r.Text.ToString()) + 12D).ToString()
+                            Label61.Text = (Val(start_r.Text) + 12D).ToString()
                         Else
                             Label61.Text = ""
                         End If
 
                         If regs >= 14 Then
-                            Label62.Text = (Val(start_r.Text.ToString()) + 13D).ToString()
+                            Label62.Text = (Val(start_r.Text) + 13D).ToString()
                         Else
                             Label62.Text = ""
                         End If
 
                         If regs >= 15 Then
-                            Label63.Text = (Val(start_r.Text.ToString()) + 14D).ToString()
+                            Label63.Text = (Val(start_r.Text) + 14D).ToString()
                         Else
                             Label63.Text = ""
                         End If
 
 
                         If regs >= 16 Then
-                            Label64.Text = (Val(start_r.Text.ToString()) + 15D).ToString()
+                            Label64.Text = (Val(start_r.Text) + 15D).ToString()
                         Else
                             Label64.Text = ""
                         End If
@@ -878,52 +878,52 @@ errore:
             CheckBox14.Enabled = False
             CheckBox15.Enabled = False
             CheckBox16.Enabled = False
-            If Val(numero_c.Text.ToString()) >= 1 Then
+            If Val(numero_c.Text) >= 1 Then
                 CheckBox1.Enabled = True
             End If
-            If Val(numero_c.Text.ToString()) >= 2 Then
+            If Val(numero_c.Text) >= 2 Then
                 CheckBox2.Enabled = True
             End If
-            If Val(numero_c.Text.ToString()) >= 3 Then
+            If Val(numero_c.Text) >= 3 Then
                 CheckBox3.Enabled = True
             End If
-            If Val(numero_c.Text.ToString()) >= 4 Then
+            If Val(numero_c.Text) >= 4 Then
                 CheckBox4.Enabled = True
             End If
-            If Val(numero_c.Text.ToString()) >= 5 Then
+            If Val(numero_c.Text) >= 5 Then
                 CheckBox5.Enabled = True
             End If
-            If Val(numero_c.Text.ToString()) >= 6 Then
+            If Val(numero_c.Text) >= 6 Then
                 CheckBox6.Enabled = True
             End If
-            If Val(numero_c.Text.ToString()) >= 7 Then
+            If Val(numero_c.Text) >= 7 Then
                 CheckBox7.Enabled = True
             End If
-            If Val(numero_c.Text.ToString()) >= 8 Then
+            If Val(numero_c.Text) >= 8 Then
                 CheckBox8.Enabled = True
             End If
-            If Val(numero_c.Text.ToString()) >= 9 Then
+            If Val(numero_c.Text) >= 9 Then
                 CheckBox9.Enabled = True
             End If
-            If Val(numero_c.Text.ToString()) >= 10 Then
+            If Val(numero_c.Text) >= 10 Then
                 CheckBox10.Enabled = True
             End If
-            If Val(numero_c.Text.ToString()) >= 11 Then
+            If Val(numero_c.Text) >= 11 Then
                 CheckBox11.Enabled = True
             End If
-            If Val(numero_c.Text.ToString()) >= 12 Then
+            If Val(numero_c.Text) >= 12 Then
                 CheckBox12.Enabled = True
             End If
-            If Val(numero_c.Text.ToString()) >= 13 Then
+            If Val(numero_c.Text) >= 13 Then
                 CheckBox13.Enabled = True
             End If
-            If Val(numero_c.Text.ToString()) >= 14 Then
+            If Val(numero_c.Text) >= 14 Then
                 CheckBox14.Enabled = True
             End If
-            If Val(numero_c.Text.ToString()) >= 15 Then
+            If Val(numero_c.Text) >= 15 Then
                 CheckBox15.Enabled = True
             End If
-            If Val(numero_c.Text.ToString()) >= 16 Then
+            If Val(numero_c.Text) >= 16 Then
                 CheckBox16.Enabled = True
             End If
 
@@ -931,7 +931,7 @@ errore:
             ' Labels follow start_r only when numero_c changes; editing start_r alone does not
             ' refresh them here.
             If CheckBox1.Enabled = True Then
-                Label49.Text = Val(start_r.Text.ToString()).ToString()
+                Label49.Text = Val(start_r.Text).ToString()
             Else
                 ' A box past the count is unticked, so its bit cannot reach the pattern built in
                 ' send_term_Click.
@@ -939,94 +939,94 @@ errore:
                 Label49.Text = ""
             End If
             If CheckBox2.Enabled = True Then
-                Label50.Text = (Val(start_r.Text.ToString()) + 1D).ToString()
+                Label50.Text = (Val(start_r.Text) + 1D).ToString()
             Else
                 CheckBox2.Checked = False
                 Label50.Text = ""
             End If
 
             If CheckBox3.Enabled = True Then
-                Label51.Text = (Val(start_r.Text.ToString()) + 2D).ToString()
+                Label51.Text = (Val(start_r.Text) + 2D).ToString()
             Else
                 CheckBox3.Checked = False
                 Label51.Text = ""
             End If
 
             If CheckBox4.Enabled = True Then
-                Label52.Text = (Val(start_r.Text.ToString()) + 3D).ToString()
+                Label52.Text = (Val(start_r.Text) + 3D).ToString()
             Else
                 CheckBox4.Checked = False
                 Label52.Text = ""
             End If
             If CheckBox5.Enabled = True Then
-                Label53.Text = (Val(start_r.Text.ToString()) + 4D).ToString()
+                Label53.Text = (Val(start_r.Text) + 4D).ToString()
             Else
                 CheckBox5.Checked = False
                 Label53.Text = ""
             End If
             If CheckBox6.Enabled = True Then
-                Label54.Text = (Val(start_r.Text.ToString()) + 5D).ToString()
+                Label54.Text = (Val(start_r.Text) + 5D).ToString()
             Else
                 CheckBox6.Checked = False
                 Label54.Text = ""
             End If
 
             If CheckBox7.Enabled = True Then
-                Label55.Text = (Val(start_r.Text.ToString()) + 6D).ToString()
+                Label55.Text = (Val(start_r.Text) + 6D).ToString()
             Else
                 CheckBox7.Checked = False
                 Label55.Text = ""
             End If
             If CheckBox8.Enabled = True Then
-                Label56.Text = (Val(start_r.Text.ToString()) + 7D).ToString()
+                Label56.Text = (Val(start_r.Text) + 7D).ToString()
             Else
                 CheckBox8.Checked = False
                 Label56.Text = ""
             End If
             If CheckBox9.Enabled = True Then
-                Label57.Text = (Val(start_r.Text.ToString()) + 8D).ToString()
+                Label57.Text = (Val(start_r.Text) + 8D).ToString()
             Else
                 CheckBox9.Checked = False
                 Label57.Text = ""
             End If
             If CheckBox10.Enabled = True Then
-                Label58.Text = (Val(start_r.Text.ToString()) + 9D).ToString()
+                Label58.Text = (Val(start_r.Text) + 9D).ToString()
             Else
                 CheckBox10.Checked = False
                 Label58.Text = ""
             End If
             If CheckBox11.Enabled = True Then
-                Label59.Text = (Val(start_r.Text.ToString()) + 10D).ToString()
+                Label59.Text = (Val(start_r.Text) + 10D).ToString()
             Else
                 CheckBox11.Checked = False
                 Label59.Text = ""
             End If
             If CheckBox12.Enabled = True Then
-                Label60.Text = (Val(start_r.Text.ToString()) + 11D).ToString()
+                Label60.Text = (Val(start_r.Text) + 11D).ToString()
             Else
                 CheckBox12.Checked = False
                 Label60.Text = ""
             End If
             If CheckBox13.Enabled = True Then
-                Label61.Text = (Val(start_r.Text.ToString()) + 12D).ToString()
+                Label61.Text = (Val(start_r.Text) + 12D).ToString()
             Else
                 CheckBox13.Checked = False
                 Label61.Text = ""
             End If
             If CheckBox14.Enabled = True Then
-                Label62.Text = (Val(start_r.Text.ToString()) + 13D).ToString()
+                Label62.Text = (Val(start_r.Text) + 13D).ToString()
             Else
                 CheckBox14.Checked = False
                 Label62.Text = ""
             End If
             If CheckBox15.Enabled = True Then
-                Label63.Text = (Val(start_r.Text.ToString()) + 14D).ToString()
+                Label63.Text = (Val(start_r.Text) + 14D).ToString()
             Else
                 CheckBox15.Checked = False
                 Label63.Text = ""
             End If
             If CheckBox16.Enabled = True Then
-                Label64.Text = (Val(start_r.Text.ToString()) + 15D).ToString()
+                Label64.Text = (Val(start_r.Text) + 15D).ToString()
             Else
                 CheckBox16.Checked = False
                 Label64.Text = ""
