@@ -23,8 +23,8 @@ Public Class terminale_comunicazione
 
         '''' tutti numari come SNGL
         With comando
-            Dim intero As Single
-            Dim numero_bit_1 As Single
+            Dim stato_coil As Single
+            Dim valore_coil As Single
             .byte_count_ter = 0
 
             inizializza()
@@ -72,55 +72,55 @@ Public Class terminale_comunicazione
                     ' CheckBox16 as bit 15. Ticking boxes 1 and 3 gives 5. Boxes past the coil
                     ' count are unticked by numero_c_TextChanged, so they add nothing.
                     If CheckBox1.Checked = True Then
-                        numero_bit_1 = numero_bit_1 + 1
+                        valore_coil = valore_coil + 1
                     End If
                     If CheckBox2.Checked = True Then
-                        numero_bit_1 = numero_bit_1 + 2
+                        valore_coil = valore_coil + 2
                     End If
                     If CheckBox3.Checked = True Then
-                        numero_bit_1 = numero_bit_1 + 4
+                        valore_coil = valore_coil + 4
                     End If
                     If CheckBox4.Checked = True Then
-                        numero_bit_1 = numero_bit_1 + 8
+                        valore_coil = valore_coil + 8
                     End If
                     If CheckBox5.Checked = True Then
-                        numero_bit_1 = numero_bit_1 + 16
+                        valore_coil = valore_coil + 16
                     End If
                     If CheckBox6.Checked = True Then
-                        numero_bit_1 = numero_bit_1 + 32
+                        valore_coil = valore_coil + 32
                     End If
                     If CheckBox7.Checked = True Then
-                        numero_bit_1 = numero_bit_1 + 64
+                        valore_coil = valore_coil + 64
                     End If
                     If CheckBox8.Checked = True Then
-                        numero_bit_1 = numero_bit_1 + 128
+                        valore_coil = valore_coil + 128
                     End If
                     If CheckBox9.Checked = True Then
-                        numero_bit_1 = numero_bit_1 + 256
+                        valore_coil = valore_coil + 256
                     End If
                     If CheckBox10.Checked = True Then
-                        numero_bit_1 = numero_bit_1 + 512
+                        valore_coil = valore_coil + 512
                     End If
                     If CheckBox11.Checked = True Then
-                        numero_bit_1 = numero_bit_1 + 1024
+                        valore_coil = valore_coil + 1024
                     End If
                     If CheckBox12.Checked = True Then
-                        numero_bit_1 = numero_bit_1 + 2048
+                        valore_coil = valore_coil + 2048
                     End If
                     If CheckBox13.Checked = True Then
-                        numero_bit_1 = numero_bit_1 + 4096
+                        valore_coil = valore_coil + 4096
                     End If
                     If CheckBox14.Checked = True Then
-                        numero_bit_1 = numero_bit_1 + 8192
+                        valore_coil = valore_coil + 8192
                     End If
                     If CheckBox15.Checked = True Then
-                        numero_bit_1 = numero_bit_1 + 16384
+                        valore_coil = valore_coil + 16384
                     End If
                     If CheckBox16.Checked = True Then
-                        numero_bit_1 = numero_bit_1 + 32768
+                        valore_coil = valore_coil + 32768
                     End If
-                    regs = numero_bit_1
-                    numero_r.Text = numero_bit_1.ToString()
+                    regs = valore_coil
+                    numero_r.Text = valore_coil.ToString()
                 ' Write multiple registers takes its data from the byte boxes and its byte count
                 ' from cnt, both typed by the user; two bytes make one register.
                 Case 8
@@ -207,12 +207,12 @@ Public Class terminale_comunicazione
                     ' one, so pattern 261 gives bite1 1 and bite0 5.
                     If Val(numero_c.Text) > 8 Then
                         cnt.Text = "2"
-                        bite1.Text = Int(numero_bit_1 / 256).ToString()
-                        bite0.Text = (numero_bit_1 - (Val(bite1.Text) * 256)).ToString()
+                        bite1.Text = Int(valore_coil / 256).ToString()
+                        bite0.Text = (valore_coil - (Val(bite1.Text) * 256)).ToString()
                     Else
                         cnt.Text = "1"
                         bite1.Text = "0"
-                        bite0.Text = numero_bit_1.ToString()
+                        bite0.Text = valore_coil.ToString()
                     End If
                 End If
 
@@ -328,38 +328,38 @@ Public Class terminale_comunicazione
                         If regs <= 8 Then
                             ' Index 3 is the first data byte of the reply, after address, function
                             ' and byte count. Its bit 0 is the first coil requested.
-                            intero = Val(dati_ricevuti(3))
-                            If (intero And 1D) = 1D Then
+                            stato_coil = Val(dati_ricevuti(3))
+                            If (stato_coil And 1D) = 1D Then
                                 CheckBox1.Checked = True
                             Else : CheckBox1.Checked = False
                             End If
-                            If (intero And 2D) = 2D Then
+                            If (stato_coil And 2D) = 2D Then
                                 CheckBox2.Checked = True
                             Else : CheckBox2.Checked = False
                             End If
-                            If (intero And 4D) = 4D Then
+                            If (stato_coil And 4D) = 4D Then
                                 CheckBox3.Checked = True
                             Else : CheckBox3.Checked = False
                             End If
-                            If (intero And 8D) = 8D Then
+                            If (stato_coil And 8D) = 8D Then
                                 CheckBox4.Checked = True
                             Else : CheckBox4.Checked = False
                             End If
-                            If (intero And 16D) = 16D Then
+                            If (stato_coil And 16D) = 16D Then
                                 CheckBox5.Checked = True
                             Else : CheckBox5.Checked = False
                             End If
 
-                            If (intero And 32D) = 32D Then
+                            If (stato_coil And 32D) = 32D Then
                                 CheckBox6.Checked = True
                             Else : CheckBox6.Checked = False
                             End If
 
-                            If (intero And 64D) = 64D Then
+                            If (stato_coil And 64D) = 64D Then
                                 CheckBox7.Checked = True
                             Else : CheckBox7.Checked = False
                             End If
-                            If (intero And 128D) = 128D Then
+                            If (stato_coil And 128D) = 128D Then
                                 CheckBox8.Checked = True
                             Else : CheckBox8.Checked = False
                             End If
@@ -379,68 +379,68 @@ Public Class terminale_comunicazione
                             ' With more than 8 coils the second data byte carries coils 9 to 16,
                             ' so it is weighted by 256. Data bytes 5 and 1 give 261, which ticks
                             ' boxes 1, 3 and 9.
-                            intero = Val(dati_ricevuti(4)) * 256D + Val(dati_ricevuti(3))
-                            If (intero And 1D) = 1D Then
+                            stato_coil = Val(dati_ricevuti(4)) * 256D + Val(dati_ricevuti(3))
+                            If (stato_coil And 1D) = 1D Then
                                 CheckBox1.Checked = True
                             Else : CheckBox1.Checked = False
                             End If
-                            If (intero And 2D) = 2D Then
+                            If (stato_coil And 2D) = 2D Then
                                 CheckBox2.Checked = True
                             Else : CheckBox2.Checked = False
                             End If
-                            If (intero And 4D) = 4D Then
+                            If (stato_coil And 4D) = 4D Then
                                 CheckBox3.Checked = True
                             Else : CheckBox3.Checked = False
                             End If
-                            If (intero And 8D) = 8D Then
+                            If (stato_coil And 8D) = 8D Then
                                 CheckBox4.Checked = True
                             Else : CheckBox4.Checked = False
                             End If
-                            If (intero And 16D) = 16D Then
+                            If (stato_coil And 16D) = 16D Then
                                 CheckBox5.Checked = True
                             Else : CheckBox5.Checked = False
                             End If
-                            If (intero And 32D) = 32D Then
+                            If (stato_coil And 32D) = 32D Then
                                 CheckBox6.Checked = True
                             Else : CheckBox6.Checked = False
                             End If
-                            If (intero And 64D) = 64D Then
+                            If (stato_coil And 64D) = 64D Then
                                 CheckBox7.Checked = True
                             Else : CheckBox7.Checked = False
                             End If
-                            If (intero And 128D) = 128D Then
+                            If (stato_coil And 128D) = 128D Then
                                 CheckBox8.Checked = True
                             Else : CheckBox8.Checked = False
                             End If
-                            If (intero And 256D) = 256D Then
+                            If (stato_coil And 256D) = 256D Then
                                 CheckBox9.Checked = True
                             Else : CheckBox9.Checked = False
                             End If
-                            If (intero And 512D) = 512D Then
+                            If (stato_coil And 512D) = 512D Then
                                 CheckBox10.Checked = True
                             Else : CheckBox10.Checked = False
                             End If
-                            If (intero And 1024D) = 1024D Then
+                            If (stato_coil And 1024D) = 1024D Then
                                 CheckBox11.Checked = True
                             Else : CheckBox11.Checked = False
                             End If
-                            If (intero And 2048D) = 2048D Then
+                            If (stato_coil And 2048D) = 2048D Then
                                 CheckBox12.Checked = True
                             Else : CheckBox12.Checked = False
                             End If
-                            If (intero And 4096D) = 4096D Then
+                            If (stato_coil And 4096D) = 4096D Then
                                 CheckBox13.Checked = True
                             Else : CheckBox13.Checked = False
                             End If
-                            If (intero And 8192D) = 8192D Then
+                            If (stato_coil And 8192D) = 8192D Then
                                 CheckBox14.Checked = True
                             Else : CheckBox14.Checked = False
                             End If
-                            If (intero And 16384D) = 16384D Then
+                            If (stato_coil And 16384D) = 16384D Then
                                 CheckBox15.Checked = True
                             Else : CheckBox15.Checked = False
                             End If
-                            If (intero And 32768D) = 32768D Then
+                            If (stato_coil And 32768D) = 32768D Then
                                 CheckBox16.Checked = True
                             Else : CheckBox16.Checked = False
                             End If
