@@ -329,37 +329,37 @@ Public Class terminale_comunicazione
                             ' Index 3 is the first data byte of the reply, after address, function
                             ' and byte count. Its bit 0 is the first coil requested.
                             stato_coil = Val(dati_ricevuti(3))
-                            If (stato_coil And 1D) = 1D Then
+                            If (stato_coil And 1) = 1 Then
                                 CheckBox1.Checked = True
                             Else : CheckBox1.Checked = False
                             End If
-                            If (stato_coil And 2D) = 2D Then
+                            If (stato_coil And 2) = 2 Then
                                 CheckBox2.Checked = True
                             Else : CheckBox2.Checked = False
                             End If
-                            If (stato_coil And 4D) = 4D Then
+                            If (stato_coil And 4) = 4 Then
                                 CheckBox3.Checked = True
                             Else : CheckBox3.Checked = False
                             End If
-                            If (stato_coil And 8D) = 8D Then
+                            If (stato_coil And 8) = 8 Then
                                 CheckBox4.Checked = True
                             Else : CheckBox4.Checked = False
                             End If
-                            If (stato_coil And 16D) = 16D Then
+                            If (stato_coil And 16) = 16 Then
                                 CheckBox5.Checked = True
                             Else : CheckBox5.Checked = False
                             End If
 
-                            If (stato_coil And 32D) = 32D Then
+                            If (stato_coil And 32) = 32 Then
                                 CheckBox6.Checked = True
                             Else : CheckBox6.Checked = False
                             End If
 
-                            If (stato_coil And 64D) = 64D Then
+                            If (stato_coil And 64) = 64 Then
                                 CheckBox7.Checked = True
                             Else : CheckBox7.Checked = False
                             End If
-                            If (stato_coil And 128D) = 128D Then
+                            If (stato_coil And 128) = 128 Then
                                 CheckBox8.Checked = True
                             Else : CheckBox8.Checked = False
                             End If
@@ -379,68 +379,68 @@ Public Class terminale_comunicazione
                             ' With more than 8 coils the second data byte carries coils 9 to 16,
                             ' so it is weighted by 256. Data bytes 5 and 1 give 261, which ticks
                             ' boxes 1, 3 and 9.
-                            stato_coil = Val(dati_ricevuti(4)) * 256D + Val(dati_ricevuti(3))
-                            If (stato_coil And 1D) = 1D Then
+                            stato_coil = Val(dati_ricevuti(4)) * 256 + Val(dati_ricevuti(3))
+                            If (stato_coil And 1) = 1 Then
                                 CheckBox1.Checked = True
                             Else : CheckBox1.Checked = False
                             End If
-                            If (stato_coil And 2D) = 2D Then
+                            If (stato_coil And 2) = 2 Then
                                 CheckBox2.Checked = True
                             Else : CheckBox2.Checked = False
                             End If
-                            If (stato_coil And 4D) = 4D Then
+                            If (stato_coil And 4) = 4 Then
                                 CheckBox3.Checked = True
                             Else : CheckBox3.Checked = False
                             End If
-                            If (stato_coil And 8D) = 8D Then
+                            If (stato_coil And 8) = 8 Then
                                 CheckBox4.Checked = True
                             Else : CheckBox4.Checked = False
                             End If
-                            If (stato_coil And 16D) = 16D Then
+                            If (stato_coil And 16) = 16 Then
                                 CheckBox5.Checked = True
                             Else : CheckBox5.Checked = False
                             End If
-                            If (stato_coil And 32D) = 32D Then
+                            If (stato_coil And 32) = 32 Then
                                 CheckBox6.Checked = True
                             Else : CheckBox6.Checked = False
                             End If
-                            If (stato_coil And 64D) = 64D Then
+                            If (stato_coil And 64) = 64 Then
                                 CheckBox7.Checked = True
                             Else : CheckBox7.Checked = False
                             End If
-                            If (stato_coil And 128D) = 128D Then
+                            If (stato_coil And 128) = 128 Then
                                 CheckBox8.Checked = True
                             Else : CheckBox8.Checked = False
                             End If
-                            If (stato_coil And 256D) = 256D Then
+                            If (stato_coil And 256) = 256 Then
                                 CheckBox9.Checked = True
                             Else : CheckBox9.Checked = False
                             End If
-                            If (stato_coil And 512D) = 512D Then
+                            If (stato_coil And 512) = 512 Then
                                 CheckBox10.Checked = True
                             Else : CheckBox10.Checked = False
                             End If
-                            If (stato_coil And 1024D) = 1024D Then
+                            If (stato_coil And 1024) = 1024 Then
                                 CheckBox11.Checked = True
                             Else : CheckBox11.Checked = False
                             End If
-                            If (stato_coil And 2048D) = 2048D Then
+                            If (stato_coil And 2048) = 2048 Then
                                 CheckBox12.Checked = True
                             Else : CheckBox12.Checked = False
                             End If
-                            If (stato_coil And 4096D) = 4096D Then
+                            If (stato_coil And 4096) = 4096 Then
                                 CheckBox13.Checked = True
                             Else : CheckBox13.Checked = False
                             End If
-                            If (stato_coil And 8192D) = 8192D Then
+                            If (stato_coil And 8192) = 8192 Then
                                 CheckBox14.Checked = True
                             Else : CheckBox14.Checked = False
                             End If
-                            If (stato_coil And 16384D) = 16384D Then
+                            If (stato_coil And 16384) = 16384 Then
                                 CheckBox15.Checked = True
                             Else : CheckBox15.Checked = False
                             End If
-                            If (stato_coil And 32768D) = 32768D Then
+                            If (stato_coil And 32768) = 32768 Then
                                 CheckBox16.Checked = True
                             Else : CheckBox16.Checked = False
                             End If
@@ -453,89 +453,89 @@ Public Class terminale_comunicazione
                             Label49.Text = ""
                         End If
                         If regs >= 2 Then
-                            Label50.Text = (Val(start_r.Text) + 1D).ToString()
+                            Label50.Text = (Val(start_r.Text) + 1).ToString()
                         Else
                             Label50.Text = ""
                         End If
                         If regs >= 3 Then
-                            Label51.Text = (Val(start_r.Text) + 2D).ToString()
+                            Label51.Text = (Val(start_r.Text) + 2).ToString()
                         Else
                             Label51.Text = ""
                         End If
 
                         If regs >= 4 Then
-                            Label52.Text = (Val(start_r.Text) + 3D).ToString()
+                            Label52.Text = (Val(start_r.Text) + 3).ToString()
                         Else
                             Label52.Text = ""
                         End If
 
 
                         If regs >= 5 Then
-                            Label53.Text = (Val(start_r.Text) + 4D).ToString()
+                            Label53.Text = (Val(start_r.Text) + 4).ToString()
                         Else
                             Label53.Text = ""
                         End If
 
                         If regs >= 6 Then
-                            Label54.Text = (Val(start_r.Text) + 5D).ToString()
+                            Label54.Text = (Val(start_r.Text) + 5).ToString()
                         Else
                             Label54.Text = ""
                         End If
                         If regs >= 7 Then
-                            Label55.Text = (Val(start_r.Text) + 6D).ToString()
+                            Label55.Text = (Val(start_r.Text) + 6).ToString()
                         Else
                             Label55.Text = ""
                         End If
                         If regs >= 8 Then
-                            Label56.Text = (Val(start_r.Text) + 7D).ToString()
+                            Label56.Text = (Val(start_r.Text) + 7).ToString()
                         Else
                             Label56.Text = ""
                         End If
 
                         If regs >= 9 Then
-                            Label57.Text = (Val(start_r.Text) + 8D).ToString()
+                            Label57.Text = (Val(start_r.Text) + 8).ToString()
                         Else
                             Label57.Text = ""
                         End If
                         If regs >= 10 Then
-                            Label58.Text = (Val(start_r.Text) + 9D).ToString()
+                            Label58.Text = (Val(start_r.Text) + 9).ToString()
                         Else
                             Label58.Text = ""
                         End If
                         If regs >= 11 Then
-                            Label59.Text = (Val(start_r.Text) + 10D).ToString()
+                            Label59.Text = (Val(start_r.Text) + 10).ToString()
                         Else
                             Label59.Text = ""
                         End If
 
                         If regs >= 12 Then
-                            Label60.Text = (Val(start_r.Text) + 11D).ToString()
+                            Label60.Text = (Val(start_r.Text) + 11).ToString()
                         Else
                             Label60.Text = ""
                         End If
 
 
                         If regs >= 13 Then
-                            Label61.Text = (Val(start_r.Text) + 12D).ToString()
+                            Label61.Text = (Val(start_r.Text) + 12).ToString()
                         Else
                             Label61.Text = ""
                         End If
 
                         If regs >= 14 Then
-                            Label62.Text = (Val(start_r.Text) + 13D).ToString()
+                            Label62.Text = (Val(start_r.Text) + 13).ToString()
                         Else
                             Label62.Text = ""
                         End If
 
                         If regs >= 15 Then
-                            Label63.Text = (Val(start_r.Text) + 14D).ToString()
+                            Label63.Text = (Val(start_r.Text) + 14).ToString()
                         Else
                             Label63.Text = ""
                         End If
 
 
                         If regs >= 16 Then
-                            Label64.Text = (Val(start_r.Text) + 15D).ToString()
+                            Label64.Text = (Val(start_r.Text) + 15).ToString()
                         Else
                             Label64.Text = ""
                         End If
@@ -939,94 +939,94 @@ errore:
                 Label49.Text = ""
             End If
             If CheckBox2.Enabled = True Then
-                Label50.Text = (Val(start_r.Text) + 1D).ToString()
+                Label50.Text = (Val(start_r.Text) + 1).ToString()
             Else
                 CheckBox2.Checked = False
                 Label50.Text = ""
             End If
 
             If CheckBox3.Enabled = True Then
-                Label51.Text = (Val(start_r.Text) + 2D).ToString()
+                Label51.Text = (Val(start_r.Text) + 2).ToString()
             Else
                 CheckBox3.Checked = False
                 Label51.Text = ""
             End If
 
             If CheckBox4.Enabled = True Then
-                Label52.Text = (Val(start_r.Text) + 3D).ToString()
+                Label52.Text = (Val(start_r.Text) + 3).ToString()
             Else
                 CheckBox4.Checked = False
                 Label52.Text = ""
             End If
             If CheckBox5.Enabled = True Then
-                Label53.Text = (Val(start_r.Text) + 4D).ToString()
+                Label53.Text = (Val(start_r.Text) + 4).ToString()
             Else
                 CheckBox5.Checked = False
                 Label53.Text = ""
             End If
             If CheckBox6.Enabled = True Then
-                Label54.Text = (Val(start_r.Text) + 5D).ToString()
+                Label54.Text = (Val(start_r.Text) + 5).ToString()
             Else
                 CheckBox6.Checked = False
                 Label54.Text = ""
             End If
 
             If CheckBox7.Enabled = True Then
-                Label55.Text = (Val(start_r.Text) + 6D).ToString()
+                Label55.Text = (Val(start_r.Text) + 6).ToString()
             Else
                 CheckBox7.Checked = False
                 Label55.Text = ""
             End If
             If CheckBox8.Enabled = True Then
-                Label56.Text = (Val(start_r.Text) + 7D).ToString()
+                Label56.Text = (Val(start_r.Text) + 7).ToString()
             Else
                 CheckBox8.Checked = False
                 Label56.Text = ""
             End If
             If CheckBox9.Enabled = True Then
-                Label57.Text = (Val(start_r.Text) + 8D).ToString()
+                Label57.Text = (Val(start_r.Text) + 8).ToString()
             Else
                 CheckBox9.Checked = False
                 Label57.Text = ""
             End If
             If CheckBox10.Enabled = True Then
-                Label58.Text = (Val(start_r.Text) + 9D).ToString()
+                Label58.Text = (Val(start_r.Text) + 9).ToString()
             Else
                 CheckBox10.Checked = False
                 Label58.Text = ""
             End If
             If CheckBox11.Enabled = True Then
-                Label59.Text = (Val(start_r.Text) + 10D).ToString()
+                Label59.Text = (Val(start_r.Text) + 10).ToString()
             Else
                 CheckBox11.Checked = False
                 Label59.Text = ""
             End If
             If CheckBox12.Enabled = True Then
-                Label60.Text = (Val(start_r.Text) + 11D).ToString()
+                Label60.Text = (Val(start_r.Text) + 11).ToString()
             Else
                 CheckBox12.Checked = False
                 Label60.Text = ""
             End If
             If CheckBox13.Enabled = True Then
-                Label61.Text = (Val(start_r.Text) + 12D).ToString()
+                Label61.Text = (Val(start_r.Text) + 12).ToString()
             Else
                 CheckBox13.Checked = False
                 Label61.Text = ""
             End If
             If CheckBox14.Enabled = True Then
-                Label62.Text = (Val(start_r.Text) + 13D).ToString()
+                Label62.Text = (Val(start_r.Text) + 13).ToString()
             Else
                 CheckBox14.Checked = False
                 Label62.Text = ""
             End If
             If CheckBox15.Enabled = True Then
-                Label63.Text = (Val(start_r.Text) + 14D).ToString()
+                Label63.Text = (Val(start_r.Text) + 14).ToString()
             Else
                 CheckBox15.Checked = False
                 Label63.Text = ""
             End If
             If CheckBox16.Enabled = True Then
-                Label64.Text = (Val(start_r.Text) + 15D).ToString()
+                Label64.Text = (Val(start_r.Text) + 15).ToString()
             Else
                 CheckBox16.Checked = False
                 Label64.Text = ""
