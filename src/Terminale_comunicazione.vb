@@ -16,8 +16,7 @@ Public Class terminale_comunicazione
         ' only.
         problema = False
 
-        ' regs holds the count or value that gets split into high and low bytes. A Single keeps
-        ' every integer up to 65535 exact.
+        ' regs holds the count or value that gets split into high and low bytes.
         Dim regs As Single = 0
         Dim valore_w23 As Single = 0
 
