@@ -534,9 +534,9 @@ Public Class Form_rampa_calys1200
     ''' the culture. Combo_sens.SelectedIndex is passed on as the tipo_ingr Byte.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim inizio As Single = Val(Txt_inizio.Text.ToString.Replace(",", "."))
-        Dim fine As Single = Val(txt_fine.Text.ToString.Replace(",", "."))
-        Dim durata As Single = Val(Txt_durata.Text.ToString.Replace(",", "."))
+        Dim inizio As Single = Val(Txt_inizio.Text.Replace(",", "."))
+        Dim fine As Single = Val(txt_fine.Text.Replace(",", "."))
+        Dim durata As Single = Val(Txt_durata.Text.Replace(",", "."))
         Set_rampa_calys(Combo_sens.SelectedIndex, inizio, fine, durata)
 
     End Sub
@@ -660,7 +660,7 @@ Public Class Form_rampa_calys1200
 
         Button1.PerformClick()
         delay(1000)
-        For max = 0 To CDbl(Val(Txt_durata.Text))
+        For max = 0 To Val(Txt_durata.Text)
             ' On the first pass this is whatever Txt_misura held before the ramp started, so that
             ' pass only takes the first reading.
             misura = CSng(Val(Txt_misura.Text))
@@ -708,10 +708,10 @@ Public Class Form_rampa_calys1200
     ''' half to even.
     ''' </summary>
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
-        Dim inizio As Single = Val(Txt_inizio.Text.ToString.Replace(",", "."))
-        Dim fine As Single = Val(txt_fine.Text.ToString.Replace(",", "."))
-        Dim durata As Single = Val(Txt_durata.Text.ToString.Replace(",", "."))
-        Dim cicli As Short = CShort(Val(numero_cicli.Text.ToString))
+        Dim inizio As Single = Val(Txt_inizio.Text.Replace(",", "."))
+        Dim fine As Single = Val(txt_fine.Text.Replace(",", "."))
+        Dim durata As Single = Val(Txt_durata.Text.Replace(",", "."))
+        Dim cicli As Short = CShort(Val(numero_cicli.Text))
         Set_rampa_ciclica_calys(Combo_sens.SelectedIndex, inizio, fine, durata, cicli)
 
     End Sub
@@ -730,8 +730,8 @@ Public Class Form_rampa_calys1200
 
         Button5.PerformClick()
         delay(1000)
-        For max = 1 To CDbl(Val(numero_cicli.Text))
-            For max_up = 1 To CDbl(Val(Txt_durata.Text))
+        For max = 1 To Val(numero_cicli.Text)
+            For max_up = 1 To Val(Txt_durata.Text)
                 misura = CSng(Val(Txt_misura.Text))
                 Button2.PerformClick()
                 delay(10)
@@ -762,7 +762,7 @@ Public Class Form_rampa_calys1200
                 End If
                 Button3.PerformClick()
             Next
-            For max_down = CDbl(Val(Txt_durata.Text)) To 0 Step -1
+            For max_down = Val(Txt_durata.Text) To 0 Step -1
                 misura = CSng(Val(Txt_misura.Text))
                 Button2.PerformClick()
                 delay(10)
