@@ -656,11 +656,11 @@ Public Class Form_rampa_calys1200
     ''' </summary>
     Private Sub Btcontrollo_misura_Click(sender As Object, e As EventArgs) Handles Btcontrollo_misura.Click
         Dim misura As Single
-        Dim max As Double
+        Dim passo As Double
 
         Button1.PerformClick()
         delay(1000)
-        For max = 0 To Val(Txt_durata.Text)
+        For passo = 0 To Val(Txt_durata.Text)
             ' On the first pass this is whatever Txt_misura held before the ramp started, so that
             ' pass only takes the first reading.
             misura = CSng(Val(Txt_misura.Text))
@@ -693,7 +693,7 @@ Public Class Form_rampa_calys1200
             End Select
             ' CDbl follows the current culture, so the default tolerance "0,2" reads as 0.2 under
             ' a comma culture.
-            If max > 0 AndAlso Math.Abs(CSng(Val(Txt_misura.Text)) - misura) > CDbl(txt_toll.Text) Then
+            If passo > 0 AndAlso Math.Abs(CSng(Val(Txt_misura.Text)) - misura) > CDbl(txt_toll.Text) Then
                 Txt_misura.BackColor = Color.Red
                 Exit Sub
             Else
@@ -724,14 +724,14 @@ Public Class Form_rampa_calys1200
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
 
         Dim misura As Single
-        Dim max As Double
-        Dim max_up As Double
-        Dim max_down As Double
+        Dim ciclo As Double
+        Dim passo_su As Double
+        Dim passo_giu As Double
 
         Button5.PerformClick()
         delay(1000)
-        For max = 1 To Val(numero_cicli.Text)
-            For max_up = 1 To Val(Txt_durata.Text)
+        For ciclo = 1 To Val(numero_cicli.Text)
+            For passo_su = 1 To Val(Txt_durata.Text)
                 misura = CSng(Val(Txt_misura.Text))
                 Button2.PerformClick()
                 delay(10)
@@ -754,7 +754,7 @@ Public Class Form_rampa_calys1200
                     Case 7
                         Txt_misura.Text = Device.Misura_7.Text
                 End Select
-                If (max > 1 Or max_up > 1) AndAlso Math.Abs(CSng(Val(Txt_misura.Text)) - misura) > CDbl(txt_toll.Text) Then
+                If (ciclo > 1 Or passo_su > 1) AndAlso Math.Abs(CSng(Val(Txt_misura.Text)) - misura) > CDbl(txt_toll.Text) Then
                     Txt_misura.BackColor = Color.Red
                     Exit Sub
                 Else
@@ -762,7 +762,7 @@ Public Class Form_rampa_calys1200
                 End If
                 Button3.PerformClick()
             Next
-            For max_down = Val(Txt_durata.Text) To 0 Step -1
+            For passo_giu = Val(Txt_durata.Text) To 0 Step -1
                 misura = CSng(Val(Txt_misura.Text))
                 Button2.PerformClick()
                 delay(10)
@@ -809,11 +809,11 @@ Public Class Form_rampa_calys1200
         If Button6.Text = "Generatore valore Calys" Then
 
             Dim Val_gen As Double
-            Dim max As Double
+            Dim ripetizione As Double
             Dim misura As Double
 
             If Chk_random.Checked = False Then
-                For max = 0 To CDbl(Txt_ripetizione.Text)
+                For ripetizione = 0 To CDbl(Txt_ripetizione.Text)
                     Val_gen = CDbl(Txt_inizio.Text)
                     delay(1000)
                     Set_valore_calys(Combo_sens.SelectedIndex, Val_gen)
@@ -853,7 +853,7 @@ Public Class Form_rampa_calys1200
                         Txt_misura.BackColor = Color.LawnGreen
                         txt_ciclifatti.Text = ""
                         ' The counter starts at 0 in this branch and at 1 in the random branch.
-                        txt_ciclifatti.Text = max.ToString
+                        txt_ciclifatti.Text = ripetizione.ToString
                     End If
                     Val_gen = CDbl(txt_fine.Text)
                     delay(1000)
@@ -893,12 +893,12 @@ Public Class Form_rampa_calys1200
                     Else
                         Txt_misura.BackColor = Color.LawnGreen
                         txt_ciclifatti.Text = ""
-                        txt_ciclifatti.Text = max.ToString
+                        txt_ciclifatti.Text = ripetizione.ToString
                     End If
                 Next
 
             Else
-                For max = 1 To CDbl(Txt_ripetizione.Text)
+                For ripetizione = 1 To CDbl(Txt_ripetizione.Text)
                     ' CDbl follows the current culture here, unlike Val; the bounds are then
                     ' rounded to integers by genera_numero_random.
                     Call genera_numero_random(CSng(CDbl(Txt_inizio.Text)), CSng(CDbl(txt_fine.Text)))
@@ -938,7 +938,7 @@ Public Class Form_rampa_calys1200
                     Else
                         Txt_misura.BackColor = Color.LawnGreen
                         txt_ciclifatti.Text = ""
-                        txt_ciclifatti.Text = max.ToString
+                        txt_ciclifatti.Text = ripetizione.ToString
                     End If
                 Next
             End If
