@@ -103,8 +103,6 @@ Public Class Form_rampa_calys1200
             End If
             Seriale_calibratore1.ReadTimeout = 3000
             Seriale_calibratore1.WriteTimeout = 3000
-            ' DiscardOutBuffer drops any bytes of an earlier command still waiting to go out,
-            ' before each new write.
             Seriale_calibratore1.DiscardOutBuffer()
             If tipo_ingr = 0 Then rampa_str = "SOUR:VOLT:RANG 100MV" & ControlChars.Lf
             If tipo_ingr = 1 Then rampa_str = "SOUR:VOLT:RANG 10V" & ControlChars.Lf
@@ -703,10 +701,6 @@ Public Class Form_rampa_calys1200
         Next
     End Sub
 
-    ''' <summary>
-    ''' CShort throws OverflowException for a cycle count above 32767 and rounds a fractional count
-    ''' half to even.
-    ''' </summary>
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         Dim inizio As Single = Val(Txt_inizio.Text.Replace(",", "."))
         Dim fine As Single = Val(txt_fine.Text.Replace(",", "."))
@@ -906,7 +900,6 @@ Public Class Form_rampa_calys1200
                     delay(1000)
                     Set_valore_calys(Combo_sens.SelectedIndex, Val_gen)
                     Txt_val_generato.AppendText(Val_gen.ToString() & vbCrLf)
-                    ' Val stops at a comma, so a wait of "1500,7" becomes 1500.
                     delay(CLng(Val(ritardo_misura.Text)))
                     For i As Double = 0 To CDbl((txt_n_misure.Text))
                         Taratura.Button7.PerformClick()
@@ -955,8 +948,6 @@ Public Class Form_rampa_calys1200
     ''' </summary>
     Function genera_numero_random(ByVal min As Single, ByVal max As Single)
 
-        ' Each call makes a new Random seeded from the clock, so two calls within the same clock
-        ' tick would return the same number.
         Dim rndnum As New Random
 
         valore_random_calys = 0.0
