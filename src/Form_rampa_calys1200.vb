@@ -555,7 +555,6 @@ Public Class Form_rampa_calys1200
             porta.ReadTimeout = 3000
             porta.WriteTimeout = 3000
             porta.DiscardOutBuffer()
-            msgATxString = ""
             msgATxString = stato & ControlChars.Lf ' tutti i comandi terminano con LF
             porta.DiscardOutBuffer()
             porta.Write(msgATxString) 'e quindi inviamo il comando in base all'ingresso
