@@ -1540,7 +1540,7 @@ Partial Class terminale_comunicazione
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.BackColor = System.Drawing.Color.FromArgb(224, 224, 224)
         Me.ClientSize = New System.Drawing.Size(912, 585)
         Me.Controls.Add(Me.Label66)
         Me.Controls.Add(Me.numero_r_w23)
