@@ -103,8 +103,6 @@ Public Class Form_rampa_calys1200
             End If
             Seriale_calibratore1.ReadTimeout = 3000
             Seriale_calibratore1.WriteTimeout = 3000
-            ' DiscardOutBuffer drops any bytes of an earlier command still waiting to go out,
-            ' before each new write.
             Seriale_calibratore1.DiscardOutBuffer()
             If tipo_ingr = 0 Then rampa_str = "SOUR:VOLT:RANG 100MV" & ControlChars.Lf
             If tipo_ingr = 1 Then rampa_str = "SOUR:VOLT:RANG 10V" & ControlChars.Lf
@@ -534,9 +532,9 @@ Public Class Form_rampa_calys1200
     ''' the culture. Combo_sens.SelectedIndex is passed on as the tipo_ingr Byte.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim inizio As Single = Val(Txt_inizio.Text.ToString.Replace(",", "."))
-        Dim fine As Single = Val(txt_fine.Text.ToString.Replace(",", "."))
-        Dim durata As Single = Val(Txt_durata.Text.ToString.Replace(",", "."))
+        Dim inizio As Single = Val(Txt_inizio.Text.Replace(",", "."))
+        Dim fine As Single = Val(txt_fine.Text.Replace(",", "."))
+        Dim durata As Single = Val(Txt_durata.Text.Replace(",", "."))
         Set_rampa_calys(Combo_sens.SelectedIndex, inizio, fine, durata)
 
     End Sub
@@ -557,7 +555,6 @@ Public Class Form_rampa_calys1200
             porta.ReadTimeout = 3000
             porta.WriteTimeout = 3000
             porta.DiscardOutBuffer()
-            msgATxString = ""
             msgATxString = stato & ControlChars.Lf ' tutti i comandi terminano con LF
             porta.DiscardOutBuffer()
             porta.Write(msgATxString) 'e quindi inviamo il comando in base all'ingresso
@@ -656,11 +653,11 @@ Public Class Form_rampa_calys1200
     ''' </summary>
     Private Sub Btcontrollo_misura_Click(sender As Object, e As EventArgs) Handles Btcontrollo_misura.Click
         Dim misura As Single
-        Dim max As Double
+        Dim passo As Double
 
         Button1.PerformClick()
         delay(1000)
-        For max = 0 To CDbl(Val(Txt_durata.Text))
+        For passo = 0 To Val(Txt_durata.Text)
             ' On the first pass this is whatever Txt_misura held before the ramp started, so that
             ' pass only takes the first reading.
             misura = CSng(Val(Txt_misura.Text))
@@ -693,7 +690,7 @@ Public Class Form_rampa_calys1200
             End Select
             ' CDbl follows the current culture, so the default tolerance "0,2" reads as 0.2 under
             ' a comma culture.
-            If max > 0 AndAlso Math.Abs(CSng(Val(Txt_misura.Text)) - misura) > CDbl(txt_toll.Text) Then
+            If passo > 0 AndAlso Math.Abs(CSng(Val(Txt_misura.Text)) - misura) > CDbl(txt_toll.Text) Then
                 Txt_misura.BackColor = Color.Red
                 Exit Sub
             Else
@@ -703,15 +700,11 @@ Public Class Form_rampa_calys1200
         Next
     End Sub
 
-    ''' <summary>
-    ''' CShort throws OverflowException for a cycle count above 32767 and rounds a fractional count
-    ''' half to even.
-    ''' </summary>
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
-        Dim inizio As Single = Val(Txt_inizio.Text.ToString.Replace(",", "."))
-        Dim fine As Single = Val(txt_fine.Text.ToString.Replace(",", "."))
-        Dim durata As Single = Val(Txt_durata.Text.ToString.Replace(",", "."))
-        Dim cicli As Short = CShort(Val(numero_cicli.Text.ToString))
+        Dim inizio As Single = Val(Txt_inizio.Text.Replace(",", "."))
+        Dim fine As Single = Val(txt_fine.Text.Replace(",", "."))
+        Dim durata As Single = Val(Txt_durata.Text.Replace(",", "."))
+        Dim cicli As Short = CShort(Val(numero_cicli.Text))
         Set_rampa_ciclica_calys(Combo_sens.SelectedIndex, inizio, fine, durata, cicli)
 
     End Sub
@@ -724,14 +717,14 @@ Public Class Form_rampa_calys1200
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
 
         Dim misura As Single
-        Dim max As Double
-        Dim max_up As Double
-        Dim max_down As Double
+        Dim ciclo As Double
+        Dim passo_su As Double
+        Dim passo_giu As Double
 
         Button5.PerformClick()
         delay(1000)
-        For max = 1 To CDbl(Val(numero_cicli.Text))
-            For max_up = 1 To CDbl(Val(Txt_durata.Text))
+        For ciclo = 1 To Val(numero_cicli.Text)
+            For passo_su = 1 To Val(Txt_durata.Text)
                 misura = CSng(Val(Txt_misura.Text))
                 Button2.PerformClick()
                 delay(10)
@@ -754,7 +747,7 @@ Public Class Form_rampa_calys1200
                     Case 7
                         Txt_misura.Text = Device.Misura_7.Text
                 End Select
-                If (max > 1 Or max_up > 1) AndAlso Math.Abs(CSng(Val(Txt_misura.Text)) - misura) > CDbl(txt_toll.Text) Then
+                If (ciclo > 1 Or passo_su > 1) AndAlso Math.Abs(CSng(Val(Txt_misura.Text)) - misura) > CDbl(txt_toll.Text) Then
                     Txt_misura.BackColor = Color.Red
                     Exit Sub
                 Else
@@ -762,7 +755,7 @@ Public Class Form_rampa_calys1200
                 End If
                 Button3.PerformClick()
             Next
-            For max_down = CDbl(Val(Txt_durata.Text)) To 0 Step -1
+            For passo_giu = Val(Txt_durata.Text) To 0 Step -1
                 misura = CSng(Val(Txt_misura.Text))
                 Button2.PerformClick()
                 delay(10)
@@ -809,11 +802,11 @@ Public Class Form_rampa_calys1200
         If Button6.Text = "Generatore valore Calys" Then
 
             Dim Val_gen As Double
-            Dim max As Double
+            Dim ripetizione As Double
             Dim misura As Double
 
             If Chk_random.Checked = False Then
-                For max = 0 To CDbl(Txt_ripetizione.Text)
+                For ripetizione = 0 To CDbl(Txt_ripetizione.Text)
                     Val_gen = CDbl(Txt_inizio.Text)
                     delay(1000)
                     Set_valore_calys(Combo_sens.SelectedIndex, Val_gen)
@@ -853,7 +846,7 @@ Public Class Form_rampa_calys1200
                         Txt_misura.BackColor = Color.LawnGreen
                         txt_ciclifatti.Text = ""
                         ' The counter starts at 0 in this branch and at 1 in the random branch.
-                        txt_ciclifatti.Text = max.ToString
+                        txt_ciclifatti.Text = ripetizione.ToString
                     End If
                     Val_gen = CDbl(txt_fine.Text)
                     delay(1000)
@@ -893,12 +886,12 @@ Public Class Form_rampa_calys1200
                     Else
                         Txt_misura.BackColor = Color.LawnGreen
                         txt_ciclifatti.Text = ""
-                        txt_ciclifatti.Text = max.ToString
+                        txt_ciclifatti.Text = ripetizione.ToString
                     End If
                 Next
 
             Else
-                For max = 1 To CDbl(Txt_ripetizione.Text)
+                For ripetizione = 1 To CDbl(Txt_ripetizione.Text)
                     ' CDbl follows the current culture here, unlike Val; the bounds are then
                     ' rounded to integers by genera_numero_random.
                     Call genera_numero_random(CSng(CDbl(Txt_inizio.Text)), CSng(CDbl(txt_fine.Text)))
@@ -906,7 +899,6 @@ Public Class Form_rampa_calys1200
                     delay(1000)
                     Set_valore_calys(Combo_sens.SelectedIndex, Val_gen)
                     Txt_val_generato.AppendText(Val_gen.ToString() & vbCrLf)
-                    ' Val stops at a comma, so a wait of "1500,7" becomes 1500.
                     delay(CLng(Val(ritardo_misura.Text)))
                     For i As Double = 0 To CDbl((txt_n_misure.Text))
                         Taratura.Button7.PerformClick()
@@ -938,7 +930,7 @@ Public Class Form_rampa_calys1200
                     Else
                         Txt_misura.BackColor = Color.LawnGreen
                         txt_ciclifatti.Text = ""
-                        txt_ciclifatti.Text = max.ToString
+                        txt_ciclifatti.Text = ripetizione.ToString
                     End If
                 Next
             End If
@@ -955,8 +947,6 @@ Public Class Form_rampa_calys1200
     ''' </summary>
     Function genera_numero_random(ByVal min As Single, ByVal max As Single)
 
-        ' Each call makes a new Random seeded from the clock, so two calls within the same clock
-        ' tick would return the same number.
         Dim rndnum As New Random
 
         valore_random_calys = 0.0
