@@ -730,7 +730,7 @@ Partial Public Class Device
                 ' The offset is sent in hundredths. CDbl parses with the current culture, so the
                 ' decimal separator must match the Windows settings, and text that does not parse
                 ' throws before anything is sent.
-                valoreA = CDbl(offset_cjc.Text.ToString) * 100
+                valoreA = CDbl(offset_cjc.Text) * 100
 
                 .funzion_ter = &H6
                 .start_hi_ter = 0
@@ -758,7 +758,7 @@ Partial Public Class Device
 
                 ' Val reads only the leading number, so "12x" becomes 12. Addresses 1 to 247 are
                 ' the unit addresses Modbus allows.
-                valoreA = Val(addr_device.Text.ToString)
+                valoreA = Val(addr_device.Text)
                 If ((valoreA < 1) Or (valoreA > 247)) Then
                     If (lingua_i = True) Then
                         MsgBox("Errore: indirizzo deve essere incluso tra 1 e 247", MsgBoxStyle.Exclamation)
@@ -869,7 +869,7 @@ Partial Public Class Device
                     ' DAT3011 and DAT3012 keep serial settings and delay in one register at &H12,
                     ' with serial settings in the high byte and delay in the low byte.
                     .n_reg_hi_ter = valoreA
-                    .n_reg_low_ter = Val(delay_dev.Text.ToString)
+                    .n_reg_low_ter = Val(delay_dev.Text)
 
                 End If
 
@@ -904,7 +904,7 @@ Partial Public Class Device
             If ((indice_pulsante = 14)) Then
                 ' The check accepts 1 to 254 inclusive. Out-of-range input returns before the
                 ' request is built.
-                valoreA = Val(wdt_timer_dev.Text.ToString)
+                valoreA = Val(wdt_timer_dev.Text)
                 If ((valoreA < 1) Or (valoreA > 254)) Then
                     If (lingua_i = True) Then
                         MsgBox("Errore: il parametro watchdog deve essere incluso tra 1 e 254 (da 0,5 a 127 secondi)", MsgBoxStyle.Exclamation)
@@ -944,7 +944,7 @@ Partial Public Class Device
             End If
 
             If ((indice_pulsante = 15)) Then
-                valoreA = Val(delay_dev.Text.ToString)
+                valoreA = Val(delay_dev.Text)
                 ' The check accepts 1 to 254 inclusive.
                 If ((valoreA < 1) Or (valoreA > 254)) Then
                     If (lingua_i = True) Then
@@ -1153,9 +1153,9 @@ Partial Public Class Device
                         ' Output values are sent in thousandths. For example, 4.5 gives 4500 =
                         ' &H1194, so the high byte is 17 and the low byte is 148. CDbl follows the
                         ' current culture and throws on text it cannot parse.
-                        valoreA = CDbl(Sync_0.Text.ToString) * 1000
+                        valoreA = CDbl(Sync_0.Text) * 1000
 
-                        valoreB = CDbl(Sync_1.Text.ToString) * 1000
+                        valoreB = CDbl(Sync_1.Text) * 1000
 
                         .funzion_ter = &H10
                         .start_hi_ter = 0
@@ -1176,10 +1176,10 @@ Partial Public Class Device
                         .bite_val(3) = valoreB - (.bite_val(2) * &H100)
 
                     Case "DAT3024"
-                        valoreA = CDbl(Sync_0.Text.ToString) * 1000
-                        valoreB = CDbl(Sync_1.Text.ToString) * 1000
-                        valoreC = CDbl(Sync_2.Text.ToString) * 1000
-                        valoreD = CDbl(Sync_3.Text.ToString) * 1000
+                        valoreA = CDbl(Sync_0.Text) * 1000
+                        valoreB = CDbl(Sync_1.Text) * 1000
+                        valoreC = CDbl(Sync_2.Text) * 1000
+                        valoreD = CDbl(Sync_3.Text) * 1000
 
                         .funzion_ter = &H10
                         .start_hi_ter = 0
@@ -1207,14 +1207,14 @@ Partial Public Class Device
                         .bite_val(7) = valoreD - (.bite_val(6) * &H100)
 
                     Case "DAT3028"
-                        valoreA = CDbl(Sync_0.Text.ToString) * 1000
-                        valoreB = CDbl(Sync_1.Text.ToString) * 1000
-                        valoreC = CDbl(Sync_2.Text.ToString) * 1000
-                        valoreD = CDbl(Sync_3.Text.ToString) * 1000
-                        valoreE = CDbl(Sync_4.Text.ToString) * 1000
-                        valoreF = CDbl(Sync_5.Text.ToString) * 1000
-                        valoreG = CDbl(Sync_6.Text.ToString) * 1000
-                        valoreH = CDbl(Sync_7.Text.ToString) * 1000
+                        valoreA = CDbl(Sync_0.Text) * 1000
+                        valoreB = CDbl(Sync_1.Text) * 1000
+                        valoreC = CDbl(Sync_2.Text) * 1000
+                        valoreD = CDbl(Sync_3.Text) * 1000
+                        valoreE = CDbl(Sync_4.Text) * 1000
+                        valoreF = CDbl(Sync_5.Text) * 1000
+                        valoreG = CDbl(Sync_6.Text) * 1000
+                        valoreH = CDbl(Sync_7.Text) * 1000
 
                         .funzion_ter = &H10
                         .start_hi_ter = 0
@@ -1568,10 +1568,10 @@ Partial Public Class Device
                     ' each call must be read before the next one overwrites it. On these models
                     ' one register at &HB holds power-up in the high byte and safe in the low
                     ' byte, so buttons 28 and 29 send the same request.
-                    Call hextodec(pup_value.Text.ToString, 2)
+                    Call hextodec(pup_value.Text, 2)
                     valoreA = valore_decimale
 
-                    Call hextodec(safe_value.Text.ToString, 2)
+                    Call hextodec(safe_value.Text, 2)
                     valoreB = valore_decimale
 
                     .funzion_ter = &H6
@@ -1584,10 +1584,10 @@ Partial Public Class Device
                     ' and the first bank in the low byte. Power-up values go to &HD and safe
                     ' values to &HB.
                     If (indice_pulsante = 28) Then
-                        Call hextodec(pup_value.Text.ToString, 2)
+                        Call hextodec(pup_value.Text, 2)
                         valoreB = valore_decimale
 
-                        Call hextodec(pup_value_B.Text.ToString, 2)
+                        Call hextodec(pup_value_B.Text, 2)
                         valoreA = valore_decimale
                         .funzion_ter = &H6
                         .start_hi_ter = 0
@@ -1597,10 +1597,10 @@ Partial Public Class Device
 
                     End If
                     If (indice_pulsante = 29) Then
-                        Call hextodec(safe_value.Text.ToString, 2)
+                        Call hextodec(safe_value.Text, 2)
                         valoreB = valore_decimale
 
-                        Call hextodec(safe_value_B.Text.ToString, 2)
+                        Call hextodec(safe_value_B.Text, 2)
                         valoreA = valore_decimale
 
                         .funzion_ter = &H6
@@ -1937,7 +1937,7 @@ Partial Public Class Device
 
             If ((indice_pulsante = 47)) Then
                 ' The two hex digits of ch_en go to register &HB as a single value.
-                valoreA = hextodec(ch_en.Text.ToString, 2)
+                valoreA = hextodec(ch_en.Text, 2)
                 .funzion_ter = &H6
                 .start_hi_ter = 0
                 .start_low_ter = &HB
@@ -1951,7 +1951,7 @@ Partial Public Class Device
                 ' the range check. DAT3028 uses the interleaved addresses &HE, &H12, &HF, &H13,
                 ' &H10, &H14, &H11, &H15 for channels 0 to 7. Other models use &HE to &H15 in
                 ' channel order.
-                valoreA = CDbl(Misura_0.Text.ToString) * 1000
+                valoreA = CDbl(Misura_0.Text) * 1000
 
                 .funzion_ter = &H6
                 .start_hi_ter = 0
@@ -1973,7 +1973,7 @@ Partial Public Class Device
 
             If ((indice_pulsante = 49)) Then
 
-                valoreA = CDbl(Misura_1.Text.ToString) * 1000
+                valoreA = CDbl(Misura_1.Text) * 1000
 
                 .funzion_ter = &H6
                 .start_hi_ter = 0
@@ -1996,7 +1996,7 @@ Partial Public Class Device
 
             If ((indice_pulsante = 50)) Then
 
-                valoreA = CDbl(Misura_2.Text.ToString) * 1000
+                valoreA = CDbl(Misura_2.Text) * 1000
                 .funzion_ter = &H6
                 .start_hi_ter = 0
                 Select Case dispositivo.disp
@@ -2016,7 +2016,7 @@ Partial Public Class Device
 
             If ((indice_pulsante = 51)) Then
 
-                valoreA = CDbl(Misura_3.Text.ToString) * 1000
+                valoreA = CDbl(Misura_3.Text) * 1000
                 .funzion_ter = &H6
                 .start_hi_ter = 0
                 Select Case dispositivo.disp
@@ -2037,7 +2037,7 @@ Partial Public Class Device
 
                 If ((dispositivo.disp <> "DAT3011") And (dispositivo.disp <> "DAT3012")) Then
 
-                    valoreA = CDbl(Misura_4.Text.ToString) * 1000
+                    valoreA = CDbl(Misura_4.Text) * 1000
 
                     .funzion_ter = &H6
                     .start_hi_ter = 0
@@ -2059,7 +2059,7 @@ Partial Public Class Device
                 Else
 
                     ' DAT3011 and DAT3012 take channels 4 and 5 at registers &H20 and &H21.
-                    valoreA = CDbl(Misura_4.Text.ToString) * 1000
+                    valoreA = CDbl(Misura_4.Text) * 1000
 
                     .funzion_ter = &H6
                     .start_hi_ter = 0
@@ -2078,7 +2078,7 @@ Partial Public Class Device
 
                 If ((dispositivo.disp <> "DAT3011") And (dispositivo.disp <> "DAT3012")) Then
 
-                    valoreA = CDbl(Misura_5.Text.ToString) * 1000
+                    valoreA = CDbl(Misura_5.Text) * 1000
                     .funzion_ter = &H6
                     .start_hi_ter = 0
                     Select Case dispositivo.disp
@@ -2096,7 +2096,7 @@ Partial Public Class Device
 
                 Else
 
-                    valoreA = CDbl(Misura_5.Text.ToString) * 1000
+                    valoreA = CDbl(Misura_5.Text) * 1000
 
                     .funzion_ter = &H6
                     .start_hi_ter = 0
@@ -2111,7 +2111,7 @@ Partial Public Class Device
 
             If ((indice_pulsante = 54)) Then
 
-                valoreA = CDbl(Misura_6.Text.ToString) * 1000
+                valoreA = CDbl(Misura_6.Text) * 1000
 
                 .funzion_ter = &H6
                 .start_hi_ter = 0
@@ -2130,7 +2130,7 @@ Partial Public Class Device
 
             If ((indice_pulsante = 55)) Then
 
-                valoreA = CDbl(Misura_7.Text.ToString) * 1000
+                valoreA = CDbl(Misura_7.Text) * 1000
                 .funzion_ter = &H6
                 .start_hi_ter = 0
                 Select Case dispositivo.disp
@@ -2163,7 +2163,7 @@ Partial Public Class Device
             If ((indice_pulsante = 57 Or indice_pulsante = 58 Or indice_pulsante = 59 Or indice_pulsante = 60)) Then
 
                 If ((indice_pulsante = 57)) Then
-                    valoreA = CDbl(Sync_0.Text.ToString) * 1000
+                    valoreA = CDbl(Sync_0.Text) * 1000
                     ' The output-type combo chooses between two register banks. Index 0 uses &H16
                     ' plus the channel, any other index uses &H1E plus the channel. For example,
                     ' output 2 with type index 1 writes to &H20.
@@ -2177,7 +2177,7 @@ Partial Public Class Device
                 End If
 
                 If ((indice_pulsante = 58)) Then
-                    valoreA = CDbl(Sync_1.Text.ToString) * 1000
+                    valoreA = CDbl(Sync_1.Text) * 1000
                     If (Cmb_inputtype1.SelectedIndex = 0) Then
                         .start_low_ter = &H17
                     Else
@@ -2188,7 +2188,7 @@ Partial Public Class Device
                 End If
 
                 If ((indice_pulsante = 59)) Then
-                    valoreA = CDbl(Sync_2.Text.ToString) * 1000
+                    valoreA = CDbl(Sync_2.Text) * 1000
                     If (Cmb_inputtype2.SelectedIndex = 0) Then
                         .start_low_ter = &H18
                     Else
@@ -2199,7 +2199,7 @@ Partial Public Class Device
                 End If
 
                 If ((indice_pulsante = 60)) Then
-                    valoreA = CDbl(Sync_3.Text.ToString) * 1000
+                    valoreA = CDbl(Sync_3.Text) * 1000
                     If (Cmb_inputtype3.SelectedIndex = 0) Then
                         .start_low_ter = &H19
                     Else
@@ -2221,7 +2221,7 @@ Partial Public Class Device
                 If ((indice_pulsante = 61)) Then
                     ' Safe values use &H26 plus the channel for type index 0, and &H2E plus the
                     ' channel otherwise.
-                    valoreA = CDbl(Safe_0_3024iso.Text.ToString) * 1000
+                    valoreA = CDbl(Safe_0_3024iso.Text) * 1000
                     If (Cmb_inputtype0.SelectedIndex = 0) Then
                         .start_low_ter = &H26
                     Else
@@ -2232,7 +2232,7 @@ Partial Public Class Device
                 End If
 
                 If ((indice_pulsante = 62)) Then
-                    valoreA = CDbl(Safe_1_3024iso.Text.ToString) * 1000
+                    valoreA = CDbl(Safe_1_3024iso.Text) * 1000
                     If (Cmb_inputtype1.SelectedIndex = 0) Then
                         .start_low_ter = &H27
                     Else
@@ -2243,7 +2243,7 @@ Partial Public Class Device
                 End If
 
                 If ((indice_pulsante = 63)) Then
-                    valoreA = CDbl(Safe_2_3024iso.Text.ToString) * 1000
+                    valoreA = CDbl(Safe_2_3024iso.Text) * 1000
                     If (Cmb_inputtype2.SelectedIndex = 0) Then
                         .start_low_ter = &H28
                     Else
@@ -2254,7 +2254,7 @@ Partial Public Class Device
                 End If
 
                 If ((indice_pulsante = 64)) Then
-                    valoreA = CDbl(Safe_3_3024iso.Text.ToString) * 1000
+                    valoreA = CDbl(Safe_3_3024iso.Text) * 1000
                     If (Cmb_inputtype3.SelectedIndex = 0) Then
                         .start_low_ter = &H29
                     Else
@@ -2273,7 +2273,7 @@ Partial Public Class Device
             ' On other models these indexes leave the request as inizializza set it.
             If ((dispositivo.disp = "DAT3011") Or (dispositivo.disp = "DAT3012")) Then
                 If ((indice_pulsante = 65)) Then
-                    valoreA = CDbl(Sync_4.Text.ToString) * 1000
+                    valoreA = CDbl(Sync_4.Text) * 1000
                     .funzion_ter = &H6
                     .start_hi_ter = &H4
                     .start_low_ter = &HC4
@@ -2284,7 +2284,7 @@ Partial Public Class Device
 
                 End If
                 If ((indice_pulsante = 66)) Then
-                    valoreA = CDbl(Sync_5.Text.ToString) * 1000
+                    valoreA = CDbl(Sync_5.Text) * 1000
                     .funzion_ter = &H6
                     .start_hi_ter = &H4
                     .start_low_ter = &HC5
@@ -2292,7 +2292,7 @@ Partial Public Class Device
                     .n_reg_low_ter = valoreA - (.n_reg_hi_ter * &H100)
                 End If
                 If ((indice_pulsante = 67)) Then
-                    valoreA = CDbl(txt_safe_3011_0.Text.ToString) * 1000
+                    valoreA = CDbl(txt_safe_3011_0.Text) * 1000
                     .funzion_ter = &H6
                     .start_hi_ter = &H4
                     .start_low_ter = &HC6
@@ -2300,7 +2300,7 @@ Partial Public Class Device
                     .n_reg_low_ter = valoreA - (.n_reg_hi_ter * &H100)
                 End If
                 If ((indice_pulsante = 68)) Then
-                    valoreA = CDbl(txt_safe_3011_1.Text.ToString) * 1000
+                    valoreA = CDbl(txt_safe_3011_1.Text) * 1000
                     .funzion_ter = &H6
                     .start_hi_ter = &H4
                     .start_low_ter = &HC7
