@@ -1624,7 +1624,7 @@ Partial Public Class Device
                         .start_low_ter = 8
                         ' Register 8 on these models carries l_f in the high byte plus bits 8 to
                         ' 10 of d_i moved down. For example, d_i = &H0523 adds 5.
-                        comando.n_reg_hi_ter = l_f + Int((d_i And &H700) / &H100)
+                        .n_reg_hi_ter = l_f + Int((d_i And &H700) / &H100)
                         '/20.12.2012
                         .n_reg_low_ter = valoreA
 
@@ -1668,7 +1668,7 @@ Partial Public Class Device
                         .start_low_ter = 8
                         ' valoreA is 0, so the high byte is just bits 8 to 10 of d_i, as in button
                         ' 30, and l_r goes in the low byte.
-                        comando.n_reg_hi_ter = valoreA + Int((d_i And &H700) / &H100)
+                        .n_reg_hi_ter = valoreA + Int((d_i And &H700) / &H100)
                         '/ 20.12.2012
                         .n_reg_low_ter = l_r
 
@@ -1987,10 +1987,8 @@ Partial Public Class Device
                 End Select
                 Call controlla_uscita_dispositivo(valoreA, 1)
                 If (controllo_uscita = False) Then Exit Sub
-                comando.n_reg_hi_ter = Int(valoreA / &H100)
-                ' Goes through comando directly, which is the same object as the With block, so
-                ' .n_reg_hi_ter here is the value just set.
-                comando.n_reg_low_ter = valoreA - (.n_reg_hi_ter * &H100)
+                .n_reg_hi_ter = Int(valoreA / &H100)
+                .n_reg_low_ter = valoreA - (.n_reg_hi_ter * &H100)
 
             End If
 
