@@ -177,7 +177,6 @@ Partial Public Class Device
                                     End If
 
                                 Case "DAT10017-I", "DAT3015P-I", "DAT3017P-I"
-                                    ' Exit For leaves the channel loop, not just this Select.
                                     ' Channels 4 and up keep code 0, and packing after the loop
                                     ' still runs.
                                     If (indice = 4 And dispositivo.disp = "DAT3015P-I") Then
@@ -727,9 +726,7 @@ Partial Public Class Device
 
             If ((indice_pulsante = 10)) Then
 
-                ' The offset is sent in hundredths. CDbl parses with the current culture, so the
-                ' decimal separator must match the Windows settings, and text that does not parse
-                ' throws before anything is sent.
+                ' The offset is sent in hundredths.
                 valoreA = CDbl(offset_cjc.Text) * 100
 
                 .funzion_ter = &H6
@@ -756,8 +753,7 @@ Partial Public Class Device
 
             If ((indice_pulsante = 11)) Then
 
-                ' Val reads only the leading number, so "12x" becomes 12. Addresses 1 to 247 are
-                ' the unit addresses Modbus allows.
+                ' Addresses 1 to 247 are the unit addresses Modbus allows.
                 valoreA = Val(addr_device.Text)
                 If ((valoreA < 1) Or (valoreA > 247)) Then
                     If (lingua_i = True) Then
@@ -828,9 +824,8 @@ Partial Public Class Device
                 Else
 
                     ' Remove keeps just the first character of the firmware text when lfw equals
-                    ' its length. Remove throws if lfw is larger than the text length. Firmware
-                    ' starting with "D" uses the full packed byte; otherwise only the baud index
-                    ' is sent.
+                    ' its length. Firmware starting with "D" uses the full packed byte; otherwise
+                    ' only the baud index is sent.
                     If (fw_ver_dev.Text.Remove(1, (lfw - 1)) = "D") Then
 
                         valoreA = baud_rate_dev.SelectedIndex
@@ -1151,8 +1146,7 @@ Partial Public Class Device
 
                     Case "DAT3022"
                         ' Output values are sent in thousandths. For example, 4.5 gives 4500 =
-                        ' &H1194, so the high byte is 17 and the low byte is 148. CDbl follows the
-                        ' current culture and throws on text it cannot parse.
+                        ' &H1194, so the high byte is 17 and the low byte is 148.
                         valoreA = CDbl(Sync_0.Text) * 1000
 
                         valoreB = CDbl(Sync_1.Text) * 1000
