@@ -401,7 +401,7 @@ Public Class Form1
             ' Val returns 0 for empty or non-numeric text. A blank time-out therefore fails the
             ' check below, and a blank polling delay is taken as 0.
             time_serial = Val(time_com.Text)      'prende il time-out della porta COM
-            tempo_poll = Val(delay_poll.Text.ToString)   'prende il delay di polling tra due messaggi Modbus
+            tempo_poll = Val(delay_poll.Text)   'prende il delay di polling tra due messaggi Modbus
 
 
             ' Exactly 100 ms is accepted; only values below 100 are rejected.
@@ -464,7 +464,7 @@ Public Class Form1
             End If
         Else
             'caso TCP-IP
-            tempo_poll = Val(delay_poll.Text.ToString)   'prende il delay di polling tra due messaggi Modbus
+            tempo_poll = Val(delay_poll.Text)   'prende il delay di polling tra due messaggi Modbus
             ' The TCP message counter and the query and response boxes start empty for each new
             ' socket.
             numero_messaggi_tcp = 0
@@ -477,7 +477,7 @@ Public Class Form1
             indirizzo_ip = ""       'pulisce la variabile indirizzo IP
             porta_ip = 0            'pulisce la porta associata  al socket 
 
-            indirizzo_ip = Txt_ip.Text.ToString                     'prende l'indirizzo del server IP
+            indirizzo_ip = Txt_ip.Text                     'prende l'indirizzo del server IP
 
             Dim TestIP As IPAddress = Nothing                       'testa se l'indirizzo IP imposto sia corretto nella forma 
             ' TryParse accepts only a numeric address, so a host name or an empty box fails here.
@@ -495,7 +495,7 @@ Public Class Form1
             End If
 
             ' Val yields 0 for a non-numeric port; the designer default is 502.
-            porta_ip = Val(txt_port.Text.ToString)    'prende la porta sul server IP
+            porta_ip = Val(txt_port.Text)    'prende la porta sul server IP
 
 
             Try                                        'crea il client TCP-IP
@@ -504,7 +504,7 @@ Public Class Form1
                 ' connection has finished or the time-out from time_com has passed, so a
                 ' connection not finished by then takes the failure branch.
                 Dim connessione As IAsyncResult = tcpClient.Client.BeginConnect(indirizzo_ip, porta_ip, Nothing, Me)
-                connessione.AsyncWaitHandle.WaitOne(CInt(Val(time_com.Text.ToString)))   'attende la connessione fino al time-out
+                connessione.AsyncWaitHandle.WaitOne(CInt(Val(time_com.Text)))   'attende la connessione fino al time-out
 
                 If tcpClient.Client.Connected Then     ' se e' connesso comportamento normale
                     staus_porta.BackColor = Color.LawnGreen
