@@ -357,7 +357,6 @@ Public Class Form1
             Apri_porta.Enabled = False                'disabilita il pulsante di apertura porta COM
 
             SerialPort1.PortName = porta.SelectedItem.ToString   'apre la porta COM scelta nel menu
-            ' Val reads the rate text as a number, for example "9600" gives 9600.
             SerialPort1.BaudRate = Val(vel_porta.SelectedItem)
 
             SerialPort1.DataBits = Val(data_bit.SelectedItem)
@@ -656,10 +655,9 @@ Public Class Form1
 
 
     Private Sub porta_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles porta.SelectedIndexChanged
-        Dim dati As String = "TCP-IP"
         ' Only a list item equal to "TCP-IP" switches the form to socket settings. Any other item
         ' is used as a COM port name.
-        If porta.SelectedItem = dati Then   'premendo sul TCP-IP cambia il form per configurazione parametri 
+        If porta.SelectedItem = "TCP-IP" Then   'premendo sul TCP-IP cambia il form per configurazione parametri 
             'mostra impostazione per utilizzare TCP-IP al posto della porta COM-PC
 
 
