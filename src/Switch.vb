@@ -87,12 +87,12 @@ Public Class switch
 
     Private Sub disegna_dip(ByVal cifre As Boolean)
         ' Nothing sets imposta(6) or imposta(7), so they stay False and SW1 switches 7 and 8 are
-        ' always drawn OFF. Index 8 is never read.
+        ' always drawn OFF.
         Dim imposta(8) As Boolean
         Dim imposta2(8) As Boolean
 
 
-        impostazioni.indirizzo = Val(ind_switch.Text.ToString)
+        impostazioni.indirizzo = Val(ind_switch.Text)
         ' Val gives 0 for text that does not start with a number, so such input fails the 1 to 247
         ' check. On failure the box is reset to "1" and the switches keep their previous drawing.
         If impostazioni.indirizzo < 1 Or impostazioni.indirizzo > 247 Then
