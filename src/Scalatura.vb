@@ -572,14 +572,14 @@ Public Class Scalatura
         ' d(8) has indices 0–8, and only 0–7 are used.
         Dim d(8) As Single
 
-        d(0) = Offset0.Text.ToString
-        d(1) = Offset1.Text.ToString
-        d(2) = Offset2.Text.ToString
-        d(3) = Offset3.Text.ToString
-        d(4) = Offset4.Text.ToString
-        d(5) = Offset5.Text.ToString
-        d(6) = Offset6.Text.ToString
-        d(7) = Offset7.Text.ToString
+        d(0) = Offset0.Text
+        d(1) = Offset1.Text
+        d(2) = Offset2.Text
+        d(3) = Offset3.Text
+        d(4) = Offset4.Text
+        d(5) = Offset5.Text
+        d(6) = Offset6.Text
+        d(7) = Offset7.Text
 
         '2)durante la scrittura converto d(i) sulla base del tipo
         For r = 0 To (dispositivo.n_analog_i) - 1
@@ -617,7 +617,7 @@ Public Class Scalatura
         With comando
             ' The target address is the text of Device.true_add. Val gives 0 for non-numeric text,
             ' and the range check below rejects 0.
-            .indirizzo_ter = Val(Device.true_add.Text.ToString)
+            .indirizzo_ter = Val(Device.true_add.Text)
             ' Function code 16 writes multiple registers.
             .funzion_ter = 16
             .start_hi_ter = 0
@@ -775,49 +775,49 @@ Public Class Scalatura
         ' physical span. This naming is the reverse of aggiorna_scalature.
         Dim zct(8), spank(8), zcf(8), spanf(8) As Single
 
-        zct(0) = Zero0.Text.ToString
-        zct(1) = Zero1.Text.ToString
-        zct(2) = Zero2.Text.ToString
-        zct(3) = Zero3.Text.ToString
-        zct(4) = Zero4.Text.ToString
-        zct(5) = Zero5.Text.ToString
-        zct(6) = Zero6.Text.ToString
-        zct(7) = Zero7.Text.ToString
+        zct(0) = Zero0.Text
+        zct(1) = Zero1.Text
+        zct(2) = Zero2.Text
+        zct(3) = Zero3.Text
+        zct(4) = Zero4.Text
+        zct(5) = Zero5.Text
+        zct(6) = Zero6.Text
+        zct(7) = Zero7.Text
 
 
-        spank(0) = span0.Text.ToString
-        spank(1) = span1.Text.ToString
-        spank(2) = span2.Text.ToString
-        spank(3) = span3.Text.ToString
-        spank(4) = span4.Text.ToString
-        spank(5) = span5.Text.ToString
-        spank(6) = span6.Text.ToString
-        spank(7) = span7.Text.ToString
+        spank(0) = span0.Text
+        spank(1) = span1.Text
+        spank(2) = span2.Text
+        spank(3) = span3.Text
+        spank(4) = span4.Text
+        spank(5) = span5.Text
+        spank(6) = span6.Text
+        spank(7) = span7.Text
 
 
-        zcf(0) = fisico_zero0.Text.ToString
-        zcf(1) = fisico_zero1.Text.ToString
-        zcf(2) = fisico_zero2.Text.ToString
-        zcf(3) = fisico_zero3.Text.ToString
-        zcf(4) = fisico_zero4.Text.ToString
-        zcf(5) = fisico_zero5.Text.ToString
-        zcf(6) = fisico_zero6.Text.ToString
-        zcf(7) = fisico_zero7.Text.ToString
+        zcf(0) = fisico_zero0.Text
+        zcf(1) = fisico_zero1.Text
+        zcf(2) = fisico_zero2.Text
+        zcf(3) = fisico_zero3.Text
+        zcf(4) = fisico_zero4.Text
+        zcf(5) = fisico_zero5.Text
+        zcf(6) = fisico_zero6.Text
+        zcf(7) = fisico_zero7.Text
 
         
-        spanf(0) = fisico_span0.Text.ToString
-        spanf(1) = fisico_span1.Text.ToString
-        spanf(2) = fisico_span2.Text.ToString
-        spanf(3) = fisico_span3.Text.ToString
-        spanf(4) = fisico_span4.Text.ToString
-        spanf(5) = fisico_span5.Text.ToString
-        spanf(6) = fisico_span6.Text.ToString
-        spanf(7) = fisico_span7.Text.ToString
+        spanf(0) = fisico_span0.Text
+        spanf(1) = fisico_span1.Text
+        spanf(2) = fisico_span2.Text
+        spanf(3) = fisico_span3.Text
+        spanf(4) = fisico_span4.Text
+        spanf(5) = fisico_span5.Text
+        spanf(6) = fisico_span6.Text
+        spanf(7) = fisico_span7.Text
 
 
         inizializza()
         With comando
-            .indirizzo_ter = Val(Device.true_add.Text.ToString)
+            .indirizzo_ter = Val(Device.true_add.Text)
             .funzion_ter = 16
             .start_hi_ter = 0
             ' Register 38 follows directly after the eight offset registers 30–37.
@@ -957,7 +957,7 @@ Public Class Scalatura
             ' Reset before building the frame at 46.
             inizializza()
             With comando
-                .indirizzo_ter = Val(Device.true_add.Text.ToString)
+                .indirizzo_ter = Val(Device.true_add.Text)
                 .funzion_ter = 16
                 .start_hi_ter = 0
                 .start_low_ter = 46
@@ -1067,7 +1067,7 @@ Public Class Scalatura
 
                     ' There is no inizializza before this frame. The header fields and all 16 data
                     ' bytes are set again below, so none of the frame at 46 is left in them.
-                    .indirizzo_ter = Val(Device.true_add.Text.ToString)
+                    .indirizzo_ter = Val(Device.true_add.Text)
                     .funzion_ter = 16
                     .start_hi_ter = 0
                     .start_low_ter = 54
@@ -1175,7 +1175,7 @@ Public Class Scalatura
                     inizializza()
                     ' This nested With is on the same comando and changes only scope.
                     With comando
-                        .indirizzo_ter = Val(Device.true_add.Text.ToString)
+                        .indirizzo_ter = Val(Device.true_add.Text)
                         .funzion_ter = 16
                         .start_hi_ter = 0
                         .start_low_ter = 62
@@ -1291,7 +1291,7 @@ Public Class Scalatura
     Private Sub same_offset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles same_offset.Click
         Dim str As String
 
-        str = Offset0.Text.ToString
+        str = Offset0.Text
 
         Offset1.Text = str
         Offset2.Text = str
@@ -1310,7 +1310,7 @@ Public Class Scalatura
 
         Dim str As String
 
-        str = Zero0.Text.ToString
+        str = Zero0.Text
 
         Zero1.Text = str
         Zero2.Text = str
@@ -1325,7 +1325,7 @@ Public Class Scalatura
     Private Sub same_span_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles same_span.Click
         Dim str As String
 
-        str = span0.Text.ToString
+        str = span0.Text
 
         span1.Text = str
         span2.Text = str
@@ -1339,7 +1339,7 @@ Public Class Scalatura
     Private Sub samezerof_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles samezerof.Click
         Dim str As String
 
-        str = fisico_zero0.Text.ToString
+        str = fisico_zero0.Text
 
         fisico_zero1.Text = str
         fisico_zero2.Text = str
@@ -1354,7 +1354,7 @@ Public Class Scalatura
 
         Dim str As String
 
-        str = fisico_span0.Text.ToString
+        str = fisico_span0.Text
 
         fisico_span1.Text = str
         fisico_span2.Text = str
