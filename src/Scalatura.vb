@@ -247,13 +247,12 @@ Public Class Scalatura
     ''' at 30–37 and scaling starts at 38.
     ''' </summary>
     Private Sub aggiorna_scalature()
-        ' These names do not match wrt_scale. Here zcf is the real zero, spanf the real span, zct
-        ' the physical zero and spank the physical span. zct is also reused for the offsets in the
-        ' first loop.
-        Dim zct0, spank0, zct1, spank1, zct2, spank2, zct3, spank3, zct4, spank4, _
-            zct5, spank5, zct6, spank6, zct7, spank7, _
-            zcf0, spanf0, zcf1, spanf1, zcf2, spanf2, zcf3, spanf3, zcf4, spanf4, _
-            zcf5, spanf5, zcf6, spanf6, zcf7, spanf7 As Single
+        Dim valore_offset0, valore_offset1, valore_offset2, valore_offset3, _
+            valore_offset4, valore_offset5, valore_offset6, valore_offset7, _
+            zero_reale0, span_reale0, zero_fisico0, span_fisico0, zero_reale1, span_reale1, zero_fisico1, span_fisico1, _
+            zero_reale2, span_reale2, zero_fisico2, span_fisico2, zero_reale3, span_reale3, zero_fisico3, span_fisico3, _
+            zero_reale4, span_reale4, zero_fisico4, span_fisico4, zero_reale5, span_reale5, zero_fisico5, span_fisico5, _
+            zero_reale6, span_reale6, zero_fisico6, span_fisico6, zero_reale7, span_reale7, zero_fisico7, span_fisico7 As Single
 
         ' i runs from 0 to 2n − 1, but only even values match a branch. i is the byte distance of
         ' channel i/2's offset register from byte 3. With 4 channels i stops at 7, so channels 4–7
@@ -263,156 +262,156 @@ Public Class Scalatura
             If (i = 0) Then
                 ' Example: bytes 1 and 44 give 300, which type 3 shows as 30.0. Bytes 255 and 56
                 ' give 65336, which becomes −200 and shows as −2.00 for type 1.
-                zct0 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
+                valore_offset0 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
                 ' Values above 32767 are taken as two's-complement negatives.
-                If zct0 > 32767 Then zct0 = zct0 - 65536
+                If valore_offset0 > 32767 Then valore_offset0 = valore_offset0 - 65536
                 ' The offset unit depends on tipo. Types 1 and 2 are in hundredths and types 3 and
                 ' 8–22 in tenths. Types 5 and 6 are in thousandths, but only on the three listed
                 ' modules. Every other type is shown raw. wrt_off multiplies by the same factors,
                 ' so both tables must change together.
                 Select Case tipo(0)
                     Case 1, 2
-                        zct0 = zct0 / 100
+                        valore_offset0 = valore_offset0 / 100
                     Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
-                        zct0 = zct0 / 10
+                        valore_offset0 = valore_offset0 / 10
                     Case 5, 6
                         If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
-                            zct0 = zct0 / 1000
+                            valore_offset0 = valore_offset0 / 1000
                         End If
                 End Select
 
                 ' formato is read right after this call, so formattazione must run before
                 ' ToString.
                 formattazione(tipo(0))
-                Offset0.Text = zct0.ToString(formato)
+                Offset0.Text = valore_offset0.ToString(formato)
             End If
 
             If (i = 2) Then
-                zct1 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
-                If zct1 > 32767 Then zct1 = zct1 - 65536
+                valore_offset1 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
+                If valore_offset1 > 32767 Then valore_offset1 = valore_offset1 - 65536
                 Select Case tipo(1)
                     Case 1, 2
-                        zct1 = zct1 / 100
+                        valore_offset1 = valore_offset1 / 100
                     Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
-                        zct1 = zct1 / 10
+                        valore_offset1 = valore_offset1 / 10
                     Case 5, 6
                         If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
-                            zct1 = zct1 / 1000
+                            valore_offset1 = valore_offset1 / 1000
                         End If
                 End Select
 
                 formattazione(tipo(1))
-                Offset1.Text = zct1.ToString(formato)
+                Offset1.Text = valore_offset1.ToString(formato)
             End If
 
             If (i = 4) Then
-                zct2 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
-                If zct2 > 32767 Then zct2 = zct2 - 65536
+                valore_offset2 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
+                If valore_offset2 > 32767 Then valore_offset2 = valore_offset2 - 65536
                 Select Case tipo(2)
                     Case 1, 2
-                        zct2 = zct2 / 100
+                        valore_offset2 = valore_offset2 / 100
                     Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
-                        zct2 = zct2 / 10
+                        valore_offset2 = valore_offset2 / 10
                     Case 5, 6
                         If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
-                            zct2 = zct2 / 1000
+                            valore_offset2 = valore_offset2 / 1000
                         End If
                 End Select
 
                 formattazione(tipo(2))
-                Offset2.Text = zct2.ToString(formato)
+                Offset2.Text = valore_offset2.ToString(formato)
             End If
 
             If (i = 6) Then
-                zct3 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
-                If zct3 > 32767 Then zct3 = zct3 - 65536
+                valore_offset3 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
+                If valore_offset3 > 32767 Then valore_offset3 = valore_offset3 - 65536
                 Select Case tipo(3)
                     Case 1, 2
-                        zct3 = zct3 / 100
+                        valore_offset3 = valore_offset3 / 100
                     Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
-                        zct3 = zct3 / 10
+                        valore_offset3 = valore_offset3 / 10
                     Case 5, 6
                         If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
-                            zct3 = zct3 / 1000
+                            valore_offset3 = valore_offset3 / 1000
                         End If
                 End Select
 
                 formattazione(tipo(3))
-                Offset3.Text = zct3.ToString(formato)
+                Offset3.Text = valore_offset3.ToString(formato)
             End If
 
             If (dispositivo.n_analog_i = 8) Then
                 If (i = 8) Then
-                    zct4 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
-                    If zct4 > 32767 Then zct4 = zct4 - 65536
+                    valore_offset4 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
+                    If valore_offset4 > 32767 Then valore_offset4 = valore_offset4 - 65536
                     ' Channels 4–7 take their type from tipo2(0..3), not from tipo.
                     Select Case tipo2(0)
                         Case 1, 2
-                            zct4 = zct4 / 100
+                            valore_offset4 = valore_offset4 / 100
                         Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
-                            zct4 = zct4 / 10
+                            valore_offset4 = valore_offset4 / 10
                         Case 5, 6
                             If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
-                                zct4 = zct4 / 1000
+                                valore_offset4 = valore_offset4 / 1000
                             End If
                     End Select
 
                     formattazione(tipo2(0))
-                    Offset4.Text = zct4.ToString(formato)
+                    Offset4.Text = valore_offset4.ToString(formato)
                 End If
 
                 If (i = 10) Then
-                    zct5 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
-                    If zct5 > 32767 Then zct5 = zct5 - 65536
+                    valore_offset5 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
+                    If valore_offset5 > 32767 Then valore_offset5 = valore_offset5 - 65536
                     Select Case tipo2(1)
                         Case 1, 2
-                            zct5 = zct5 / 100
+                            valore_offset5 = valore_offset5 / 100
                         Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
-                            zct5 = zct5 / 10
+                            valore_offset5 = valore_offset5 / 10
                         Case 5, 6
                             If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
-                                zct5 = zct5 / 1000
+                                valore_offset5 = valore_offset5 / 1000
                             End If
                     End Select
 
                     formattazione(tipo2(1))
-                    Offset5.Text = zct5.ToString(formato)
+                    Offset5.Text = valore_offset5.ToString(formato)
                 End If
 
                 If (i = 12) Then
-                    zct6 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
-                    If zct6 > 32767 Then zct6 = zct6 - 65536
+                    valore_offset6 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
+                    If valore_offset6 > 32767 Then valore_offset6 = valore_offset6 - 65536
                     Select Case tipo2(2)
                         Case 1, 2
-                            zct6 = zct6 / 100
+                            valore_offset6 = valore_offset6 / 100
                         Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
-                            zct6 = zct6 / 10
+                            valore_offset6 = valore_offset6 / 10
                         Case 5, 6
                             If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
-                                zct6 = zct6 / 1000
+                                valore_offset6 = valore_offset6 / 1000
                             End If
                     End Select
 
                     formattazione(tipo2(2))
-                    Offset6.Text = zct6.ToString(formato)
+                    Offset6.Text = valore_offset6.ToString(formato)
                 End If
 
                 If (i = 14) Then
-                    zct7 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
-                    If zct7 > 32767 Then zct7 = zct7 - 65536
+                    valore_offset7 = Val(dati_ricevuti(i + 3)) * 256 + Val(dati_ricevuti(i + 4))
+                    If valore_offset7 > 32767 Then valore_offset7 = valore_offset7 - 65536
                     Select Case tipo2(3)
                         Case 1, 2
-                            zct7 = zct7 / 100
+                            valore_offset7 = valore_offset7 / 100
                         Case 3, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22
-                            zct7 = zct7 / 10
+                            valore_offset7 = valore_offset7 / 10
                         Case 5, 6
                             If dispositivo.disp = "DAT10015" Or dispositivo.disp = "DAT10017-I" Or dispositivo.disp = "DAT10017-V" Then
-                                zct7 = zct7 / 1000
+                                valore_offset7 = valore_offset7 / 1000
                             End If
                     End Select
 
                     formattazione(tipo2(3))
-                    Offset7.Text = zct7.ToString(formato)
+                    Offset7.Text = valore_offset7.ToString(formato)
                 End If
             End If
         Next
@@ -426,132 +425,132 @@ Public Class Scalatura
                     ' Channel 0 uses bytes 19–26. Each later branch adds i to a base that grows by
                     ' 6, so channel k starts at 19 + 8k. For example, i = 2 starts at 27 and i =
                     ' 14 at 75.
-                    zcf0 = Val(dati_ricevuti(i + 19)) * 256 + Val(dati_ricevuti(i + 20))
-                    If zcf0 > 32767 Then zcf0 = zcf0 - 65536
-                    Zero0.Text = zcf0.ToString
-                    spanf0 = Val(dati_ricevuti(i + 21)) * 256 + Val(dati_ricevuti(i + 22))
-                    If spanf0 > 32767 Then spanf0 = spanf0 - 65536
-                    span0.Text = spanf0.ToString
-                    zct0 = Val(dati_ricevuti(i + 23)) * 256 + Val(dati_ricevuti(i + 24))
-                    If zct0 > 32767 Then zct0 = zct0 - 65536
-                    fisico_zero0.Text = zct0.ToString
-                    spank0 = Val(dati_ricevuti(i + 25)) * 256 + Val(dati_ricevuti(i + 26))
-                    If spank0 > 32767 Then spank0 = spank0 - 65536
-                    fisico_span0.Text = spank0.ToString
+                    zero_reale0 = Val(dati_ricevuti(i + 19)) * 256 + Val(dati_ricevuti(i + 20))
+                    If zero_reale0 > 32767 Then zero_reale0 = zero_reale0 - 65536
+                    Zero0.Text = zero_reale0.ToString
+                    span_reale0 = Val(dati_ricevuti(i + 21)) * 256 + Val(dati_ricevuti(i + 22))
+                    If span_reale0 > 32767 Then span_reale0 = span_reale0 - 65536
+                    span0.Text = span_reale0.ToString
+                    zero_fisico0 = Val(dati_ricevuti(i + 23)) * 256 + Val(dati_ricevuti(i + 24))
+                    If zero_fisico0 > 32767 Then zero_fisico0 = zero_fisico0 - 65536
+                    fisico_zero0.Text = zero_fisico0.ToString
+                    span_fisico0 = Val(dati_ricevuti(i + 25)) * 256 + Val(dati_ricevuti(i + 26))
+                    If span_fisico0 > 32767 Then span_fisico0 = span_fisico0 - 65536
+                    fisico_span0.Text = span_fisico0.ToString
 
 
                 End If
 
                 If (i = 2) Then
-                    zcf1 = Val(dati_ricevuti(i + 25)) * 256 + Val(dati_ricevuti(i + 26))
-                    If zcf1 > 32767 Then zcf1 = zcf1 - 65536
-                    Zero1.Text = zcf1.ToString
-                    spanf1 = Val(dati_ricevuti(i + 27)) * 256 + Val(dati_ricevuti(i + 28))
-                    If spanf1 > 32767 Then spanf1 = spanf1 - 65536
-                    span1.Text = spanf1.ToString
-                    zct1 = Val(dati_ricevuti(i + 29)) * 256 + Val(dati_ricevuti(i + 30))
-                    If zct1 > 32767 Then zct1 = zct1 - 65536
-                    fisico_zero1.Text = zct1.ToString
-                    spank1 = Val(dati_ricevuti(i + 31)) * 256 + Val(dati_ricevuti(i + 32))
-                    If spank1 > 32767 Then spank1 = spank1 - 65536
-                    fisico_span1.Text = spank1.ToString
+                    zero_reale1 = Val(dati_ricevuti(i + 25)) * 256 + Val(dati_ricevuti(i + 26))
+                    If zero_reale1 > 32767 Then zero_reale1 = zero_reale1 - 65536
+                    Zero1.Text = zero_reale1.ToString
+                    span_reale1 = Val(dati_ricevuti(i + 27)) * 256 + Val(dati_ricevuti(i + 28))
+                    If span_reale1 > 32767 Then span_reale1 = span_reale1 - 65536
+                    span1.Text = span_reale1.ToString
+                    zero_fisico1 = Val(dati_ricevuti(i + 29)) * 256 + Val(dati_ricevuti(i + 30))
+                    If zero_fisico1 > 32767 Then zero_fisico1 = zero_fisico1 - 65536
+                    fisico_zero1.Text = zero_fisico1.ToString
+                    span_fisico1 = Val(dati_ricevuti(i + 31)) * 256 + Val(dati_ricevuti(i + 32))
+                    If span_fisico1 > 32767 Then span_fisico1 = span_fisico1 - 65536
+                    fisico_span1.Text = span_fisico1.ToString
 
                 End If
 
                 If (i = 4) Then
-                    zcf2 = Val(dati_ricevuti(i + 31)) * 256 + Val(dati_ricevuti(i + 32))
-                    If zcf2 > 32767 Then zcf2 = zcf2 - 65536
-                    Zero2.Text = zcf2.ToString
-                    spanf2 = Val(dati_ricevuti(i + 33)) * 256 + Val(dati_ricevuti(i + 34))
-                    If spanf2 > 32767 Then spanf2 = spanf2 - 65536
-                    span2.Text = spanf2.ToString
-                    zct2 = Val(dati_ricevuti(i + 35)) * 256 + Val(dati_ricevuti(i + 36))
-                    If zct2 > 32767 Then zct2 = zct2 - 65536
-                    fisico_zero2.Text = zct2.ToString
-                    spank2 = Val(dati_ricevuti(i + 37)) * 256 + Val(dati_ricevuti(i + 38))
-                    If spank2 > 32767 Then spank2 = spank2 - 65536
-                    fisico_span2.Text = spank2.ToString
+                    zero_reale2 = Val(dati_ricevuti(i + 31)) * 256 + Val(dati_ricevuti(i + 32))
+                    If zero_reale2 > 32767 Then zero_reale2 = zero_reale2 - 65536
+                    Zero2.Text = zero_reale2.ToString
+                    span_reale2 = Val(dati_ricevuti(i + 33)) * 256 + Val(dati_ricevuti(i + 34))
+                    If span_reale2 > 32767 Then span_reale2 = span_reale2 - 65536
+                    span2.Text = span_reale2.ToString
+                    zero_fisico2 = Val(dati_ricevuti(i + 35)) * 256 + Val(dati_ricevuti(i + 36))
+                    If zero_fisico2 > 32767 Then zero_fisico2 = zero_fisico2 - 65536
+                    fisico_zero2.Text = zero_fisico2.ToString
+                    span_fisico2 = Val(dati_ricevuti(i + 37)) * 256 + Val(dati_ricevuti(i + 38))
+                    If span_fisico2 > 32767 Then span_fisico2 = span_fisico2 - 65536
+                    fisico_span2.Text = span_fisico2.ToString
 
                 End If
 
                 If (i = 6) Then
-                    zcf3 = Val(dati_ricevuti(i + 37)) * 256 + Val(dati_ricevuti(i + 38))
-                    If zcf3 > 32767 Then zcf3 = zcf3 - 65536
-                    Zero3.Text = zcf3.ToString
-                    spanf3 = Val(dati_ricevuti(i + 39)) * 256 + Val(dati_ricevuti(i + 40))
-                    If spanf3 > 32767 Then spanf3 = spanf3 - 65536
-                    span3.Text = spanf3.ToString
-                    zct3 = Val(dati_ricevuti(i + 41)) * 256 + Val(dati_ricevuti(i + 42))
-                    If zct3 > 32767 Then zct3 = zct3 - 65536
-                    fisico_zero3.Text = zct3.ToString
-                    spank3 = Val(dati_ricevuti(i + 43)) * 256 + Val(dati_ricevuti(i + 44))
-                    If spank3 > 32767 Then spank3 = spank3 - 65536
-                    fisico_span3.Text = spank3.ToString
+                    zero_reale3 = Val(dati_ricevuti(i + 37)) * 256 + Val(dati_ricevuti(i + 38))
+                    If zero_reale3 > 32767 Then zero_reale3 = zero_reale3 - 65536
+                    Zero3.Text = zero_reale3.ToString
+                    span_reale3 = Val(dati_ricevuti(i + 39)) * 256 + Val(dati_ricevuti(i + 40))
+                    If span_reale3 > 32767 Then span_reale3 = span_reale3 - 65536
+                    span3.Text = span_reale3.ToString
+                    zero_fisico3 = Val(dati_ricevuti(i + 41)) * 256 + Val(dati_ricevuti(i + 42))
+                    If zero_fisico3 > 32767 Then zero_fisico3 = zero_fisico3 - 65536
+                    fisico_zero3.Text = zero_fisico3.ToString
+                    span_fisico3 = Val(dati_ricevuti(i + 43)) * 256 + Val(dati_ricevuti(i + 44))
+                    If span_fisico3 > 32767 Then span_fisico3 = span_fisico3 - 65536
+                    fisico_span3.Text = span_fisico3.ToString
 
                 End If
 
                 If (dispositivo.n_analog_i = 8) Then
                     If (i = 8) Then
-                        zcf4 = Val(dati_ricevuti(i + 43)) * 256 + Val(dati_ricevuti(i + 44))
-                        If zcf4 > 32767 Then zcf4 = zcf4 - 65536
-                        Zero4.Text = zcf4.ToString
-                        spanf4 = Val(dati_ricevuti(i + 45)) * 256 + Val(dati_ricevuti(i + 46))
-                        If spanf4 > 32767 Then spanf4 = spanf4 - 65536
-                        span4.Text = spanf4.ToString
-                        zct4 = Val(dati_ricevuti(i + 47)) * 256 + Val(dati_ricevuti(i + 48))
-                        If zct4 > 32767 Then zct4 = zct4 - 65536
-                        fisico_zero4.Text = zct4.ToString
-                        spank4 = Val(dati_ricevuti(i + 49)) * 256 + Val(dati_ricevuti(i + 50))
-                        If spank4 > 32767 Then spank4 = spank4 - 65536
-                        fisico_span4.Text = spank4.ToString
+                        zero_reale4 = Val(dati_ricevuti(i + 43)) * 256 + Val(dati_ricevuti(i + 44))
+                        If zero_reale4 > 32767 Then zero_reale4 = zero_reale4 - 65536
+                        Zero4.Text = zero_reale4.ToString
+                        span_reale4 = Val(dati_ricevuti(i + 45)) * 256 + Val(dati_ricevuti(i + 46))
+                        If span_reale4 > 32767 Then span_reale4 = span_reale4 - 65536
+                        span4.Text = span_reale4.ToString
+                        zero_fisico4 = Val(dati_ricevuti(i + 47)) * 256 + Val(dati_ricevuti(i + 48))
+                        If zero_fisico4 > 32767 Then zero_fisico4 = zero_fisico4 - 65536
+                        fisico_zero4.Text = zero_fisico4.ToString
+                        span_fisico4 = Val(dati_ricevuti(i + 49)) * 256 + Val(dati_ricevuti(i + 50))
+                        If span_fisico4 > 32767 Then span_fisico4 = span_fisico4 - 65536
+                        fisico_span4.Text = span_fisico4.ToString
 
                     End If
 
                     If (i = 10) Then
-                        zcf5 = Val(dati_ricevuti(i + 49)) * 256 + Val(dati_ricevuti(i + 50))
-                        If zcf5 > 32767 Then zcf5 = zcf5 - 65536
-                        Zero5.Text = zcf5.ToString
-                        spanf5 = Val(dati_ricevuti(i + 51)) * 256 + Val(dati_ricevuti(i + 52))
-                        If spanf5 > 32767 Then spanf5 = spanf5 - 65536
-                        span5.Text = spanf5.ToString
-                        zct5 = Val(dati_ricevuti(i + 53)) * 256 + Val(dati_ricevuti(i + 54))
-                        If zct5 > 32767 Then zct5 = zct5 - 65536
-                        fisico_zero5.Text = zct5.ToString
-                        spank5 = Val(dati_ricevuti(i + 55)) * 256 + Val(dati_ricevuti(i + 56))
-                        If spank5 > 32767 Then spank5 = spank5 - 65536
-                        fisico_span5.Text = spank5.ToString
+                        zero_reale5 = Val(dati_ricevuti(i + 49)) * 256 + Val(dati_ricevuti(i + 50))
+                        If zero_reale5 > 32767 Then zero_reale5 = zero_reale5 - 65536
+                        Zero5.Text = zero_reale5.ToString
+                        span_reale5 = Val(dati_ricevuti(i + 51)) * 256 + Val(dati_ricevuti(i + 52))
+                        If span_reale5 > 32767 Then span_reale5 = span_reale5 - 65536
+                        span5.Text = span_reale5.ToString
+                        zero_fisico5 = Val(dati_ricevuti(i + 53)) * 256 + Val(dati_ricevuti(i + 54))
+                        If zero_fisico5 > 32767 Then zero_fisico5 = zero_fisico5 - 65536
+                        fisico_zero5.Text = zero_fisico5.ToString
+                        span_fisico5 = Val(dati_ricevuti(i + 55)) * 256 + Val(dati_ricevuti(i + 56))
+                        If span_fisico5 > 32767 Then span_fisico5 = span_fisico5 - 65536
+                        fisico_span5.Text = span_fisico5.ToString
 
                     End If
 
                     If (i = 12) Then
-                        zcf6 = Val(dati_ricevuti(i + 55)) * 256 + Val(dati_ricevuti(i + 56))
-                        If zcf6 > 32767 Then zcf6 = zcf6 - 65536
-                        Zero6.Text = zcf6.ToString
-                        spanf6 = Val(dati_ricevuti(i + 57)) * 256 + Val(dati_ricevuti(i + 58))
-                        If spanf6 > 32767 Then spanf6 = spanf6 - 65536
-                        span6.Text = spanf6.ToString
-                        zct6 = Val(dati_ricevuti(i + 59)) * 256 + Val(dati_ricevuti(i + 60))
-                        If zct6 > 32767 Then zct6 = zct6 - 65536
-                        fisico_zero6.Text = zct6.ToString
-                        spank6 = Val(dati_ricevuti(i + 61)) * 256 + Val(dati_ricevuti(i + 62))
-                        If spank6 > 32767 Then spank6 = spank6 - 65536
-                        fisico_span6.Text = spank6.ToString
+                        zero_reale6 = Val(dati_ricevuti(i + 55)) * 256 + Val(dati_ricevuti(i + 56))
+                        If zero_reale6 > 32767 Then zero_reale6 = zero_reale6 - 65536
+                        Zero6.Text = zero_reale6.ToString
+                        span_reale6 = Val(dati_ricevuti(i + 57)) * 256 + Val(dati_ricevuti(i + 58))
+                        If span_reale6 > 32767 Then span_reale6 = span_reale6 - 65536
+                        span6.Text = span_reale6.ToString
+                        zero_fisico6 = Val(dati_ricevuti(i + 59)) * 256 + Val(dati_ricevuti(i + 60))
+                        If zero_fisico6 > 32767 Then zero_fisico6 = zero_fisico6 - 65536
+                        fisico_zero6.Text = zero_fisico6.ToString
+                        span_fisico6 = Val(dati_ricevuti(i + 61)) * 256 + Val(dati_ricevuti(i + 62))
+                        If span_fisico6 > 32767 Then span_fisico6 = span_fisico6 - 65536
+                        fisico_span6.Text = span_fisico6.ToString
 
                     End If
 
                     If (i = 14) Then
-                        zcf7 = Val(dati_ricevuti(i + 61)) * 256 + Val(dati_ricevuti(i + 62))
-                        If zcf7 > 32767 Then zcf7 = zcf7 - 65536
-                        Zero7.Text = zcf7.ToString
-                        spanf7 = Val(dati_ricevuti(i + 63)) * 256 + Val(dati_ricevuti(i + 64))
-                        If spanf7 > 32767 Then spanf7 = spanf7 - 65536
-                        span7.Text = spanf7.ToString
-                        zct7 = Val(dati_ricevuti(i + 65)) * 256 + Val(dati_ricevuti(i + 66))
-                        If zct7 > 32767 Then zct7 = zct7 - 65536
-                        fisico_zero7.Text = zct7.ToString
-                        spank7 = Val(dati_ricevuti(i + 67)) * 256 + Val(dati_ricevuti(i + 68))
-                        If spank7 > 32767 Then spank7 = spank7 - 65536
-                        fisico_span7.Text = spank7.ToString
+                        zero_reale7 = Val(dati_ricevuti(i + 61)) * 256 + Val(dati_ricevuti(i + 62))
+                        If zero_reale7 > 32767 Then zero_reale7 = zero_reale7 - 65536
+                        Zero7.Text = zero_reale7.ToString
+                        span_reale7 = Val(dati_ricevuti(i + 63)) * 256 + Val(dati_ricevuti(i + 64))
+                        If span_reale7 > 32767 Then span_reale7 = span_reale7 - 65536
+                        span7.Text = span_reale7.ToString
+                        zero_fisico7 = Val(dati_ricevuti(i + 65)) * 256 + Val(dati_ricevuti(i + 66))
+                        If zero_fisico7 > 32767 Then zero_fisico7 = zero_fisico7 - 65536
+                        fisico_zero7.Text = zero_fisico7.ToString
+                        span_fisico7 = Val(dati_ricevuti(i + 67)) * 256 + Val(dati_ricevuti(i + 68))
+                        If span_fisico7 > 32767 Then span_fisico7 = span_fisico7 - 65536
+                        fisico_span7.Text = span_fisico7.ToString
 
                     End If
 
@@ -771,48 +770,46 @@ Public Class Scalatura
     ''' converted to Single first, hidden ones included, which is why Load fills them.
     ''' </summary>
     Private Sub wrt_scale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wrt_scale.Click
-        ' Here zct is the real zero, spank the real span, zcf the physical zero and spanf the
-        ' physical span. This naming is the reverse of aggiorna_scalature.
-        Dim zct(8), spank(8), zcf(8), spanf(8) As Single
+        Dim zero_reale(8), span_reale(8), zero_fisico(8), span_fisico(8) As Single
 
-        zct(0) = Zero0.Text
-        zct(1) = Zero1.Text
-        zct(2) = Zero2.Text
-        zct(3) = Zero3.Text
-        zct(4) = Zero4.Text
-        zct(5) = Zero5.Text
-        zct(6) = Zero6.Text
-        zct(7) = Zero7.Text
+        zero_reale(0) = Zero0.Text
+        zero_reale(1) = Zero1.Text
+        zero_reale(2) = Zero2.Text
+        zero_reale(3) = Zero3.Text
+        zero_reale(4) = Zero4.Text
+        zero_reale(5) = Zero5.Text
+        zero_reale(6) = Zero6.Text
+        zero_reale(7) = Zero7.Text
 
 
-        spank(0) = span0.Text
-        spank(1) = span1.Text
-        spank(2) = span2.Text
-        spank(3) = span3.Text
-        spank(4) = span4.Text
-        spank(5) = span5.Text
-        spank(6) = span6.Text
-        spank(7) = span7.Text
+        span_reale(0) = span0.Text
+        span_reale(1) = span1.Text
+        span_reale(2) = span2.Text
+        span_reale(3) = span3.Text
+        span_reale(4) = span4.Text
+        span_reale(5) = span5.Text
+        span_reale(6) = span6.Text
+        span_reale(7) = span7.Text
 
 
-        zcf(0) = fisico_zero0.Text
-        zcf(1) = fisico_zero1.Text
-        zcf(2) = fisico_zero2.Text
-        zcf(3) = fisico_zero3.Text
-        zcf(4) = fisico_zero4.Text
-        zcf(5) = fisico_zero5.Text
-        zcf(6) = fisico_zero6.Text
-        zcf(7) = fisico_zero7.Text
+        zero_fisico(0) = fisico_zero0.Text
+        zero_fisico(1) = fisico_zero1.Text
+        zero_fisico(2) = fisico_zero2.Text
+        zero_fisico(3) = fisico_zero3.Text
+        zero_fisico(4) = fisico_zero4.Text
+        zero_fisico(5) = fisico_zero5.Text
+        zero_fisico(6) = fisico_zero6.Text
+        zero_fisico(7) = fisico_zero7.Text
 
         
-        spanf(0) = fisico_span0.Text
-        spanf(1) = fisico_span1.Text
-        spanf(2) = fisico_span2.Text
-        spanf(3) = fisico_span3.Text
-        spanf(4) = fisico_span4.Text
-        spanf(5) = fisico_span5.Text
-        spanf(6) = fisico_span6.Text
-        spanf(7) = fisico_span7.Text
+        span_fisico(0) = fisico_span0.Text
+        span_fisico(1) = fisico_span1.Text
+        span_fisico(2) = fisico_span2.Text
+        span_fisico(3) = fisico_span3.Text
+        span_fisico(4) = fisico_span4.Text
+        span_fisico(5) = fisico_span5.Text
+        span_fisico(6) = fisico_span6.Text
+        span_fisico(7) = fisico_span7.Text
 
 
         inizializza()
@@ -833,40 +830,40 @@ Public Class Scalatura
             For i = 0 To 3
 
                 If i = 0 Then
-                    If zct(0) >= 0 Then
-                        .bite_val(i) = Int(zct(0) / 256)
-                        .bite_val(i + 1) = zct(0) - .bite_val(i) * 256
+                    If zero_reale(0) >= 0 Then
+                        .bite_val(i) = Int(zero_reale(0) / 256)
+                        .bite_val(i + 1) = zero_reale(0) - .bite_val(i) * 256
                     Else
-                        zct(0) = zct(0) + 65536
-                        .bite_val(i) = Int(zct(0) / 256)
-                        .bite_val(i + 1) = zct(0) - .bite_val(i) * 256
+                        zero_reale(0) = zero_reale(0) + 65536
+                        .bite_val(i) = Int(zero_reale(0) / 256)
+                        .bite_val(i + 1) = zero_reale(0) - .bite_val(i) * 256
                     End If
 
-                    If spank(0) >= 0 Then
-                        .bite_val(i + 2) = Int(spank(0) / 256)
-                        .bite_val(i + 3) = spank(0) - .bite_val(i + 2) * 256
+                    If span_reale(0) >= 0 Then
+                        .bite_val(i + 2) = Int(span_reale(0) / 256)
+                        .bite_val(i + 3) = span_reale(0) - .bite_val(i + 2) * 256
                     Else
-                        spank(0) = spank(0) + 65536
-                        .bite_val(i + 2) = Int(spank(0) / 256)
-                        .bite_val(i + 3) = spank(0) - .bite_val(i + 2) * 256
+                        span_reale(0) = span_reale(0) + 65536
+                        .bite_val(i + 2) = Int(span_reale(0) / 256)
+                        .bite_val(i + 3) = span_reale(0) - .bite_val(i + 2) * 256
                     End If
 
-                    If zcf(0) >= 0 Then
-                        .bite_val(i + 4) = Int(zcf(0) / 256)
-                        .bite_val(i + 5) = zcf(0) - .bite_val(i + 4) * 256
+                    If zero_fisico(0) >= 0 Then
+                        .bite_val(i + 4) = Int(zero_fisico(0) / 256)
+                        .bite_val(i + 5) = zero_fisico(0) - .bite_val(i + 4) * 256
                     Else
-                        zcf(0) = zcf(0) + 65536
-                        .bite_val(i + 4) = Int(zcf(0) / 256)
-                        .bite_val(i + 5) = zcf(0) - .bite_val(i + 4) * 256
+                        zero_fisico(0) = zero_fisico(0) + 65536
+                        .bite_val(i + 4) = Int(zero_fisico(0) / 256)
+                        .bite_val(i + 5) = zero_fisico(0) - .bite_val(i + 4) * 256
                     End If
 
-                    If spanf(0) >= 0 Then
-                        .bite_val(i + 6) = Int(spanf(0) / 256)
-                        .bite_val(i + 7) = spanf(0) - .bite_val(i + 6) * 256
+                    If span_fisico(0) >= 0 Then
+                        .bite_val(i + 6) = Int(span_fisico(0) / 256)
+                        .bite_val(i + 7) = span_fisico(0) - .bite_val(i + 6) * 256
                     Else
-                        spanf(0) = spanf(0) + 65536
-                        .bite_val(i + 6) = Int(spanf(0) / 256)
-                        .bite_val(i + 7) = spanf(0) - .bite_val(i + 6) * 256
+                        span_fisico(0) = span_fisico(0) + 65536
+                        .bite_val(i + 6) = Int(span_fisico(0) / 256)
+                        .bite_val(i + 7) = span_fisico(0) - .bite_val(i + 6) * 256
                     End If
 
                 End If
@@ -876,40 +873,40 @@ Public Class Scalatura
                     ' i is borrowed as byte base 8 for the second channel. It is reset to 2 at the
                     ' end, so the loop goes on to 3, which matches no branch, and then ends.
                     i = 8
-                    If zct(1) >= 0 Then
-                        .bite_val(i) = Int(zct(1) / 256)
-                        .bite_val(i + 1) = zct(1) - .bite_val(i) * 256
+                    If zero_reale(1) >= 0 Then
+                        .bite_val(i) = Int(zero_reale(1) / 256)
+                        .bite_val(i + 1) = zero_reale(1) - .bite_val(i) * 256
                     Else
-                        zct(1) = zct(1) + 65536
-                        .bite_val(i) = Int(zct(1) / 256)
-                        .bite_val(i + 1) = zct(1) - .bite_val(i) * 256
+                        zero_reale(1) = zero_reale(1) + 65536
+                        .bite_val(i) = Int(zero_reale(1) / 256)
+                        .bite_val(i + 1) = zero_reale(1) - .bite_val(i) * 256
                     End If
 
-                    If spank(1) >= 0 Then
-                        .bite_val(i + 2) = Int(spank(1) / 256)
-                        .bite_val(i + 3) = spank(1) - .bite_val(i + 2) * 256
+                    If span_reale(1) >= 0 Then
+                        .bite_val(i + 2) = Int(span_reale(1) / 256)
+                        .bite_val(i + 3) = span_reale(1) - .bite_val(i + 2) * 256
                     Else
-                        spank(1) = spank(1) + 65536
-                        .bite_val(i + 2) = Int(spank(1) / 256)
-                        .bite_val(i + 3) = spank(1) - .bite_val(i + 2) * 256
+                        span_reale(1) = span_reale(1) + 65536
+                        .bite_val(i + 2) = Int(span_reale(1) / 256)
+                        .bite_val(i + 3) = span_reale(1) - .bite_val(i + 2) * 256
                     End If
 
-                    If zcf(1) >= 0 Then
-                        .bite_val(i + 4) = Int(zcf(1) / 256)
-                        .bite_val(i + 5) = zcf(1) - .bite_val(i + 4) * 256
+                    If zero_fisico(1) >= 0 Then
+                        .bite_val(i + 4) = Int(zero_fisico(1) / 256)
+                        .bite_val(i + 5) = zero_fisico(1) - .bite_val(i + 4) * 256
                     Else
-                        zcf(1) = zcf(1) + 65536
-                        .bite_val(i + 4) = Int(zcf(1) / 256)
-                        .bite_val(i + 5) = zcf(1) - .bite_val(i + 4) * 256
+                        zero_fisico(1) = zero_fisico(1) + 65536
+                        .bite_val(i + 4) = Int(zero_fisico(1) / 256)
+                        .bite_val(i + 5) = zero_fisico(1) - .bite_val(i + 4) * 256
                     End If
 
-                    If spanf(1) >= 0 Then
-                        .bite_val(i + 6) = Int(spanf(1) / 256)
-                        .bite_val(i + 7) = spanf(1) - .bite_val(i + 6) * 256
+                    If span_fisico(1) >= 0 Then
+                        .bite_val(i + 6) = Int(span_fisico(1) / 256)
+                        .bite_val(i + 7) = span_fisico(1) - .bite_val(i + 6) * 256
                     Else
-                        spanf(1) = spanf(1) + 65536
-                        .bite_val(i + 6) = Int(spanf(1) / 256)
-                        .bite_val(i + 7) = spanf(1) - .bite_val(i + 6) * 256
+                        span_fisico(1) = span_fisico(1) + 65536
+                        .bite_val(i + 6) = Int(span_fisico(1) / 256)
+                        .bite_val(i + 7) = span_fisico(1) - .bite_val(i + 6) * 256
                     End If
 
                     i = 2
@@ -969,40 +966,40 @@ Public Class Scalatura
                 For i = 0 To 3
 
                     If i = 0 Then
-                        If zct(2) >= 0 Then
-                            .bite_val(i) = Int(zct(2) / 256)
-                            .bite_val(i + 1) = zct(2) - .bite_val(i) * 256
+                        If zero_reale(2) >= 0 Then
+                            .bite_val(i) = Int(zero_reale(2) / 256)
+                            .bite_val(i + 1) = zero_reale(2) - .bite_val(i) * 256
                         Else
-                            zct(2) = zct(2) + 65536
-                            .bite_val(i) = Int(zct(2) / 256)
-                            .bite_val(i + 1) = zct(2) - .bite_val(i) * 256
+                            zero_reale(2) = zero_reale(2) + 65536
+                            .bite_val(i) = Int(zero_reale(2) / 256)
+                            .bite_val(i + 1) = zero_reale(2) - .bite_val(i) * 256
                         End If
 
-                        If spank(2) >= 0 Then
-                            .bite_val(i + 2) = Int(spank(2) / 256)
-                            .bite_val(i + 3) = spank(2) - .bite_val(i + 2) * 256
+                        If span_reale(2) >= 0 Then
+                            .bite_val(i + 2) = Int(span_reale(2) / 256)
+                            .bite_val(i + 3) = span_reale(2) - .bite_val(i + 2) * 256
                         Else
-                            spank(2) = spank(2) + 65536
-                            .bite_val(i + 2) = Int(spank(2) / 256)
-                            .bite_val(i + 3) = spank(2) - .bite_val(i + 2) * 256
+                            span_reale(2) = span_reale(2) + 65536
+                            .bite_val(i + 2) = Int(span_reale(2) / 256)
+                            .bite_val(i + 3) = span_reale(2) - .bite_val(i + 2) * 256
                         End If
 
-                        If zcf(2) >= 0 Then
-                            .bite_val(i + 4) = Int(zcf(2) / 256)
-                            .bite_val(i + 5) = zcf(2) - .bite_val(i + 4) * 256
+                        If zero_fisico(2) >= 0 Then
+                            .bite_val(i + 4) = Int(zero_fisico(2) / 256)
+                            .bite_val(i + 5) = zero_fisico(2) - .bite_val(i + 4) * 256
                         Else
-                            zcf(2) = zcf(2) + 65536
-                            .bite_val(i + 4) = Int(zcf(2) / 256)
-                            .bite_val(i + 5) = zcf(2) - .bite_val(i + 4) * 256
+                            zero_fisico(2) = zero_fisico(2) + 65536
+                            .bite_val(i + 4) = Int(zero_fisico(2) / 256)
+                            .bite_val(i + 5) = zero_fisico(2) - .bite_val(i + 4) * 256
                         End If
 
-                        If spanf(2) >= 0 Then
-                            .bite_val(i + 6) = Int(spanf(2) / 256)
-                            .bite_val(i + 7) = spanf(2) - .bite_val(i + 6) * 256
+                        If span_fisico(2) >= 0 Then
+                            .bite_val(i + 6) = Int(span_fisico(2) / 256)
+                            .bite_val(i + 7) = span_fisico(2) - .bite_val(i + 6) * 256
                         Else
-                            spanf(2) = spanf(2) + 65536
-                            .bite_val(i + 6) = Int(spanf(2) / 256)
-                            .bite_val(i + 7) = spanf(2) - .bite_val(i + 6) * 256
+                            span_fisico(2) = span_fisico(2) + 65536
+                            .bite_val(i + 6) = Int(span_fisico(2) / 256)
+                            .bite_val(i + 7) = span_fisico(2) - .bite_val(i + 6) * 256
                         End If
 
                     End If
@@ -1010,40 +1007,40 @@ Public Class Scalatura
                     If i = 2 Then
 
                         i = 8
-                        If zct(3) >= 0 Then
-                            .bite_val(i) = Int(zct(3) / 256)
-                            .bite_val(i + 1) = zct(3) - .bite_val(i) * 256
+                        If zero_reale(3) >= 0 Then
+                            .bite_val(i) = Int(zero_reale(3) / 256)
+                            .bite_val(i + 1) = zero_reale(3) - .bite_val(i) * 256
                         Else
-                            zct(3) = zct(3) + 65536
-                            .bite_val(i) = Int(zct(3) / 256)
-                            .bite_val(i + 1) = zct(3) - .bite_val(i) * 256
+                            zero_reale(3) = zero_reale(3) + 65536
+                            .bite_val(i) = Int(zero_reale(3) / 256)
+                            .bite_val(i + 1) = zero_reale(3) - .bite_val(i) * 256
                         End If
 
-                        If spank(3) >= 0 Then
-                            .bite_val(i + 2) = Int(spank(3) / 256)
-                            .bite_val(i + 3) = spank(3) - .bite_val(i + 2) * 256
+                        If span_reale(3) >= 0 Then
+                            .bite_val(i + 2) = Int(span_reale(3) / 256)
+                            .bite_val(i + 3) = span_reale(3) - .bite_val(i + 2) * 256
                         Else
-                            spank(3) = spank(3) + 65536
-                            .bite_val(i + 2) = Int(spank(3) / 256)
-                            .bite_val(i + 3) = spank(3) - .bite_val(i + 2) * 256
+                            span_reale(3) = span_reale(3) + 65536
+                            .bite_val(i + 2) = Int(span_reale(3) / 256)
+                            .bite_val(i + 3) = span_reale(3) - .bite_val(i + 2) * 256
                         End If
 
-                        If zcf(3) >= 0 Then
-                            .bite_val(i + 4) = Int(zcf(3) / 256)
-                            .bite_val(i + 5) = zcf(3) - .bite_val(i + 4) * 256
+                        If zero_fisico(3) >= 0 Then
+                            .bite_val(i + 4) = Int(zero_fisico(3) / 256)
+                            .bite_val(i + 5) = zero_fisico(3) - .bite_val(i + 4) * 256
                         Else
-                            zcf(3) = zcf(3) + 65536
-                            .bite_val(i + 4) = Int(zcf(3) / 256)
-                            .bite_val(i + 5) = zcf(3) - .bite_val(i + 4) * 256
+                            zero_fisico(3) = zero_fisico(3) + 65536
+                            .bite_val(i + 4) = Int(zero_fisico(3) / 256)
+                            .bite_val(i + 5) = zero_fisico(3) - .bite_val(i + 4) * 256
                         End If
 
-                        If spanf(3) >= 0 Then
-                            .bite_val(i + 6) = Int(spanf(3) / 256)
-                            .bite_val(i + 7) = spanf(3) - .bite_val(i + 6) * 256
+                        If span_fisico(3) >= 0 Then
+                            .bite_val(i + 6) = Int(span_fisico(3) / 256)
+                            .bite_val(i + 7) = span_fisico(3) - .bite_val(i + 6) * 256
                         Else
-                            spanf(3) = spanf(3) + 65536
-                            .bite_val(i + 6) = Int(spanf(3) / 256)
-                            .bite_val(i + 7) = spanf(3) - .bite_val(i + 6) * 256
+                            span_fisico(3) = span_fisico(3) + 65536
+                            .bite_val(i + 6) = Int(span_fisico(3) / 256)
+                            .bite_val(i + 7) = span_fisico(3) - .bite_val(i + 6) * 256
                         End If
 
                         i = 2
@@ -1078,40 +1075,40 @@ Public Class Scalatura
                     For i = 0 To 3
 
                         If i = 0 Then
-                            If zct(4) >= 0 Then
-                                .bite_val(i) = Int(zct(4) / 256)
-                                .bite_val(i + 1) = zct(4) - .bite_val(i) * 256
+                            If zero_reale(4) >= 0 Then
+                                .bite_val(i) = Int(zero_reale(4) / 256)
+                                .bite_val(i + 1) = zero_reale(4) - .bite_val(i) * 256
                             Else
-                                zct(4) = zct(4) + 65536
-                                .bite_val(i) = Int(zct(4) / 256)
-                                .bite_val(i + 1) = zct(4) - .bite_val(i) * 256
+                                zero_reale(4) = zero_reale(4) + 65536
+                                .bite_val(i) = Int(zero_reale(4) / 256)
+                                .bite_val(i + 1) = zero_reale(4) - .bite_val(i) * 256
                             End If
 
-                            If spank(4) >= 0 Then
-                                .bite_val(i + 2) = Int(spank(4) / 256)
-                                .bite_val(i + 3) = spank(4) - .bite_val(i + 2) * 256
+                            If span_reale(4) >= 0 Then
+                                .bite_val(i + 2) = Int(span_reale(4) / 256)
+                                .bite_val(i + 3) = span_reale(4) - .bite_val(i + 2) * 256
                             Else
-                                spank(4) = spank(4) + 65536
-                                .bite_val(i + 2) = Int(spank(4) / 256)
-                                .bite_val(i + 3) = spank(4) - .bite_val(i + 2) * 256
+                                span_reale(4) = span_reale(4) + 65536
+                                .bite_val(i + 2) = Int(span_reale(4) / 256)
+                                .bite_val(i + 3) = span_reale(4) - .bite_val(i + 2) * 256
                             End If
 
-                            If zcf(4) >= 0 Then
-                                .bite_val(i + 4) = Int(zcf(4) / 256)
-                                .bite_val(i + 5) = zcf(4) - .bite_val(i + 4) * 256
+                            If zero_fisico(4) >= 0 Then
+                                .bite_val(i + 4) = Int(zero_fisico(4) / 256)
+                                .bite_val(i + 5) = zero_fisico(4) - .bite_val(i + 4) * 256
                             Else
-                                zcf(4) = zcf(4) + 65536
-                                .bite_val(i + 4) = Int(zcf(4) / 256)
-                                .bite_val(i + 5) = zcf(4) - .bite_val(i + 4) * 256
+                                zero_fisico(4) = zero_fisico(4) + 65536
+                                .bite_val(i + 4) = Int(zero_fisico(4) / 256)
+                                .bite_val(i + 5) = zero_fisico(4) - .bite_val(i + 4) * 256
                             End If
 
-                            If spanf(4) >= 0 Then
-                                .bite_val(i + 6) = Int(spanf(4) / 256)
-                                .bite_val(i + 7) = spanf(4) - .bite_val(i + 6) * 256
+                            If span_fisico(4) >= 0 Then
+                                .bite_val(i + 6) = Int(span_fisico(4) / 256)
+                                .bite_val(i + 7) = span_fisico(4) - .bite_val(i + 6) * 256
                             Else
-                                spanf(4) = spanf(4) + 65536
-                                .bite_val(i + 6) = Int(spanf(4) / 256)
-                                .bite_val(i + 7) = spanf(4) - .bite_val(i + 6) * 256
+                                span_fisico(4) = span_fisico(4) + 65536
+                                .bite_val(i + 6) = Int(span_fisico(4) / 256)
+                                .bite_val(i + 7) = span_fisico(4) - .bite_val(i + 6) * 256
                             End If
 
                         End If
@@ -1119,40 +1116,40 @@ Public Class Scalatura
                         If i = 2 Then
 
                             i = 8
-                            If zct(5) >= 0 Then
-                                .bite_val(i) = Int(zct(5) / 256)
-                                .bite_val(i + 1) = zct(5) - .bite_val(i) * 256
+                            If zero_reale(5) >= 0 Then
+                                .bite_val(i) = Int(zero_reale(5) / 256)
+                                .bite_val(i + 1) = zero_reale(5) - .bite_val(i) * 256
                             Else
-                                zct(5) = zct(5) + 65536
-                                .bite_val(i) = Int(zct(5) / 256)
-                                .bite_val(i + 1) = zct(5) - .bite_val(i) * 256
+                                zero_reale(5) = zero_reale(5) + 65536
+                                .bite_val(i) = Int(zero_reale(5) / 256)
+                                .bite_val(i + 1) = zero_reale(5) - .bite_val(i) * 256
                             End If
 
-                            If spank(5) >= 0 Then
-                                .bite_val(i + 2) = Int(spank(5) / 256)
-                                .bite_val(i + 3) = spank(5) - .bite_val(i + 2) * 256
+                            If span_reale(5) >= 0 Then
+                                .bite_val(i + 2) = Int(span_reale(5) / 256)
+                                .bite_val(i + 3) = span_reale(5) - .bite_val(i + 2) * 256
                             Else
-                                spank(5) = spank(5) + 65536
-                                .bite_val(i + 2) = Int(spank(5) / 256)
-                                .bite_val(i + 3) = spank(5) - .bite_val(i + 2) * 256
+                                span_reale(5) = span_reale(5) + 65536
+                                .bite_val(i + 2) = Int(span_reale(5) / 256)
+                                .bite_val(i + 3) = span_reale(5) - .bite_val(i + 2) * 256
                             End If
 
-                            If zcf(5) >= 0 Then
-                                .bite_val(i + 4) = Int(zcf(5) / 256)
-                                .bite_val(i + 5) = zcf(5) - .bite_val(i + 4) * 256
+                            If zero_fisico(5) >= 0 Then
+                                .bite_val(i + 4) = Int(zero_fisico(5) / 256)
+                                .bite_val(i + 5) = zero_fisico(5) - .bite_val(i + 4) * 256
                             Else
-                                zcf(5) = zcf(5) + 65536
-                                .bite_val(i + 4) = Int(zcf(5) / 256)
-                                .bite_val(i + 5) = zcf(5) - .bite_val(i + 4) * 256
+                                zero_fisico(5) = zero_fisico(5) + 65536
+                                .bite_val(i + 4) = Int(zero_fisico(5) / 256)
+                                .bite_val(i + 5) = zero_fisico(5) - .bite_val(i + 4) * 256
                             End If
 
-                            If spanf(5) >= 0 Then
-                                .bite_val(i + 6) = Int(spanf(5) / 256)
-                                .bite_val(i + 7) = spanf(5) - .bite_val(i + 6) * 256
+                            If span_fisico(5) >= 0 Then
+                                .bite_val(i + 6) = Int(span_fisico(5) / 256)
+                                .bite_val(i + 7) = span_fisico(5) - .bite_val(i + 6) * 256
                             Else
-                                spanf(5) = spanf(5) + 65536
-                                .bite_val(i + 6) = Int(spanf(5) / 256)
-                                .bite_val(i + 7) = spanf(5) - .bite_val(i + 6) * 256
+                                span_fisico(5) = span_fisico(5) + 65536
+                                .bite_val(i + 6) = Int(span_fisico(5) / 256)
+                                .bite_val(i + 7) = span_fisico(5) - .bite_val(i + 6) * 256
                             End If
 
                             i = 2
@@ -1186,40 +1183,40 @@ Public Class Scalatura
                         For i = 0 To 3
 
                             If i = 0 Then
-                                If zct(6) >= 0 Then
-                                    .bite_val(i) = Int(zct(6) / 256)
-                                    .bite_val(i + 1) = zct(6) - .bite_val(i) * 256
+                                If zero_reale(6) >= 0 Then
+                                    .bite_val(i) = Int(zero_reale(6) / 256)
+                                    .bite_val(i + 1) = zero_reale(6) - .bite_val(i) * 256
                                 Else
-                                    zct(6) = zct(6) + 65536
-                                    .bite_val(i) = Int(zct(6) / 256)
-                                    .bite_val(i + 1) = zct(6) - .bite_val(i) * 256
+                                    zero_reale(6) = zero_reale(6) + 65536
+                                    .bite_val(i) = Int(zero_reale(6) / 256)
+                                    .bite_val(i + 1) = zero_reale(6) - .bite_val(i) * 256
                                 End If
 
-                                If spank(6) >= 0 Then
-                                    .bite_val(i + 2) = Int(spank(6) / 256)
-                                    .bite_val(i + 3) = spank(6) - .bite_val(i + 2) * 256
+                                If span_reale(6) >= 0 Then
+                                    .bite_val(i + 2) = Int(span_reale(6) / 256)
+                                    .bite_val(i + 3) = span_reale(6) - .bite_val(i + 2) * 256
                                 Else
-                                    spank(6) = spank(6) + 65536
-                                    .bite_val(i + 2) = Int(spank(6) / 256)
-                                    .bite_val(i + 3) = spank(6) - .bite_val(i + 2) * 256
+                                    span_reale(6) = span_reale(6) + 65536
+                                    .bite_val(i + 2) = Int(span_reale(6) / 256)
+                                    .bite_val(i + 3) = span_reale(6) - .bite_val(i + 2) * 256
                                 End If
 
-                                If zcf(6) >= 0 Then
-                                    .bite_val(i + 4) = Int(zcf(6) / 256)
-                                    .bite_val(i + 5) = zcf(6) - .bite_val(i + 4) * 256
+                                If zero_fisico(6) >= 0 Then
+                                    .bite_val(i + 4) = Int(zero_fisico(6) / 256)
+                                    .bite_val(i + 5) = zero_fisico(6) - .bite_val(i + 4) * 256
                                 Else
-                                    zcf(6) = zcf(6) + 65536
-                                    .bite_val(i + 4) = Int(zcf(6) / 256)
-                                    .bite_val(i + 5) = zcf(6) - .bite_val(i + 4) * 256
+                                    zero_fisico(6) = zero_fisico(6) + 65536
+                                    .bite_val(i + 4) = Int(zero_fisico(6) / 256)
+                                    .bite_val(i + 5) = zero_fisico(6) - .bite_val(i + 4) * 256
                                 End If
 
-                                If spanf(6) >= 0 Then
-                                    .bite_val(i + 6) = Int(spanf(6) / 256)
-                                    .bite_val(i + 7) = spanf(6) - .bite_val(i + 6) * 256
+                                If span_fisico(6) >= 0 Then
+                                    .bite_val(i + 6) = Int(span_fisico(6) / 256)
+                                    .bite_val(i + 7) = span_fisico(6) - .bite_val(i + 6) * 256
                                 Else
-                                    spanf(6) = spanf(6) + 65536
-                                    .bite_val(i + 6) = Int(spanf(6) / 256)
-                                    .bite_val(i + 7) = spanf(6) - .bite_val(i + 6) * 256
+                                    span_fisico(6) = span_fisico(6) + 65536
+                                    .bite_val(i + 6) = Int(span_fisico(6) / 256)
+                                    .bite_val(i + 7) = span_fisico(6) - .bite_val(i + 6) * 256
                                 End If
 
                             End If
@@ -1227,40 +1224,40 @@ Public Class Scalatura
                             If i = 2 Then
 
                                 i = 8
-                                If zct(7) >= 0 Then
-                                    .bite_val(i) = Int(zct(7) / 256)
-                                    .bite_val(i + 1) = zct(7) - .bite_val(i) * 256
+                                If zero_reale(7) >= 0 Then
+                                    .bite_val(i) = Int(zero_reale(7) / 256)
+                                    .bite_val(i + 1) = zero_reale(7) - .bite_val(i) * 256
                                 Else
-                                    zct(7) = zct(7) + 65536
-                                    .bite_val(i) = Int(zct(7) / 256)
-                                    .bite_val(i + 1) = zct(7) - .bite_val(i) * 256
+                                    zero_reale(7) = zero_reale(7) + 65536
+                                    .bite_val(i) = Int(zero_reale(7) / 256)
+                                    .bite_val(i + 1) = zero_reale(7) - .bite_val(i) * 256
                                 End If
 
-                                If spank(7) >= 0 Then
-                                    .bite_val(i + 2) = Int(spank(7) / 256)
-                                    .bite_val(i + 3) = spank(7) - .bite_val(i + 2) * 256
+                                If span_reale(7) >= 0 Then
+                                    .bite_val(i + 2) = Int(span_reale(7) / 256)
+                                    .bite_val(i + 3) = span_reale(7) - .bite_val(i + 2) * 256
                                 Else
-                                    spank(7) = spank(7) + 65536
-                                    .bite_val(i + 2) = Int(spank(7) / 256)
-                                    .bite_val(i + 3) = spank(7) - .bite_val(i + 2) * 256
+                                    span_reale(7) = span_reale(7) + 65536
+                                    .bite_val(i + 2) = Int(span_reale(7) / 256)
+                                    .bite_val(i + 3) = span_reale(7) - .bite_val(i + 2) * 256
                                 End If
 
-                                If zcf(7) >= 0 Then
-                                    .bite_val(i + 4) = Int(zcf(7) / 256)
-                                    .bite_val(i + 5) = zcf(7) - .bite_val(i + 4) * 256
+                                If zero_fisico(7) >= 0 Then
+                                    .bite_val(i + 4) = Int(zero_fisico(7) / 256)
+                                    .bite_val(i + 5) = zero_fisico(7) - .bite_val(i + 4) * 256
                                 Else
-                                    zcf(7) = zcf(7) + 65536
-                                    .bite_val(i + 4) = Int(zcf(7) / 256)
-                                    .bite_val(i + 5) = zcf(7) - .bite_val(i + 4) * 256
+                                    zero_fisico(7) = zero_fisico(7) + 65536
+                                    .bite_val(i + 4) = Int(zero_fisico(7) / 256)
+                                    .bite_val(i + 5) = zero_fisico(7) - .bite_val(i + 4) * 256
                                 End If
 
-                                If spanf(7) >= 0 Then
-                                    .bite_val(i + 6) = Int(spanf(7) / 256)
-                                    .bite_val(i + 7) = spanf(7) - .bite_val(i + 6) * 256
+                                If span_fisico(7) >= 0 Then
+                                    .bite_val(i + 6) = Int(span_fisico(7) / 256)
+                                    .bite_val(i + 7) = span_fisico(7) - .bite_val(i + 6) * 256
                                 Else
-                                    spanf(7) = spanf(7) + 65536
-                                    .bite_val(i + 6) = Int(spanf(7) / 256)
-                                    .bite_val(i + 7) = spanf(7) - .bite_val(i + 6) * 256
+                                    span_fisico(7) = span_fisico(7) + 65536
+                                    .bite_val(i + 6) = Int(span_fisico(7) / 256)
+                                    .bite_val(i + 7) = span_fisico(7) - .bite_val(i + 6) * 256
                                 End If
 
                                 i = 2
