@@ -568,7 +568,6 @@ Public Class Scalatura
     ''' is sent.
     ''' </summary>
     Private Sub wrt_off_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wrt_off.Click
-        ' d(8) has indices 0–8, and only 0–7 are used.
         Dim d(8) As Single
 
         d(0) = Offset0.Text
