@@ -7,18 +7,12 @@ Partial Public Class Taratura
     Public messaggio_mult As String = "" 'Serve per tenere traccia dei messaggi inviati con la funzione multipla
     Public risposta_mult As String = ""  'Serve per tenere traccia delle risposte lette con la funzione multipla
     Public ind_reg As Byte = 0  'Indica quale registro del multiplo si deve scrivere/leggere (0 sempre se lettura)
-    ''' <summary>
-    ''' Bounds are inclusive: 8 entries, indices 0 to 7, all False until set.
-    ''' </summary>
     Public esito_tar_low(7) As Boolean 'True se la taratura del punto di calibrazione è andata bene
     Public esito_tar_int(7) As Boolean
     Public esito_tar_hi(7) As Boolean
     Public esito_tar_zero(7) As Boolean 'True se la taratura del punto di calibrazione è andata bene
     Public esito_tar_mezzo(7) As Boolean
     Public esito_tar_span(7) As Boolean
-    ''' <summary>
-    ''' Four entries, indices 0 to 3.
-    ''' </summary>
     Public esito_vaux(3) As Boolean 'True se la verifica del punto di calibrazione è andata bene
 
     Public Sub New()
@@ -33,7 +27,6 @@ Partial Public Class Taratura
                 components.Dispose()
             End If
         Finally
-            ' In Finally so the base form is still disposed if components.Dispose throws.
             MyBase.Dispose(disposing)
         End Try
     End Sub

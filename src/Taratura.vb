@@ -52,51 +52,24 @@ Partial Public Class Taratura
     Friend WithEvents Txt_val_aux0 As System.Windows.Forms.TextBox
     Friend WithEvents Label31 As System.Windows.Forms.Label
     Friend WithEvents Label33 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' Value is a Decimal, and setting it outside the Minimum to Maximum range throws
-    ''' ArgumentOutOfRangeException.
-    ''' </summary>
     Friend WithEvents offset_UpDownhi As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label32 As System.Windows.Forms.Label
     Friend WithEvents offset_UpDownlow As System.Windows.Forms.NumericUpDown
     Friend WithEvents cmb_com_mcal As System.Windows.Forms.ComboBox
     Friend WithEvents cmb_com_calys As System.Windows.Forms.ComboBox
 
-    ''' <summary>
-    ''' When the form is created, Boolean flags start as False and numeric fields as 0.
-    ''' </summary>
     Public tara_man As Boolean
     Public tara_auto As Boolean
     Public stato_alim As Boolean
-    ''' <summary>
-    ''' Single keeps about 7 significant digits, against about 15 for the Double in
-    ''' valore_multimetro, so copying a reading from that field into this one can drop its last
-    ''' digits.
-    ''' </summary>
     Public misura_multimetro As Single
     Public avvia_mult As Boolean
-    ''' <summary>
-    ''' Held as UShort, 0 to 65535. Shift and Xor results stay in range. A sum or product above
-    ''' 65535 throws under default overflow checking instead of being truncated.
-    ''' </summary>
     Public crc_cal As UShort
     Public valore_tamb As Single
-    ''' <summary>
-    ''' All four names share the trailing As clause, so each one is a Byte holding 0 to 255. VB
-    ''' checks integer overflow by default, so storing 256 or -1 here throws OverflowException
-    ''' instead of wrapping.
-    ''' </summary>
     Public data1, data2, data3, data4 As Byte
-    ''' <summary>
-    ''' Every name in this list is an Integer, not only the last one.
-    ''' </summary>
     Public controllo1, controllo2, controllo3, controllo4 As Integer
     Public id_name As Byte
     Public comando_cal As Byte
     Public valore_multimetro As Double
-    ''' <summary>
-    ''' The same half-to-even rounding applies to any fractional reading stored in this Integer.
-    ''' </summary>
     Public valore_lettura_alim As Integer
     Public tipo_in_cal As Byte
     Public valore_in_cal As Double
@@ -106,10 +79,6 @@ Partial Public Class Taratura
     Public fine_taratura As Boolean
     Public uso_microcal200 As Boolean
     Public misura_calys As String
-    ''' <summary>
-    ''' A fractional value assigned here is rounded half to even, so 2.5 is stored as 2 and 3.5 as
-    ''' 4.
-    ''' </summary>
     Public differenza_mis As Integer
     Public init_3000 As Boolean
     Public copia_valori As Boolean
