@@ -77,7 +77,7 @@ Partial Public Class Taratura
         ' In verify mode the value and type come from the screen again, not from the arguments,
         ' and PutCalVal applies its own over-200 test.
         If (ver_strum.Visible) Then 'calibrazione verifica
-            PutCalVal(Val(misura_calibratore.Text.ToString), sel_cal.SelectedIndex)
+            PutCalVal(Val(misura_calibratore.Text), sel_cal.SelectedIndex)
         Else 'calibrazione strumento
             valore_in_cal = valore
             tipo_in_cal = tipo
@@ -86,7 +86,7 @@ Partial Public Class Taratura
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        imposta_calibratore(sel_cal.SelectedIndex, Val(misura_calibratore.Text.ToString))
+        imposta_calibratore(sel_cal.SelectedIndex, Val(misura_calibratore.Text))
     End Sub
 
     ''' <summary>
