@@ -288,7 +288,7 @@ Partial Public Class Taratura
             Seriale_switch.WriteTimeout = 3000
             Dim comando As String = ""
             Dim eseguito As Boolean = False
-            Dim Ch0 As String
+            Dim canale As String
             ' Inizio primo banco 
             If (banco = 0) Then
                 For i As Integer = 1 To Len(Contatti)
@@ -297,12 +297,12 @@ Partial Public Class Taratura
                             ' The two characters before the letter are the channel. A letter in
                             ' position 1 or 2 makes Mid start below 1 and throw, which ends in the
                             ' error message.
-                            Ch0 = Mid(Contatti, i - 2, 2)
-                            comando = "rout:open (@1" & Ch0 & ")" & vbCrLf
+                            canale = Mid(Contatti, i - 2, 2)
+                            comando = "rout:open (@1" & canale & ")" & vbCrLf
                             eseguito = True
                         Case "C"
-                            Ch0 = Mid(Contatti, i - 2, 2)
-                            comando = "rout:close (@1" & Ch0 & ")" & vbCrLf
+                            canale = Mid(Contatti, i - 2, 2)
+                            comando = "rout:close (@1" & canale & ")" & vbCrLf
                             eseguito = True
                     End Select
                     If (eseguito) Then
@@ -320,12 +320,12 @@ Partial Public Class Taratura
                 For i As Integer = 1 To Len(Contatti)
                     Select Case (Mid(Contatti, i, 1))
                         Case "A"
-                            Ch0 = Mid(Contatti, i - 2, 2)
-                            comando = "rout:open (@2" & Ch0 & ")" & vbCrLf
+                            canale = Mid(Contatti, i - 2, 2)
+                            comando = "rout:open (@2" & canale & ")" & vbCrLf
                             eseguito = True
                         Case "C"
-                            Ch0 = Mid(Contatti, i - 2, 2)
-                            comando = "rout:close (@2" & Ch0 & ")" & vbCrLf : eseguito = True
+                            canale = Mid(Contatti, i - 2, 2)
+                            comando = "rout:close (@2" & canale & ")" & vbCrLf : eseguito = True
                     End Select
                     If (eseguito) Then
                         Seriale_switch.Write(comando)
