@@ -18,58 +18,58 @@ Partial Public Class Taratura
     Sub taratura_dispositivo(ByVal indice As Byte)
         ' A Byte is enough because every value chosen here is at most 40, which is also why
         ' n_reg_hi_ter is always 0.
-        Dim indir_reg As Byte
+        Dim codice_comando As Byte
         If dispositivo.n_analog_o = 0 Then
-            indir_reg = 0
+            codice_comando = 0
             Select Case indice
                 Case 0 'test visualizzazione sfondi grafica
                     ' Indices 0 and 8 depend on the two version check boxes. If both are checked
                     ' or both are clear, neither If matches and the value stays 0, the same as for
                     ' an unknown indice.
                     If (Chk_tar_vers_sing_ch.Checked = False And Chk_tar_vers_prog.Checked = True) Then
-                        indir_reg = 21
+                        codice_comando = 21
                     End If
                     If (Chk_tar_vers_sing_ch.Checked = True And Chk_tar_vers_prog.Checked = False) Then
-                        indir_reg = 20
+                        codice_comando = 20
                     End If
                 Case 1 'calibrazione zero canale 0
-                    indir_reg = 22
+                    codice_comando = 22
                 Case 2 'calibrazione zero canale 1
-                    indir_reg = 23
+                    codice_comando = 23
                 Case 3 'calibrazione zero canale 2
-                    indir_reg = 24
+                    codice_comando = 24
                 Case 4 'calibrazione zero canale 3
-                    indir_reg = 25
+                    codice_comando = 25
                 Case 5 'calibrazione zero canale 4
-                    indir_reg = 26
+                    codice_comando = 26
                 Case 6 'calibrazione zero canale 5
-                    indir_reg = 27
+                    codice_comando = 27
                 Case 7 'calibrazione zero canale 6
-                    indir_reg = 28
+                    codice_comando = 28
                 Case 8 'calibrazione fondo scala canale 0 min
                     If Chk_tar_vers_sing_ch.Checked = False And Chk_tar_vers_prog.Checked = True Then
-                        indir_reg = 31
+                        codice_comando = 31
                     End If
                     If Chk_tar_vers_sing_ch.Checked = True And Chk_tar_vers_prog.Checked = False Then
-                        indir_reg = 30
+                        codice_comando = 30
                     End If
                 Case 9 'calibrazione fondo scala canale 1 min
-                    indir_reg = 32
+                    codice_comando = 32
                 Case 10 'calibrazione fondo scala canale 2 min
-                    indir_reg = 33
+                    codice_comando = 33
                 Case 11 'calibrazione fondo scala canale 3 min
-                    indir_reg = 34
+                    codice_comando = 34
                 Case 12 'calibrazione fondo scala canale 4 min
-                    indir_reg = 35
+                    codice_comando = 35
                 Case 13 'calibrazione fondo scala canale 5 min
-                    indir_reg = 36
+                    codice_comando = 36
                 Case 14 'calibrazione fondo scala canale 6 min
-                    indir_reg = 37
+                    codice_comando = 37
                 Case 15 'calibrazione fondo scala canale 7 min
-                    indir_reg = 38
+                    codice_comando = 38
                 Case 16 'comando iniziale di taratura
-                    indir_reg = 40
-                ' Any indice above 16 sends the value 0, because indir_reg was set to 0 before the
+                    codice_comando = 40
+                ' Any indice above 16 sends the value 0, because codice_comando was set to 0 before the
                 ' Select.
                 Case Else
             End Select
@@ -83,7 +83,7 @@ Partial Public Class Taratura
             comando.start_hi_ter = 0
             comando.start_low_ter = 0
             comando.n_reg_hi_ter = 0
-            comando.n_reg_low_ter = indir_reg
+            comando.n_reg_low_ter = codice_comando
         End If
         ' Building and sending run for every module, but the comando fields above are set only
         ' when dispositivo.n_analog_o is 0. Otherwise crea_comando works on whatever comando
