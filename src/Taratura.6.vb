@@ -513,8 +513,6 @@ Partial Public Class Taratura
             Tara_log.AppendText("Valore misurato: " & valore & " corretto" & vbCrLf)
         End If
 
-        ' The Double result is returned boxed as Object, so callers must convert it before doing
-        ' arithmetic.
         Return differenza_mis
     End Function
 
