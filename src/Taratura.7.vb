@@ -195,19 +195,16 @@ Partial Public Class Taratura
     Public Function compara_domanda_risposta()
         Dim indice As Integer
         Dim risposta As String
-        Dim temp As String
         ' Reset first so a match from an earlier call cannot carry over into this one.
         taratura_corretta = False
         risposta = ""
         indice = 0
         Do
-            temp = ""
             ' Val gives 0 for text that is not a number, so an empty or garbled entry becomes byte
             ' 00 instead of raising an error. dati_ricevuti must hold at least eight entries.
-            temp = dectohex(CInt(Val(dati_ricevuti(indice))), 2)
             ' Every byte gets a leading space, so the string starts with a space, e.g. bytes 1, 6,
             ' 0 give " 01 06 00" when dectohex pads to two digits.
-            risposta = risposta & " " & temp
+            risposta = risposta & " " & dectohex(CInt(Val(dati_ricevuti(indice))), 2)
             indice = indice + 1
         Loop Until indice = 8
         If comando.messaggio = risposta Then
