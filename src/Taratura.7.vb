@@ -702,10 +702,8 @@ Partial Public Class Taratura
     ''' button. The write uses that form's own handler.
     ''' </summary>
     Private Sub set_stringa_prog_Click(ByVal sender As Object, ByVal e As EventArgs) Handles set_stringa_prog.Click
-        Dim nome_pezzo_temp As String
-        nome_pezzo_temp = "<:-)"
         Device.name_dev.Text = ""
-        Device.name_dev.Text = nome_pezzo_temp.ToString()
+        Device.name_dev.Text = "<:-)"
         Device.wrt_name.PerformClick()
 
     End Sub
