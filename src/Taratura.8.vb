@@ -4,26 +4,26 @@ Partial Public Class Taratura
 
     Sub ripristina_prog_old_devices(ByVal pezzo As String)
 
-        Dim num_reg As Byte
+        Dim tipo_ingresso As Byte
 
-        ' Any other model leaves num_reg at 0, so that value still goes out in the command.
+        ' Any other model leaves tipo_ingresso at 0, so that value still goes out in the command.
         If pezzo = "DAT3017-V" Or pezzo = "DAT3015-V" Then
-            num_reg = 4
+            tipo_ingresso = 4
         ElseIf pezzo = "DAT3017-I" Or pezzo = "DAT3015-I" Then
-            num_reg = 6
+            tipo_ingresso = 6
         ElseIf pezzo = "DAT3016" Or pezzo = "DAT3018" Then ' modelli e sw vecchi
-            num_reg = 15
+            tipo_ingresso = 15
 
 
         End If
 
-        ' Function 6 addressed to register 10; num_reg travels in the count bytes.
+        ' Function 6 writes tipo_ingresso to register 10, the input types; it travels in the count bytes.
         With comando
             .funzion_ter = &H6
             .start_hi_ter = &H0
             .start_low_ter = 10
             .n_reg_hi_ter = &H0
-            .n_reg_low_ter = num_reg
+            .n_reg_low_ter = tipo_ingresso
         End With
 
         crea_comando()
