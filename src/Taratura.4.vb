@@ -229,8 +229,8 @@ Partial Public Class Taratura
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         MisuraCJC_cal.Text = "" 'facciamo il reset del campo per la misura e/o per lo stato
-        ' uso_microcal200 is set only by Button4. Before any output has been sent it is False and
-        ' the Calys path is used.
+        ' uso_microcal200 is set when a calibrator is set (Button4) or a calibration starts. Before
+        ' that it is False and the Calys path is used.
         If (uso_microcal200) Then 'se sto usando un microcal200
 
             GetTamb()
