@@ -77,7 +77,7 @@ Partial Public Class Taratura
         ' In verify mode the value and type come from the screen again, not from the arguments,
         ' and PutCalVal applies its own over-200 test.
         If (ver_strum.Visible) Then 'calibrazione verifica
-            PutCalVal(Val(misura_calibratore.Text.ToString), sel_cal.SelectedIndex)
+            PutCalVal(Val(misura_calibratore.Text), sel_cal.SelectedIndex)
         Else 'calibrazione strumento
             valore_in_cal = valore
             tipo_in_cal = tipo
@@ -86,7 +86,7 @@ Partial Public Class Taratura
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        imposta_calibratore(sel_cal.SelectedIndex, Val(misura_calibratore.Text.ToString))
+        imposta_calibratore(sel_cal.SelectedIndex, Val(misura_calibratore.Text))
     End Sub
 
     ''' <summary>
@@ -229,8 +229,8 @@ Partial Public Class Taratura
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         MisuraCJC_cal.Text = "" 'facciamo il reset del campo per la misura e/o per lo stato
-        ' uso_microcal200 is set only by Button4. Before any output has been sent it is False and
-        ' the Calys path is used.
+        ' uso_microcal200 is set when a calibrator is set (Button4) or a calibration starts. Before
+        ' that it is False and the Calys path is used.
         If (uso_microcal200) Then 'se sto usando un microcal200
 
             GetTamb()
@@ -288,7 +288,7 @@ Partial Public Class Taratura
             Seriale_switch.WriteTimeout = 3000
             Dim comando As String = ""
             Dim eseguito As Boolean = False
-            Dim Ch0 As String
+            Dim canale As String
             ' Inizio primo banco 
             If (banco = 0) Then
                 For i As Integer = 1 To Len(Contatti)
@@ -297,12 +297,12 @@ Partial Public Class Taratura
                             ' The two characters before the letter are the channel. A letter in
                             ' position 1 or 2 makes Mid start below 1 and throw, which ends in the
                             ' error message.
-                            Ch0 = Mid(Contatti, i - 2, 2)
-                            comando = "rout:open (@1" & Ch0 & ")" & vbCrLf
+                            canale = Mid(Contatti, i - 2, 2)
+                            comando = "rout:open (@1" & canale & ")" & vbCrLf
                             eseguito = True
                         Case "C"
-                            Ch0 = Mid(Contatti, i - 2, 2)
-                            comando = "rout:close (@1" & Ch0 & ")" & vbCrLf
+                            canale = Mid(Contatti, i - 2, 2)
+                            comando = "rout:close (@1" & canale & ")" & vbCrLf
                             eseguito = True
                     End Select
                     If (eseguito) Then
@@ -320,12 +320,12 @@ Partial Public Class Taratura
                 For i As Integer = 1 To Len(Contatti)
                     Select Case (Mid(Contatti, i, 1))
                         Case "A"
-                            Ch0 = Mid(Contatti, i - 2, 2)
-                            comando = "rout:open (@2" & Ch0 & ")" & vbCrLf
+                            canale = Mid(Contatti, i - 2, 2)
+                            comando = "rout:open (@2" & canale & ")" & vbCrLf
                             eseguito = True
                         Case "C"
-                            Ch0 = Mid(Contatti, i - 2, 2)
-                            comando = "rout:close (@2" & Ch0 & ")" & vbCrLf : eseguito = True
+                            canale = Mid(Contatti, i - 2, 2)
+                            comando = "rout:close (@2" & canale & ")" & vbCrLf : eseguito = True
                     End Select
                     If (eseguito) Then
                         Seriale_switch.Write(comando)
