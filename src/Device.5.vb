@@ -10,9 +10,9 @@ Partial Public Class Device
     ''' check. Settings of 0 are skipped, so a module with every channel at 0 passes.
     ''' </summary>
     Function controlla_dispositivo()
-        Dim zero As Byte = 0
-        Dim uno As Byte = 0
-        Dim due As Byte = 0
+        Dim livello1 As Byte = 0
+        Dim livello3 As Byte = 0
+        Dim livello2 As Byte = 0
         Dim nch As Byte = 0
         controllo = True
         If dispositivo.disp = "DAT10016" Or dispositivo.disp = "DAT10018" Or dispositivo.disp = "DAT3018-P" Or dispositivo.disp = "DAT3016-P" Or dispositivo.disp = "DAT10019" Or dispositivo.disp = "DAT10014" Or dispositivo.disp = "DAT3019" Then
@@ -22,32 +22,32 @@ Partial Public Class Device
                     If impostazione(i) <> 0 Then
                         Select Case impostazione(i)
                             Case Is = 1
-                                zero += 1
+                                livello1 += 1
                             Case Is = 2
-                                due += 1
+                                livello2 += 1
                             Case Is = 3
-                                uno += 1
+                                livello3 += 1
                             Case Is = 4
-                                uno += 1
+                                livello3 += 1
                             Case Is = 8
-                                zero += 1
+                                livello1 += 1
                             Case Is = 9
-                                zero += 1
+                                livello1 += 1
                             Case Is = 10
-                                zero += 1
+                                livello1 += 1
                             Case Is = 11
-                                zero += 1
+                                livello1 += 1
                             Case Is = 12
-                                zero += 1
+                                livello1 += 1
                             Case Is = 13
-                                zero += 1
+                                livello1 += 1
                             Case Is = 14
-                                zero += 1
+                                livello1 += 1
                             Case Is = 15
-                                zero += 1
+                                livello1 += 1
                         End Select
                         ' nch counts every non-zero setting, including codes no Case matches. Such
-                        ' a code adds to no group, so the check above fails for it.
+                        ' a code adds to no group, so the check below fails for it.
                         nch += 1
                     End If
                 Next
@@ -59,29 +59,29 @@ Partial Public Class Device
                     If impostazione(i) <> 0 Then
                         Select Case impostazione(i)
                             Case Is = 1
-                                zero += 1
+                                livello1 += 1
                             Case Is = 2
-                                due += 1
+                                livello2 += 1
                             Case Is = 3
-                                uno += 1
+                                livello3 += 1
                             Case Is = 4
-                                uno += 1
+                                livello3 += 1
                             Case Is = 8
-                                zero += 1
+                                livello1 += 1
                             Case Is = 9
-                                zero += 1
+                                livello1 += 1
                             Case Is = 10
-                                zero += 1
+                                livello1 += 1
                             Case Is = 11
-                                zero += 1
+                                livello1 += 1
                             Case Is = 12
-                                zero += 1
+                                livello1 += 1
                             Case Is = 13
-                                zero += 1
+                                livello1 += 1
                             Case Is = 14
-                                zero += 1
+                                livello1 += 1
                             Case Is = 15
-                                zero += 1
+                                livello1 += 1
                         End Select
                         nch += 1
                     End If
@@ -93,17 +93,17 @@ Partial Public Class Device
                     If impostazione(i) <> 0 Then
                         Select Case impostazione(i)
                             Case Is = 1
-                                zero += 1
+                                livello1 += 1
                             Case Is = 5
-                                zero += 1
+                                livello1 += 1
                             Case Is = 6
-                                zero += 1
+                                livello1 += 1
                             Case Is = 2
-                                due += 1
+                                livello2 += 1
                             Case Is = 7
-                                due += 1
+                                livello2 += 1
                             Case Is = 8
-                                due += 1
+                                livello2 += 1
                         End Select
                         nch += 1
                     End If
@@ -117,9 +117,9 @@ Partial Public Class Device
                             ' Same two-group rule as above, but over channels 0 to 3 and with
                             ' codes 3 and 4 added.
                             Case Is = 1, 3, 5, 6
-                                zero += 1
+                                livello1 += 1
                             Case Is = 2, 4, 7, 8
-                                due += 1
+                                livello2 += 1
                         End Select
                         nch += 1
                     End If
@@ -129,9 +129,9 @@ Partial Public Class Device
 
 
             If dispositivo.disp = "DAT10016" Or dispositivo.disp = "DAT10018" Or dispositivo.disp = "DAT3018-P" Or dispositivo.disp = "DAT3016-P" Then
-                ' And binds tighter than Or, so this passes only when every counted channel falls
-                ' in one group. Example: codes 1, 8, 0, 3 give zero=2, uno=1, nch=3 and fail.
-                If zero = nch And due = 0 And uno = 0 Or zero = 0 And due = nch And uno = 0 Or zero = 0 And due = 0 And uno = nch Then
+                ' This passes only when every counted channel falls in one group. Example: codes 1,
+                ' 8, 0, 3 give livello1=2, livello3=1, nch=3 and fail.
+                If livello1 = nch And livello2 = 0 And livello3 = 0 Or livello1 = 0 And livello2 = nch And livello3 = 0 Or livello1 = 0 And livello2 = 0 And livello3 = nch Then
                 Else
                     controllo = False
                     If dispositivo.disp = "DAT3018-P" Or dispositivo.disp = "DAT3016-P" Then
@@ -152,7 +152,7 @@ Partial Public Class Device
                 End If
             End If
             If dispositivo.disp = "DAT10019" Or dispositivo.disp = "DAT3019" Then
-                If zero = nch And due = 0 Or zero = 0 And due = nch Then
+                If livello1 = nch And livello2 = 0 Or livello1 = 0 And livello2 = nch Then
                 Else
                     controllo = False
                     If lingua_i = True Then
@@ -165,7 +165,7 @@ Partial Public Class Device
             End If
 
             If dispositivo.disp = "DAT10014" Then
-                If zero = nch And due = 0 Or zero = 0 And due = nch Then
+                If livello1 = nch And livello2 = 0 Or livello1 = 0 And livello2 = nch Then
                 Else
                     controllo = False
                     If lingua_i = True Then
