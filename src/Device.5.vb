@@ -53,8 +53,7 @@ Partial Public Class Device
                 Next
             End If
             If dispositivo.disp = "DAT10018" Or dispositivo.disp = "DAT3018-P" Then
-                ' Only the 8-channel models in this family also check channels 4 to 7, so
-                ' impostazione must hold at least 8 entries for them.
+                ' Only the 8-channel models in this family also check channels 4 to 7.
                 For i = 4 To 7
                     If impostazione(i) <> 0 Then
                         Select Case impostazione(i)
@@ -286,21 +285,21 @@ Partial Public Class Device
     End Function
 
     Private Sub Set_uguale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_uguale.Click
-        Dim messaggio As Integer
+        Dim scelta As Integer
         ' Channel 0's choice is copied to the other channels; channel 1 always gets it.
-        messaggio = Cmb_inputtype0.SelectedIndex
-        Cmb_inputtype1.SelectedIndex = messaggio
+        scelta = Cmb_inputtype0.SelectedIndex
+        Cmb_inputtype1.SelectedIndex = scelta
         ' Channels 2 and 3 exist only on 4- and 8-channel modules, and channels 4 to 7 only on
         ' 8-channel ones, for inputs or outputs alike.
         If dispositivo.n_analog_i = 4 Or dispositivo.n_analog_o = 4 Or dispositivo.n_analog_i = 8 Or dispositivo.n_analog_o = 8 Then
-            Cmb_inputtype2.SelectedIndex = messaggio
-            Cmb_inputtype3.SelectedIndex = messaggio
+            Cmb_inputtype2.SelectedIndex = scelta
+            Cmb_inputtype3.SelectedIndex = scelta
         End If
         If dispositivo.n_analog_i = 8 Or dispositivo.n_analog_o = 8 Then
-            Cmb_inputtype4.SelectedIndex = messaggio
-            Cmb_inputtype5.SelectedIndex = messaggio
-            Cmb_inputtype6.SelectedIndex = messaggio
-            Cmb_inputtype7.SelectedIndex = messaggio
+            Cmb_inputtype4.SelectedIndex = scelta
+            Cmb_inputtype5.SelectedIndex = scelta
+            Cmb_inputtype6.SelectedIndex = scelta
+            Cmb_inputtype7.SelectedIndex = scelta
         End If
     End Sub
 
@@ -315,8 +314,7 @@ Partial Public Class Device
     End Sub
 
     Private Sub Enable_tar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Enable_tar.Click
-        ' The calibration window is refused while the serial port is COM3 to COM6. The name must
-        ' match exactly.
+        ' The calibration window is refused while the serial port is COM3 to COM6.
         If Form1.SerialPort1.PortName = "COM3" Or Form1.SerialPort1.PortName = "COM4" Or Form1.SerialPort1.PortName = "COM5" Or Form1.SerialPort1.PortName = "COM6" Then
             MsgBox("Attenzione collegare il dispositivo su una porta COM differente da 3,4,5 e 6", MsgBoxStyle.Critical)
             Exit Sub
@@ -397,10 +395,10 @@ Partial Public Class Device
 
                     ' For this family, firmware above 1 or collaudo set gives the stop-bit list.
                     Case "DAT10014", "DAT10015", "DAT10016", "DAT10017-I", "DAT10017-V", "DAT10018", "DAT10019", "DAT10130", "DAT10148", "DAT10188"
-                        ' Mid is 1-based, so this reads from the fourth character on, e.g. "D102"
-                        ' gives "2", which is above 1. Val gives 0 for non-numeric text, which
+                        ' This reads from the fourth character on, e.g. "D102" gives "2", which is
+                        ' above 1. Val gives 0 for non-numeric text, which
                         ' falls to the plain list unless collaudo is set.
-                        If Val(Mid(fw_ver_dev.Text.ToString, 4)) > 1 Or collaudo = True Then
+                        If Val(Mid(fw_ver_dev.Text, 4)) > 1 Or collaudo = True Then
                             Parity_dev.Items.Clear()
                             Parity_dev.Items.Add("None 1 stop bit")
                             Parity_dev.Items.Add("Odd 1 stop bit")
