@@ -10,9 +10,9 @@ Partial Public Class Device
     ''' check. Settings of 0 are skipped, so a module with every channel at 0 passes.
     ''' </summary>
     Function controlla_dispositivo()
-        Dim zero As Byte = 0
-        Dim uno As Byte = 0
-        Dim due As Byte = 0
+        Dim livello1 As Byte = 0
+        Dim livello3 As Byte = 0
+        Dim livello2 As Byte = 0
         Dim nch As Byte = 0
         controllo = True
         If dispositivo.disp = "DAT10016" Or dispositivo.disp = "DAT10018" Or dispositivo.disp = "DAT3018-P" Or dispositivo.disp = "DAT3016-P" Or dispositivo.disp = "DAT10019" Or dispositivo.disp = "DAT10014" Or dispositivo.disp = "DAT3019" Then
@@ -22,66 +22,65 @@ Partial Public Class Device
                     If impostazione(i) <> 0 Then
                         Select Case impostazione(i)
                             Case Is = 1
-                                zero += 1
+                                livello1 += 1
                             Case Is = 2
-                                due += 1
+                                livello2 += 1
                             Case Is = 3
-                                uno += 1
+                                livello3 += 1
                             Case Is = 4
-                                uno += 1
+                                livello3 += 1
                             Case Is = 8
-                                zero += 1
+                                livello1 += 1
                             Case Is = 9
-                                zero += 1
+                                livello1 += 1
                             Case Is = 10
-                                zero += 1
+                                livello1 += 1
                             Case Is = 11
-                                zero += 1
+                                livello1 += 1
                             Case Is = 12
-                                zero += 1
+                                livello1 += 1
                             Case Is = 13
-                                zero += 1
+                                livello1 += 1
                             Case Is = 14
-                                zero += 1
+                                livello1 += 1
                             Case Is = 15
-                                zero += 1
+                                livello1 += 1
                         End Select
                         ' nch counts every non-zero setting, including codes no Case matches. Such
-                        ' a code adds to no group, so the check above fails for it.
+                        ' a code adds to no group, so the check below fails for it.
                         nch += 1
                     End If
                 Next
             End If
             If dispositivo.disp = "DAT10018" Or dispositivo.disp = "DAT3018-P" Then
-                ' Only the 8-channel models in this family also check channels 4 to 7, so
-                ' impostazione must hold at least 8 entries for them.
+                ' Only the 8-channel models in this family also check channels 4 to 7.
                 For i = 4 To 7
                     If impostazione(i) <> 0 Then
                         Select Case impostazione(i)
                             Case Is = 1
-                                zero += 1
+                                livello1 += 1
                             Case Is = 2
-                                due += 1
+                                livello2 += 1
                             Case Is = 3
-                                uno += 1
+                                livello3 += 1
                             Case Is = 4
-                                uno += 1
+                                livello3 += 1
                             Case Is = 8
-                                zero += 1
+                                livello1 += 1
                             Case Is = 9
-                                zero += 1
+                                livello1 += 1
                             Case Is = 10
-                                zero += 1
+                                livello1 += 1
                             Case Is = 11
-                                zero += 1
+                                livello1 += 1
                             Case Is = 12
-                                zero += 1
+                                livello1 += 1
                             Case Is = 13
-                                zero += 1
+                                livello1 += 1
                             Case Is = 14
-                                zero += 1
+                                livello1 += 1
                             Case Is = 15
-                                zero += 1
+                                livello1 += 1
                         End Select
                         nch += 1
                     End If
@@ -93,17 +92,17 @@ Partial Public Class Device
                     If impostazione(i) <> 0 Then
                         Select Case impostazione(i)
                             Case Is = 1
-                                zero += 1
+                                livello1 += 1
                             Case Is = 5
-                                zero += 1
+                                livello1 += 1
                             Case Is = 6
-                                zero += 1
+                                livello1 += 1
                             Case Is = 2
-                                due += 1
+                                livello2 += 1
                             Case Is = 7
-                                due += 1
+                                livello2 += 1
                             Case Is = 8
-                                due += 1
+                                livello2 += 1
                         End Select
                         nch += 1
                     End If
@@ -117,9 +116,9 @@ Partial Public Class Device
                             ' Same two-group rule as above, but over channels 0 to 3 and with
                             ' codes 3 and 4 added.
                             Case Is = 1, 3, 5, 6
-                                zero += 1
+                                livello1 += 1
                             Case Is = 2, 4, 7, 8
-                                due += 1
+                                livello2 += 1
                         End Select
                         nch += 1
                     End If
@@ -129,9 +128,9 @@ Partial Public Class Device
 
 
             If dispositivo.disp = "DAT10016" Or dispositivo.disp = "DAT10018" Or dispositivo.disp = "DAT3018-P" Or dispositivo.disp = "DAT3016-P" Then
-                ' And binds tighter than Or, so this passes only when every counted channel falls
-                ' in one group. Example: codes 1, 8, 0, 3 give zero=2, uno=1, nch=3 and fail.
-                If zero = nch And due = 0 And uno = 0 Or zero = 0 And due = nch And uno = 0 Or zero = 0 And due = 0 And uno = nch Then
+                ' This passes only when every counted channel falls in one group. Example: codes 1,
+                ' 8, 0, 3 give livello1=2, livello3=1, nch=3 and fail.
+                If livello1 = nch And livello2 = 0 And livello3 = 0 Or livello1 = 0 And livello2 = nch And livello3 = 0 Or livello1 = 0 And livello2 = 0 And livello3 = nch Then
                 Else
                     controllo = False
                     If dispositivo.disp = "DAT3018-P" Or dispositivo.disp = "DAT3016-P" Then
@@ -152,7 +151,7 @@ Partial Public Class Device
                 End If
             End If
             If dispositivo.disp = "DAT10019" Or dispositivo.disp = "DAT3019" Then
-                If zero = nch And due = 0 Or zero = 0 And due = nch Then
+                If livello1 = nch And livello2 = 0 Or livello1 = 0 And livello2 = nch Then
                 Else
                     controllo = False
                     If lingua_i = True Then
@@ -165,7 +164,7 @@ Partial Public Class Device
             End If
 
             If dispositivo.disp = "DAT10014" Then
-                If zero = nch And due = 0 Or zero = 0 And due = nch Then
+                If livello1 = nch And livello2 = 0 Or livello1 = 0 And livello2 = nch Then
                 Else
                     controllo = False
                     If lingua_i = True Then
@@ -286,21 +285,21 @@ Partial Public Class Device
     End Function
 
     Private Sub Set_uguale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_uguale.Click
-        Dim messaggio As Integer
+        Dim scelta As Integer
         ' Channel 0's choice is copied to the other channels; channel 1 always gets it.
-        messaggio = Cmb_inputtype0.SelectedIndex
-        Cmb_inputtype1.SelectedIndex = messaggio
+        scelta = Cmb_inputtype0.SelectedIndex
+        Cmb_inputtype1.SelectedIndex = scelta
         ' Channels 2 and 3 exist only on 4- and 8-channel modules, and channels 4 to 7 only on
         ' 8-channel ones, for inputs or outputs alike.
         If dispositivo.n_analog_i = 4 Or dispositivo.n_analog_o = 4 Or dispositivo.n_analog_i = 8 Or dispositivo.n_analog_o = 8 Then
-            Cmb_inputtype2.SelectedIndex = messaggio
-            Cmb_inputtype3.SelectedIndex = messaggio
+            Cmb_inputtype2.SelectedIndex = scelta
+            Cmb_inputtype3.SelectedIndex = scelta
         End If
         If dispositivo.n_analog_i = 8 Or dispositivo.n_analog_o = 8 Then
-            Cmb_inputtype4.SelectedIndex = messaggio
-            Cmb_inputtype5.SelectedIndex = messaggio
-            Cmb_inputtype6.SelectedIndex = messaggio
-            Cmb_inputtype7.SelectedIndex = messaggio
+            Cmb_inputtype4.SelectedIndex = scelta
+            Cmb_inputtype5.SelectedIndex = scelta
+            Cmb_inputtype6.SelectedIndex = scelta
+            Cmb_inputtype7.SelectedIndex = scelta
         End If
     End Sub
 
@@ -315,8 +314,7 @@ Partial Public Class Device
     End Sub
 
     Private Sub Enable_tar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Enable_tar.Click
-        ' The calibration window is refused while the serial port is COM3 to COM6. The name must
-        ' match exactly.
+        ' The calibration window is refused while the serial port is COM3 to COM6.
         If Form1.SerialPort1.PortName = "COM3" Or Form1.SerialPort1.PortName = "COM4" Or Form1.SerialPort1.PortName = "COM5" Or Form1.SerialPort1.PortName = "COM6" Then
             MsgBox("Attenzione collegare il dispositivo su una porta COM differente da 3,4,5 e 6", MsgBoxStyle.Critical)
             Exit Sub
@@ -397,10 +395,10 @@ Partial Public Class Device
 
                     ' For this family, firmware above 1 or collaudo set gives the stop-bit list.
                     Case "DAT10014", "DAT10015", "DAT10016", "DAT10017-I", "DAT10017-V", "DAT10018", "DAT10019", "DAT10130", "DAT10148", "DAT10188"
-                        ' Mid is 1-based, so this reads from the fourth character on, e.g. "D102"
-                        ' gives "2", which is above 1. Val gives 0 for non-numeric text, which
+                        ' This reads from the fourth character on, e.g. "D102" gives "2", which is
+                        ' above 1. Val gives 0 for non-numeric text, which
                         ' falls to the plain list unless collaudo is set.
-                        If Val(Mid(fw_ver_dev.Text.ToString, 4)) > 1 Or collaudo = True Then
+                        If Val(Mid(fw_ver_dev.Text, 4)) > 1 Or collaudo = True Then
                             Parity_dev.Items.Clear()
                             Parity_dev.Items.Add("None 1 stop bit")
                             Parity_dev.Items.Add("Odd 1 stop bit")
