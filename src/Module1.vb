@@ -144,8 +144,7 @@ Module Module1
                 End If
             End If
 
-            ' MoveToContent returning 1 means the reader is on an element (XmlNodeType.Element).
-            If reader.MoveToContent = 1 And reader.Name = "codice" Then
+            If reader.MoveToContent = XmlNodeType.Element And reader.Name = "codice" Then
                 codice_prod(0) = reader.ReadString
                 If codice_prod(0) <> dispositivo.disp Then
                     codice_prod(0) = ""
@@ -156,45 +155,45 @@ Module Module1
                 End If
             End If
             If codice_prod(0) = dispositivo.disp Then
-                If reader.MoveToContent = 1 And reader.Name = "in_analog" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "in_analog" Then
                     codice_prod(1) = reader.ReadString
                     ' Val yields 0 for empty or non-numeric text, so a malformed count becomes 0
                     ' rather than raising an error.
                     dispositivo.n_analog_i = Val(CStr(codice_prod(1)))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "out_analog" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "out_analog" Then
                     codice_prod(2) = reader.ReadString
                     dispositivo.n_analog_o = Val(CStr(codice_prod(2)))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "in_digital" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "in_digital" Then
                     codice_prod(3) = reader.ReadString
                     dispositivo.n_dig_i = Val(CStr(codice_prod(3)))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "out_digital" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "out_digital" Then
                     codice_prod(4) = reader.ReadString
                     dispositivo.n_dig_o = Val(CStr(codice_prod(4)))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "reg_tot" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "reg_tot" Then
                     codice_prod(5) = reader.ReadString
                     dispositivo.reg_tot = Val(CStr(codice_prod(5)))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "reg_ai" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "reg_ai" Then
                     codice_prod(6) = reader.ReadString
                     dispositivo.reg_input_an = Val(CStr(codice_prod(6)))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "reg_ao" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "reg_ao" Then
                     codice_prod(7) = reader.ReadString
                     dispositivo.reg_output_an = Val(CStr(codice_prod(7)))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "reg_di" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "reg_di" Then
                     codice_prod(8) = reader.ReadString
                     dispositivo.reg_input_dig = Val(CStr(codice_prod(8)))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "reg_do" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "reg_do" Then
                     codice_prod(9) = reader.ReadString
                     dispositivo.reg_output_dig = Val(CStr(codice_prod(9)))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "scale" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "scale" Then
                     codice_prod(10) = reader.ReadString
                     ' Only the exact texts ON and OFF change the flag. Anything else keeps the
                     ' previous value.
@@ -205,7 +204,7 @@ Module Module1
                         dispositivo.scalatura = True
                     End If
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "tipo" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "tipo" Then
                     codice_prod(11) = reader.ReadString
                     Dim istruzione As Byte
                     istruzione = 0
@@ -218,7 +217,7 @@ Module Module1
                         dispositivo.tipo_input(istruzione) = LTrim(dispositivo.tipo_input(istruzione))
                     Next
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "cjc" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "cjc" Then
                     codice_prod(12) = reader.ReadString
                     If codice_prod(12) = "OFF" Then
                         dispositivo.cjc = False
@@ -227,12 +226,12 @@ Module Module1
                         dispositivo.cjc = True
                     End If
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "descr" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "descr" Then
                     codice_prod(13) = reader.ReadString
                     dispositivo.descrizione = codice_prod(13).ToString
                 End If
 
-                If reader.MoveToContent = 1 And reader.Name = "contatori" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "contatori" Then
                     codice_prod(14) = reader.ReadString
                     If codice_prod(14) = "OFF" Then
                         dispositivo.contatori = False
@@ -244,23 +243,23 @@ Module Module1
 
                 ' Supply and consumption limits are loaded only in test mode (collaudo).
                 If collaudo Then
-                    If reader.MoveToContent = 1 And reader.Name = "voltmin" Then
+                    If reader.MoveToContent = XmlNodeType.Element And reader.Name = "voltmin" Then
                         codice_prod(15) = reader.ReadString
                         dispositivo.voltmin = Val(CStr(codice_prod(15)))
                     End If
-                    If reader.MoveToContent = 1 And reader.Name = "voltmax" Then
+                    If reader.MoveToContent = XmlNodeType.Element And reader.Name = "voltmax" Then
                         codice_prod(16) = reader.ReadString
                         dispositivo.voltmax = Val(CStr(codice_prod(16)))
                     End If
-                    If reader.MoveToContent = 1 And reader.Name = "consumov24" Then
+                    If reader.MoveToContent = XmlNodeType.Element And reader.Name = "consumov24" Then
                         codice_prod(17) = reader.ReadString
                         dispositivo.consumov24 = Val(CStr(codice_prod(17)))
                     End If
-                    If reader.MoveToContent = 1 And reader.Name = "consumovmin" Then
+                    If reader.MoveToContent = XmlNodeType.Element And reader.Name = "consumovmin" Then
                         codice_prod(18) = reader.ReadString
                         dispositivo.consumovmin = Val(CStr(codice_prod(18)))
                     End If
-                    If reader.MoveToContent = 1 And reader.Name = "consumovmax" Then
+                    If reader.MoveToContent = XmlNodeType.Element And reader.Name = "consumovmax" Then
                         codice_prod(19) = reader.ReadString
                         dispositivo.consumovmax = Val(CStr(codice_prod(19)))
                     End If
@@ -304,7 +303,7 @@ Salta1:
                 End If
             End If
 
-            If reader.MoveToContent = 1 And reader.Name = "codice" Then
+            If reader.MoveToContent = XmlNodeType.Element And reader.Name = "codice" Then
                 prodotto_selezionato = reader.ReadString
                 If prodotto_selezionato <> dispositivo.disp Then
                     prodotto_selezionato = ""
@@ -314,7 +313,7 @@ Salta1:
                 End If
             End If
             If prodotto_selezionato = dispositivo.disp Then
-                If reader.MoveToContent = 1 And reader.Name = "valori_mcal200_rlow100" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_mcal200_rlow100" Then
                     Dim contatore As Byte
                     contatore = 0
                     Dim valori_letti As String = reader.ReadString
@@ -333,7 +332,7 @@ Salta1:
                         End If
                     Next
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "valori_mcal200_rlow500" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_mcal200_rlow500" Then
                     Dim contatore As Byte
                     contatore = 0
                     Dim valori_letti As String = reader.ReadString
@@ -354,7 +353,7 @@ Salta1:
                     Next
                 End If
 
-                If reader.MoveToContent = 1 And reader.Name = "valori_calys_rlow100" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_calys_rlow100" Then
                     Dim contatore As Byte
                     contatore = 0
                     Dim valori_letti As String = reader.ReadString
@@ -373,7 +372,7 @@ Salta1:
                         End If
                     Next
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "valori_calys_rlow500" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_calys_rlow500" Then
                     Dim contatore As Byte
                     contatore = 0
                     Dim valori_letti As String = reader.ReadString
@@ -394,7 +393,7 @@ Salta1:
                     Next
                 End If
 
-                If reader.MoveToContent = 1 And reader.Name = "valori_mcal200_rhi1000" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_mcal200_rhi1000" Then
                     Dim contatore As Byte
                     contatore = 0
                     Dim valori_letti As String = reader.ReadString
@@ -414,7 +413,7 @@ Salta1:
                         End If
                     Next
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "valori_mcal200_rhi2000" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_mcal200_rhi2000" Then
                     Dim contatore As Byte
                     contatore = 0
                     Dim valori_letti As String = reader.ReadString
@@ -434,7 +433,7 @@ Salta1:
                         End If
                     Next
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "valori_calys_rhi1000" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_calys_rhi1000" Then
                     Dim contatore As Byte
                     contatore = 0
                     Dim valori_letti As String = reader.ReadString
@@ -453,7 +452,7 @@ Salta1:
                         End If
                     Next
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "valori_calys_rhi2000" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_calys_rhi2000" Then
                     Dim contatore As Byte
                     contatore = 0
                     Dim valori_letti As String = reader.ReadString
