@@ -118,13 +118,11 @@ Module Module1
         Dim percorso As String
         percorso = IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.Location) & "\prodotti.xml"
         Dim reader As XmlTextReader
-        Dim nomefile As String
 
         If Not File.Exists(percorso) Then
             reader = New XmlTextReader(New StringReader(My.Resources.prodotti))
         Else
-            nomefile = percorso
-            reader = New XmlTextReader(nomefile)
+            reader = New XmlTextReader(percorso)
         End If
         ' With no resolver, external DTDs or entities referenced by the file are not fetched.
         reader.XmlResolver = Nothing
@@ -157,41 +155,39 @@ Module Module1
             If codice_prod(0) = dispositivo.disp Then
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "in_analog" Then
                     codice_prod(1) = reader.ReadString
-                    ' Val yields 0 for empty or non-numeric text, so a malformed count becomes 0
-                    ' rather than raising an error.
-                    dispositivo.n_analog_i = Val(CStr(codice_prod(1)))
+                    dispositivo.n_analog_i = Val(codice_prod(1))
                 End If
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "out_analog" Then
                     codice_prod(2) = reader.ReadString
-                    dispositivo.n_analog_o = Val(CStr(codice_prod(2)))
+                    dispositivo.n_analog_o = Val(codice_prod(2))
                 End If
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "in_digital" Then
                     codice_prod(3) = reader.ReadString
-                    dispositivo.n_dig_i = Val(CStr(codice_prod(3)))
+                    dispositivo.n_dig_i = Val(codice_prod(3))
                 End If
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "out_digital" Then
                     codice_prod(4) = reader.ReadString
-                    dispositivo.n_dig_o = Val(CStr(codice_prod(4)))
+                    dispositivo.n_dig_o = Val(codice_prod(4))
                 End If
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "reg_tot" Then
                     codice_prod(5) = reader.ReadString
-                    dispositivo.reg_tot = Val(CStr(codice_prod(5)))
+                    dispositivo.reg_tot = Val(codice_prod(5))
                 End If
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "reg_ai" Then
                     codice_prod(6) = reader.ReadString
-                    dispositivo.reg_input_an = Val(CStr(codice_prod(6)))
+                    dispositivo.reg_input_an = Val(codice_prod(6))
                 End If
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "reg_ao" Then
                     codice_prod(7) = reader.ReadString
-                    dispositivo.reg_output_an = Val(CStr(codice_prod(7)))
+                    dispositivo.reg_output_an = Val(codice_prod(7))
                 End If
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "reg_di" Then
                     codice_prod(8) = reader.ReadString
-                    dispositivo.reg_input_dig = Val(CStr(codice_prod(8)))
+                    dispositivo.reg_input_dig = Val(codice_prod(8))
                 End If
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "reg_do" Then
                     codice_prod(9) = reader.ReadString
-                    dispositivo.reg_output_dig = Val(CStr(codice_prod(9)))
+                    dispositivo.reg_output_dig = Val(codice_prod(9))
                 End If
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "scale" Then
                     codice_prod(10) = reader.ReadString
@@ -228,7 +224,7 @@ Module Module1
                 End If
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "descr" Then
                     codice_prod(13) = reader.ReadString
-                    dispositivo.descrizione = codice_prod(13).ToString
+                    dispositivo.descrizione = codice_prod(13)
                 End If
 
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "contatori" Then
@@ -245,23 +241,23 @@ Module Module1
                 If collaudo Then
                     If reader.MoveToContent = XmlNodeType.Element And reader.Name = "voltmin" Then
                         codice_prod(15) = reader.ReadString
-                        dispositivo.voltmin = Val(CStr(codice_prod(15)))
+                        dispositivo.voltmin = Val(codice_prod(15))
                     End If
                     If reader.MoveToContent = XmlNodeType.Element And reader.Name = "voltmax" Then
                         codice_prod(16) = reader.ReadString
-                        dispositivo.voltmax = Val(CStr(codice_prod(16)))
+                        dispositivo.voltmax = Val(codice_prod(16))
                     End If
                     If reader.MoveToContent = XmlNodeType.Element And reader.Name = "consumov24" Then
                         codice_prod(17) = reader.ReadString
-                        dispositivo.consumov24 = Val(CStr(codice_prod(17)))
+                        dispositivo.consumov24 = Val(codice_prod(17))
                     End If
                     If reader.MoveToContent = XmlNodeType.Element And reader.Name = "consumovmin" Then
                         codice_prod(18) = reader.ReadString
-                        dispositivo.consumovmin = Val(CStr(codice_prod(18)))
+                        dispositivo.consumovmin = Val(codice_prod(18))
                     End If
                     If reader.MoveToContent = XmlNodeType.Element And reader.Name = "consumovmax" Then
                         codice_prod(19) = reader.ReadString
-                        dispositivo.consumovmax = Val(CStr(codice_prod(19)))
+                        dispositivo.consumovmax = Val(codice_prod(19))
                     End If
                 End If
 
@@ -280,14 +276,12 @@ Salta1:
         Dim percorso As String
         percorso = IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.Location) & "\default_dati_3019.xml"
         Dim reader As XmlTextReader
-        Dim nomefile As String
         Dim prodotto_selezionato As String
         prodotto_selezionato = ""
         If Not File.Exists(percorso) Then
             reader = New XmlTextReader(New StringReader(My.Resources.default_dati_3019))
         Else
-            nomefile = percorso
-            reader = New XmlTextReader(nomefile)
+            reader = New XmlTextReader(percorso)
         End If
         reader.XmlResolver = Nothing
 
@@ -316,8 +310,7 @@ Salta1:
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_mcal200_rlow100" Then
                     Dim contatore As Byte
                     contatore = 0
-                    Dim valori_letti As String = reader.ReadString
-                    vet_550_number = Split(valori_letti, vbCrLf)
+                    vet_550_number = Split(reader.ReadString, vbCrLf)
                     Dim incr As Byte
                     incr = UBound(vet_550_number)
                     For contatore = 1 To incr
@@ -335,8 +328,7 @@ Salta1:
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_mcal200_rlow500" Then
                     Dim contatore As Byte
                     contatore = 0
-                    Dim valori_letti As String = reader.ReadString
-                    vet_550_number = Split(valori_letti, vbCrLf)
+                    vet_550_number = Split(reader.ReadString, vbCrLf)
                     Dim incr As Byte
                     incr = UBound(vet_550_number)
                     For contatore = 1 To incr
@@ -356,8 +348,7 @@ Salta1:
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_calys_rlow100" Then
                     Dim contatore As Byte
                     contatore = 0
-                    Dim valori_letti As String = reader.ReadString
-                    vet_550_number = Split(valori_letti, vbCrLf)
+                    vet_550_number = Split(reader.ReadString, vbCrLf)
                     Dim incr As Byte
                     incr = UBound(vet_550_number)
                     For contatore = 1 To incr
@@ -375,8 +366,7 @@ Salta1:
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_calys_rlow500" Then
                     Dim contatore As Byte
                     contatore = 0
-                    Dim valori_letti As String = reader.ReadString
-                    vet_550_number = Split(valori_letti, vbCrLf)
+                    vet_550_number = Split(reader.ReadString, vbCrLf)
                     Dim incr As Byte
                     incr = UBound(vet_550_number)
                     For contatore = 1 To incr
@@ -396,8 +386,7 @@ Salta1:
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_mcal200_rhi1000" Then
                     Dim contatore As Byte
                     contatore = 0
-                    Dim valori_letti As String = reader.ReadString
-                    vet_550_number = Split(valori_letti, vbCrLf)
+                    vet_550_number = Split(reader.ReadString, vbCrLf)
                     Dim incr As Byte
                     incr = UBound(vet_550_number)
                     For contatore = 1 To incr
@@ -416,8 +405,7 @@ Salta1:
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_mcal200_rhi2000" Then
                     Dim contatore As Byte
                     contatore = 0
-                    Dim valori_letti As String = reader.ReadString
-                    vet_550_number = Split(valori_letti, vbCrLf)
+                    vet_550_number = Split(reader.ReadString, vbCrLf)
                     Dim incr As Byte
                     incr = UBound(vet_550_number)
                     For contatore = 1 To incr
@@ -436,8 +424,7 @@ Salta1:
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_calys_rhi1000" Then
                     Dim contatore As Byte
                     contatore = 0
-                    Dim valori_letti As String = reader.ReadString
-                    vet_550_number = Split(valori_letti, vbCrLf)
+                    vet_550_number = Split(reader.ReadString, vbCrLf)
                     Dim incr As Byte
                     incr = UBound(vet_550_number)
                     For contatore = 1 To incr
@@ -455,8 +442,7 @@ Salta1:
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_calys_rhi2000" Then
                     Dim contatore As Byte
                     contatore = 0
-                    Dim valori_letti As String = reader.ReadString
-                    vet_550_number = Split(valori_letti, vbCrLf)
+                    vet_550_number = Split(reader.ReadString, vbCrLf)
                     Dim incr As Byte
                     incr = UBound(vet_550_number)
                     For contatore = 1 To incr
