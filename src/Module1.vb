@@ -202,15 +202,15 @@ Module Module1
                 End If
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "tipo" Then
                     codice_prod(11) = reader.ReadString
-                    Dim istruzione As Byte
-                    istruzione = 0
+                    Dim indice_tipo As Byte
+                    indice_tipo = 0
                     ' Types are listed one per line. Element 0 is the text before the first line
                     ' break and is not trimmed, so the first real type is at index 1.
                     dispositivo.tipo_input = Split(codice_prod(11), vbCrLf)
-                    Dim ininput As Byte
-                    ininput = UBound(dispositivo.tipo_input)
-                    For istruzione = 1 To ininput
-                        dispositivo.tipo_input(istruzione) = LTrim(dispositivo.tipo_input(istruzione))
+                    Dim ultimo_tipo As Byte
+                    ultimo_tipo = UBound(dispositivo.tipo_input)
+                    For indice_tipo = 1 To ultimo_tipo
+                        dispositivo.tipo_input(indice_tipo) = LTrim(dispositivo.tipo_input(indice_tipo))
                     Next
                 End If
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "cjc" Then
@@ -287,7 +287,7 @@ Salta1:
 
         Dim trova As Boolean
         trova = False
-        Dim vet_550_number() As String
+        Dim valori_letti() As String
 
         While reader.Read
 
@@ -310,17 +310,17 @@ Salta1:
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_mcal200_rlow100" Then
                     Dim contatore As Byte
                     contatore = 0
-                    vet_550_number = Split(reader.ReadString, vbCrLf)
-                    Dim incr As Byte
-                    incr = UBound(vet_550_number)
-                    For contatore = 1 To incr
-                        vet_550_number(contatore) = LTrim(vet_550_number(contatore))
+                    valori_letti = Split(reader.ReadString, vbCrLf)
+                    Dim ultimo_valore As Byte
+                    ultimo_valore = UBound(valori_letti)
+                    For contatore = 1 To ultimo_valore
+                        valori_letti(contatore) = LTrim(valori_letti(contatore))
                         If contatore > 0 And contatore <= 8 Then
                             If dispositivo.disp = "DAT3019" Then
-                                valori_default_3019_mcal_rlow100(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_3019_mcal_rlow100(contatore - 1) = Val(valori_letti(contatore))
                             End If
                             If dispositivo.disp = "DAT10019" Then
-                                valori_default_10019_mcal_rlow100(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_10019_mcal_rlow100(contatore - 1) = Val(valori_letti(contatore))
                             End If
                         End If
                     Next
@@ -328,18 +328,18 @@ Salta1:
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_mcal200_rlow500" Then
                     Dim contatore As Byte
                     contatore = 0
-                    vet_550_number = Split(reader.ReadString, vbCrLf)
-                    Dim incr As Byte
-                    incr = UBound(vet_550_number)
-                    For contatore = 1 To incr
-                        vet_550_number(contatore) = LTrim(vet_550_number(contatore))
+                    valori_letti = Split(reader.ReadString, vbCrLf)
+                    Dim ultimo_valore As Byte
+                    ultimo_valore = UBound(valori_letti)
+                    For contatore = 1 To ultimo_valore
+                        valori_letti(contatore) = LTrim(valori_letti(contatore))
                         If contatore > 0 And contatore <= 8 Then
                             If dispositivo.disp = "DAT3019" Then
-                                valori_default_3019_mcal_rlow500(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_3019_mcal_rlow500(contatore - 1) = Val(valori_letti(contatore))
                             End If
                             If dispositivo.disp = "DAT10019" Then
                                 ' For DAT10019 the rlow500 tag fills the 300 Ohm array.
-                                valori_default_10019_mcal_rlow300(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_10019_mcal_rlow300(contatore - 1) = Val(valori_letti(contatore))
                             End If
                         End If
                     Next
@@ -348,17 +348,17 @@ Salta1:
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_calys_rlow100" Then
                     Dim contatore As Byte
                     contatore = 0
-                    vet_550_number = Split(reader.ReadString, vbCrLf)
-                    Dim incr As Byte
-                    incr = UBound(vet_550_number)
-                    For contatore = 1 To incr
-                        vet_550_number(contatore) = LTrim(vet_550_number(contatore))
+                    valori_letti = Split(reader.ReadString, vbCrLf)
+                    Dim ultimo_valore As Byte
+                    ultimo_valore = UBound(valori_letti)
+                    For contatore = 1 To ultimo_valore
+                        valori_letti(contatore) = LTrim(valori_letti(contatore))
                         If contatore > 0 And contatore <= 8 Then
                             If dispositivo.disp = "DAT3019" Then
-                                valori_default_3019_calys_rlow100(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_3019_calys_rlow100(contatore - 1) = Val(valori_letti(contatore))
                             End If
                             If dispositivo.disp = "DAT10019" Then
-                                valori_default_10019_calys_rlow100(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_10019_calys_rlow100(contatore - 1) = Val(valori_letti(contatore))
                             End If
                         End If
                     Next
@@ -366,17 +366,17 @@ Salta1:
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_calys_rlow500" Then
                     Dim contatore As Byte
                     contatore = 0
-                    vet_550_number = Split(reader.ReadString, vbCrLf)
-                    Dim incr As Byte
-                    incr = UBound(vet_550_number)
-                    For contatore = 1 To incr
-                        vet_550_number(contatore) = LTrim(vet_550_number(contatore))
+                    valori_letti = Split(reader.ReadString, vbCrLf)
+                    Dim ultimo_valore As Byte
+                    ultimo_valore = UBound(valori_letti)
+                    For contatore = 1 To ultimo_valore
+                        valori_letti(contatore) = LTrim(valori_letti(contatore))
                         If contatore > 0 And contatore <= 8 Then
                             If dispositivo.disp = "DAT3019" Then
-                                valori_default_3019_calys_rlow500(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_3019_calys_rlow500(contatore - 1) = Val(valori_letti(contatore))
                             End If
                             If dispositivo.disp = "DAT10019" Then
-                                valori_default_10019_calys_rlow300(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_10019_calys_rlow300(contatore - 1) = Val(valori_letti(contatore))
                             End If
 
                         End If
@@ -386,17 +386,17 @@ Salta1:
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_mcal200_rhi1000" Then
                     Dim contatore As Byte
                     contatore = 0
-                    vet_550_number = Split(reader.ReadString, vbCrLf)
-                    Dim incr As Byte
-                    incr = UBound(vet_550_number)
-                    For contatore = 1 To incr
-                        vet_550_number(contatore) = LTrim(vet_550_number(contatore))
+                    valori_letti = Split(reader.ReadString, vbCrLf)
+                    Dim ultimo_valore As Byte
+                    ultimo_valore = UBound(valori_letti)
+                    For contatore = 1 To ultimo_valore
+                        valori_letti(contatore) = LTrim(valori_letti(contatore))
                         If contatore > 0 And contatore <= 8 Then
                             If dispositivo.disp = "DAT3019" Then
-                                valori_default_3019_mcal_rhi1000(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_3019_mcal_rhi1000(contatore - 1) = Val(valori_letti(contatore))
                             End If
                             If dispositivo.disp = "DAT10019" Then
-                                valori_default_10019_mcal_rhi1000(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_10019_mcal_rhi1000(contatore - 1) = Val(valori_letti(contatore))
                             End If
 
                         End If
@@ -405,17 +405,17 @@ Salta1:
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_mcal200_rhi2000" Then
                     Dim contatore As Byte
                     contatore = 0
-                    vet_550_number = Split(reader.ReadString, vbCrLf)
-                    Dim incr As Byte
-                    incr = UBound(vet_550_number)
-                    For contatore = 1 To incr
-                        vet_550_number(contatore) = LTrim(vet_550_number(contatore))
+                    valori_letti = Split(reader.ReadString, vbCrLf)
+                    Dim ultimo_valore As Byte
+                    ultimo_valore = UBound(valori_letti)
+                    For contatore = 1 To ultimo_valore
+                        valori_letti(contatore) = LTrim(valori_letti(contatore))
                         If contatore > 0 And contatore <= 8 Then
                             If dispositivo.disp = "DAT3019" Then
-                                valori_default_3019_mcal_rhi2000(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_3019_mcal_rhi2000(contatore - 1) = Val(valori_letti(contatore))
                             End If
                             If dispositivo.disp = "DAT10019" Then
-                                valori_default_10019_mcal_rhi2000(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_10019_mcal_rhi2000(contatore - 1) = Val(valori_letti(contatore))
                             End If
 
                         End If
@@ -424,17 +424,17 @@ Salta1:
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_calys_rhi1000" Then
                     Dim contatore As Byte
                     contatore = 0
-                    vet_550_number = Split(reader.ReadString, vbCrLf)
-                    Dim incr As Byte
-                    incr = UBound(vet_550_number)
-                    For contatore = 1 To incr
-                        vet_550_number(contatore) = LTrim(vet_550_number(contatore))
+                    valori_letti = Split(reader.ReadString, vbCrLf)
+                    Dim ultimo_valore As Byte
+                    ultimo_valore = UBound(valori_letti)
+                    For contatore = 1 To ultimo_valore
+                        valori_letti(contatore) = LTrim(valori_letti(contatore))
                         If contatore > 0 And contatore <= 8 Then
                             If dispositivo.disp = "DAT3019" Then
-                                valori_default_3019_calys_rhi1000(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_3019_calys_rhi1000(contatore - 1) = Val(valori_letti(contatore))
                             End If
                             If dispositivo.disp = "DAT10019" Then
-                                valori_default_10019_calys_rhi1000(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_10019_calys_rhi1000(contatore - 1) = Val(valori_letti(contatore))
                             End If
                         End If
                     Next
@@ -442,17 +442,17 @@ Salta1:
                 If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_calys_rhi2000" Then
                     Dim contatore As Byte
                     contatore = 0
-                    vet_550_number = Split(reader.ReadString, vbCrLf)
-                    Dim incr As Byte
-                    incr = UBound(vet_550_number)
-                    For contatore = 1 To incr
-                        vet_550_number(contatore) = LTrim(vet_550_number(contatore))
+                    valori_letti = Split(reader.ReadString, vbCrLf)
+                    Dim ultimo_valore As Byte
+                    ultimo_valore = UBound(valori_letti)
+                    For contatore = 1 To ultimo_valore
+                        valori_letti(contatore) = LTrim(valori_letti(contatore))
                         If contatore > 0 And contatore <= 8 Then
                             If dispositivo.disp = "DAT3019" Then
-                                valori_default_3019_calys_rhi2000(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_3019_calys_rhi2000(contatore - 1) = Val(valori_letti(contatore))
                             End If
                             If dispositivo.disp = "DAT10019" Then
-                                valori_default_10019_calys_rhi2000(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_10019_calys_rhi2000(contatore - 1) = Val(valori_letti(contatore))
                             End If
                         End If
                     Next
