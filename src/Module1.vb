@@ -477,9 +477,9 @@ Salta1:
                 MsgBox("Warning: it will be loaded a generic list of COM port; connect an active com port or close the software using the port, then click the button Refresh COM", MsgBoxStyle.Critical)
             End If
 
-            Dim iup1 As Int32
-            For iup1 = 1 To 256
-                Form1.porta.Items.Add("COM" & iup1)
+            Dim numero_com As Int32
+            For numero_com = 1 To 256
+                Form1.porta.Items.Add("COM" & numero_com)
             Next
             Form1.porta.Enabled = True
             Form1.Apri_porta.Enabled = True
@@ -493,9 +493,9 @@ Salta1:
             AvailablePorts = System.IO.Ports.SerialPort.GetPortNames()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.YesNoCancel)
-            Dim iup1 As Int32
-            For iup1 = 1 To 256
-                Form1.porta.Items.Add("COM" & iup1)
+            Dim numero_com As Int32
+            For numero_com = 1 To 256
+                Form1.porta.Items.Add("COM" & numero_com)
             Next
             Form1.porta.Items.Add("TCP-IP")
             Form1.porta.SelectedIndex = 0
@@ -508,22 +508,20 @@ Salta1:
         If AvailablePorts.Length > 0 Then
 
             Dim indice_porte As Int32
-            Dim valore As String
             Dim vet_porte(256) As Double
             For indice_porte = 0 To UBound(AvailablePorts)
                 ' The name after its three-character prefix is read as a number: "COM12" gives 12.
                 ' Numeric sorting puts COM10 after COM9 instead of after COM1, as a text sort
                 ' would.
-                valore = AvailablePorts(indice_porte).Remove(0, 3)
-                vet_porte(indice_porte) = Val(valore)
+                vet_porte(indice_porte) = Val(AvailablePorts(indice_porte).Remove(0, 3))
             Next
             ' Only the first Length slots are sorted. The remaining slots of the 257-element array
             ' are zero and would otherwise sort to the front. The names are sorted along, so each
             ' probed name is the one listed.
             Array.Sort(vet_porte, AvailablePorts, 0, AvailablePorts.Length)
-            Dim iup As Int32
-            For iup = 0 To UBound(AvailablePorts)
-                Form1.SerialPort1.PortName = AvailablePorts(iup).ToString
+            Dim indice_prova As Int32
+            For indice_prova = 0 To UBound(AvailablePorts)
+                Form1.SerialPort1.PortName = AvailablePorts(indice_prova)
                 ' Each enumerated port is opened and closed once as a probe. When opening fails,
                 ' the error is shown and nothing is added for this index.
                 If Not Form1.SerialPort1.IsOpen Then
@@ -537,7 +535,7 @@ Salta1:
                     End Try
                     Form1.SerialPort1.Close()
                 End If
-                Form1.porta.Items.Add("COM" & vet_porte(iup))
+                Form1.porta.Items.Add("COM" & vet_porte(indice_prova))
             Next
             Try
                 ' SelectedIndex 0 throws when no port was added, which sends control to the
@@ -554,9 +552,9 @@ salta1:
             ElseIf lingua_e Then
                 MsgBox("Com Port Not available or used; it will be loaded a generic list of COM port; connect an active com port or close the software using the port, then click the button Refresh COM", MsgBoxStyle.Critical)
             End If
-            Dim iup1 As Int32
-            For iup1 = 1 To 256
-                Form1.porta.Items.Add("COM" & iup1)
+            Dim numero_com As Int32
+            For numero_com = 1 To 256
+                Form1.porta.Items.Add("COM" & numero_com)
             Next
 
             Form1.porta.Enabled = True
