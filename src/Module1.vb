@@ -779,12 +779,8 @@ salta1:
     ''' must cope with state those handlers changed.
     ''' </summary>
     Public Sub delay(ByVal millisecondi As Long)
-        Dim inizio_ritardo As Date
-        inizio_ritardo = Now
-        inizio_ritardo.AddMilliseconds(0.000000011574074074074074)
         Dim attesa_delay As Date
         attesa_delay = Now
-        attesa_delay = attesa_delay.AddMilliseconds(0.000000011574074074074074)
         attesa_delay = attesa_delay.AddMilliseconds(millisecondi)
         Do While Now <= attesa_delay
             Application.DoEvents()
