@@ -980,7 +980,7 @@ salta1:
                     ' frame.
                     calcola_crc(.vettore_crc, .lung_buff)
                     crea_messaggio()
-                    Form1.Txt_query.Text = .messaggio.ToString
+                    Form1.Txt_query.Text = .messaggio
                     delay(1)
                     If .funzion_ter = 3 Or .funzion_ter = 4 Then
                         If .n_reg_hi_ter = 0 Then
@@ -1078,7 +1078,7 @@ salta1:
                     End Select
                     calcola_lrc(.vettore_lrc, .lung_buff)
                     crea_messaggio()
-                    Form1.Txt_query.Text = comando.messaggio.ToString
+                    Form1.Txt_query.Text = comando.messaggio
                     delay(1)
                     ' numero_bite here counts binary bytes as if the frame were RTU, and seriale
                     ' converts it to hex characters. Functions 1 and 2 first get the register
@@ -1529,7 +1529,7 @@ salta1:
                             Else
                                 If lingua_i Then
                                     Form1.Txt_response.Text = "Errore funzione: corrispondenza CRC errata" & vbCrLf
-                                    Form1.Txt_response.AppendText(ricevi_messaggio.ToString)
+                                    Form1.Txt_response.AppendText(ricevi_messaggio)
                                     Form1.Txt_response.ForeColor = Color.Red
                                     If collaudo Then
                                         errore_collaudo_comm = True
@@ -1579,7 +1579,7 @@ salta1:
                         If comando.vettore_crc(1) <> vettore_funzione Then
                             If lingua_i Then
                                 Form1.Txt_response.Text = "Errore funzione: corrispondenza codice funzione errata" & vbCrLf
-                                Form1.Txt_response.AppendText(ricevi_messaggio.ToString)
+                                Form1.Txt_response.AppendText(ricevi_messaggio)
                                 Form1.Txt_response.ForeColor = Color.Red
                                 If collaudo Then
                                     errore_collaudo_comm = True
@@ -1614,7 +1614,7 @@ salta1:
                             If comando.vettore_lrc(1) <> vettore_funzione Then
                                 If lingua_i Then
                                     Form1.Txt_response.Text = "Errore funzione: corrispondenza codice funzione errata" & vbCrLf
-                                    Form1.Txt_response.AppendText(ricevi_messaggio.ToString)
+                                    Form1.Txt_response.AppendText(ricevi_messaggio)
                                     Form1.Txt_response.ForeColor = Color.Red
                                     If collaudo Then
                                         errore_collaudo_comm = True
@@ -1634,7 +1634,7 @@ salta1:
                             If comando.lrc <> comando.vettore_lrc(comando.numero_bite - 2) Then
                                 If lingua_i Then
                                     Form1.Txt_response.Text = "Errore funzione: corrispondenza LRC errata" & vbCrLf
-                                    Form1.Txt_response.AppendText(ricevi_messaggio.ToString)
+                                    Form1.Txt_response.AppendText(ricevi_messaggio)
                                     Form1.Txt_response.ForeColor = Color.Red
                                     If collaudo Then
                                         errore_collaudo_comm = True
@@ -1652,7 +1652,7 @@ salta1:
                         If comando.vettore_lrc(1) = &H81 Or comando.vettore_lrc(1) = &H82 Or comando.vettore_lrc(1) = &H83 Or comando.vettore_lrc(1) = &H84 Or comando.vettore_lrc(1) = &H85 Or comando.vettore_lrc(1) = &H86 Or comando.vettore_lrc(1) = &H8F Or comando.vettore_lrc(1) = &H90 Then
                             If lingua_i Then
                                 Form1.Txt_response.Text = "Errore di funzione, eccezione generata" & vbCrLf
-                                Form1.Txt_response.AppendText(ricevi_messaggio.ToString & vbCrLf)
+                                Form1.Txt_response.AppendText(ricevi_messaggio & vbCrLf)
                                 Form1.Txt_response.ForeColor = Color.Red
                                 If collaudo Then
                                     errore_collaudo_comm = True
@@ -1692,7 +1692,7 @@ salta1:
                         Else
                             delay(30)
                         End If
-                        Form1.Txt_response.Text = ricevi_messaggio.ToString
+                        Form1.Txt_response.Text = ricevi_messaggio
                         Form1.Txt_response.ForeColor = Color.Black
                     End If
                 Catch ex As Exception
@@ -1701,7 +1701,7 @@ salta1:
                 If comando.vettore_crc(1) = &H81 Or comando.vettore_crc(1) = &H82 Or comando.vettore_crc(1) = &H83 Or comando.vettore_crc(1) = &H84 Or comando.vettore_crc(1) = &H85 Or comando.vettore_crc(1) = &H86 Or comando.vettore_crc(1) = &H8F Or comando.vettore_crc(1) = &H90 Then
                     If lingua_i Then
                         Form1.Txt_response.Text = "Errore di funzione, eccezione generata" & vbCrLf
-                        Form1.Txt_response.AppendText(ricevi_messaggio.ToString & vbCrLf)
+                        Form1.Txt_response.AppendText(ricevi_messaggio & vbCrLf)
                         Form1.Txt_response.ForeColor = Color.Red
                         If collaudo Then
                             errore_collaudo_comm = True
@@ -1815,10 +1815,10 @@ salta1:
             End If
 
             If lingua_i Then
-                Form1.Txt_response.AppendText("Mess ID N° " & numero_messaggi_tcp.ToString & " : Risposta: " & ricevi_messaggio.ToString & vbCrLf)
+                Form1.Txt_response.AppendText("Mess ID N° " & numero_messaggi_tcp.ToString & " : Risposta: " & ricevi_messaggio & vbCrLf)
             End If
             If lingua_e Then
-                Form1.Txt_response.AppendText("Mess ID N° " & numero_messaggi_tcp.ToString & " : Response: " & ricevi_messaggio.ToString & vbCrLf)
+                Form1.Txt_response.AppendText("Mess ID N° " & numero_messaggi_tcp.ToString & " : Response: " & ricevi_messaggio & vbCrLf)
             End If
             Form1.Txt_response.ForeColor = Color.Black
             delay(tempo_poll)
@@ -2130,14 +2130,14 @@ salta1:
         With comando
             ' Any value of 1 or more is used as the address. Empty, zero or non-numeric text gives
             ' Val 0 and the field is reset to 1, so the address is never 0 after this.
-            If Val(Device.true_add.Text.ToString) >= 1 And CLng(Val(Device.true_add.Text.ToString)) Then
-                .indirizzo_ter = CLng(Val(Device.true_add.Text.ToString))
+            If Val(Device.true_add.Text) >= 1 And CLng(Val(Device.true_add.Text)) Then
+                .indirizzo_ter = CLng(Val(Device.true_add.Text))
             Else
                 Device.true_add.Text = "1"
                 If Taratura.Visible Then
-                    .indirizzo_ter = CByte(1)
+                    .indirizzo_ter = 1
                 Else
-                    .indirizzo_ter = CLng(Val(Device.true_add.Text.ToString))
+                    .indirizzo_ter = CLng(Val(Device.true_add.Text))
                 End If
             End If
             .start_hi_ter = 0
