@@ -1328,7 +1328,6 @@ salta1:
             Next
         End If
 
-        add_res = 1
         add_res = comando.indirizzo_ter
         If Not abilita_tcp Then
             ' Serial mode replaces the response box each time. TCP appends to it, keeping a log
@@ -1406,7 +1405,6 @@ salta1:
                             ' bytes with the LRC at index 23. Anything after that, such as the
                             ' trailing CR, is cut off.
                             risposta_letta = Form1.SerialPort1.ReadLine
-                            resp_com = ""
                             resp_com = risposta_letta
                             resp_com = Left(resp_com, (comando.numero_bite - 1) * 2 + 1)
                             resp_com = resp_com.Remove(0, 1)
@@ -2217,9 +2215,6 @@ salta1:
             End Try
         End If
         If tcpClient.Client.Connected Then
-            Dim risp_socket As String
-            Dim iorisposta As System.Text.Encoding
-            iorisposta = System.Text.Encoding.GetEncoding(28591)
             ' Writes the header plus unit id and PDU, i.e. lung_buff + 6 bytes. Example: a read
             ' request has lung_buff 6, so 12 bytes are sent.
             tcpClient.GetStream.Write(messageBytes, 0, comando.lung_buff + 6)
