@@ -1304,8 +1304,8 @@ salta1:
         tempo_corrente_start = 0.0#
         tempo_corrente_stop = 0.0#
         errore_collaudo_comm = False
-        Dim vettore_funzione As Byte
-        vettore_funzione = 0
+        Dim funzione_richiesta As Byte
+        funzione_richiesta = 0
         ' Every slot is reset to "0", so bytes missing from a short or failed reply read as 0
         ' instead of the previous reply's values.
         For indice_risp = 0 To UBound(dati_ricevuti)
@@ -1316,13 +1316,13 @@ salta1:
             ' The request's function code is saved before the frame array is cleared, so it can
             ' later be compared with the reply's code. The same array then receives the reply
             ' bytes.
-            vettore_funzione = comando.vettore_crc(1)
+            funzione_richiesta = comando.vettore_crc(1)
             For indice_vett = 0 To UBound(comando.vettore_crc)
                 comando.vettore_crc(indice_vett) = 0
             Next
         End If
         If comando.asci Then
-            vettore_funzione = comando.vettore_lrc(1)
+            funzione_richiesta = comando.vettore_lrc(1)
             For indice_vett = 0 To UBound(comando.vettore_lrc)
                 comando.vettore_lrc(indice_vett) = 0
             Next
@@ -1574,7 +1574,7 @@ salta1:
                         End If
                         ' Any CRC-valid reply whose function code differs from the request sets
                         ' problema.
-                        If comando.vettore_crc(1) <> vettore_funzione Then
+                        If comando.vettore_crc(1) <> funzione_richiesta Then
                             If lingua_i Then
                                 Form1.Txt_response.Text = "Errore funzione: corrispondenza codice funzione errata" & vbCrLf
                                 Form1.Txt_response.AppendText(ricevi_messaggio)
@@ -1609,7 +1609,7 @@ salta1:
                             ' ASCII checks the function code first and the LRC after it, the
                             ' reverse of the RTU order. An LRC mismatch sets problema but does not
                             ' leave the method.
-                            If comando.vettore_lrc(1) <> vettore_funzione Then
+                            If comando.vettore_lrc(1) <> funzione_richiesta Then
                                 If lingua_i Then
                                     Form1.Txt_response.Text = "Errore funzione: corrispondenza codice funzione errata" & vbCrLf
                                     Form1.Txt_response.AppendText(ricevi_messaggio)
