@@ -708,8 +708,6 @@ salta1:
                 End If
             Next i
         Next rif_vettore
-        ' The mask clears the low byte, so dividing by 256 is exact even though / is
-        ' floating-point division.
         comando.crc1 = (crc And &HFF00) / 256
         comando.crc2 = crc And &HFF
         calcola_crc = comando.crc2
