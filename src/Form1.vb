@@ -430,17 +430,17 @@ Public Class Form1
                 Else
                     Try
                         SerialPort1.Open()           'apre la COM
-                        comopen3 = SerialPort1.IsOpen   'controlla che sia realmente aperta
+                        com_aperta = SerialPort1.IsOpen   'controlla che sia realmente aperta
 
                     Catch ex As Exception
-                        comopen3 = False
+                        com_aperta = False
                         ' Chiudi_com_Click re-enables the open button and the settings controls.
                         ' Its own Close call ignores errors.
                         Call Chiudi_com_Click(Me, EventArgs.Empty)
                     End Try
 
 
-                    ' The LED follows SerialPort1.IsOpen, not comopen3, so both paths out of the
+                    ' The LED follows SerialPort1.IsOpen, not com_aperta, so both paths out of the
                     ' Try reach the same test.
                     If SerialPort1.IsOpen = True Then  'porta aperta ? accende il LED di controllo verde
                         staus_porta.BackColor = Color.LawnGreen

@@ -67,7 +67,7 @@ Module Module1
     Public ricevi_messaggio As String
     Public stop_misura As Boolean
     Public formato As String
-    Public comopen3 As Byte
+    Public com_aperta As Byte
     Public indirizzo_ip As String
     Public porta_ip As Integer
     ''' <summary>
