@@ -67,7 +67,7 @@ Module Module1
     Public ricevi_messaggio As String
     Public stop_misura As Boolean
     Public formato As String
-    Public comopen3 As Byte
+    Public com_aperta As Byte
     Public indirizzo_ip As String
     Public porta_ip As Integer
     ''' <summary>
@@ -118,13 +118,11 @@ Module Module1
         Dim percorso As String
         percorso = IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.Location) & "\prodotti.xml"
         Dim reader As XmlTextReader
-        Dim nomefile As String
 
         If Not File.Exists(percorso) Then
             reader = New XmlTextReader(New StringReader(My.Resources.prodotti))
         Else
-            nomefile = percorso
-            reader = New XmlTextReader(nomefile)
+            reader = New XmlTextReader(percorso)
         End If
         ' With no resolver, external DTDs or entities referenced by the file are not fetched.
         reader.XmlResolver = Nothing
@@ -144,8 +142,7 @@ Module Module1
                 End If
             End If
 
-            ' MoveToContent returning 1 means the reader is on an element (XmlNodeType.Element).
-            If reader.MoveToContent = 1 And reader.Name = "codice" Then
+            If reader.MoveToContent = XmlNodeType.Element And reader.Name = "codice" Then
                 codice_prod(0) = reader.ReadString
                 If codice_prod(0) <> dispositivo.disp Then
                     codice_prod(0) = ""
@@ -156,45 +153,43 @@ Module Module1
                 End If
             End If
             If codice_prod(0) = dispositivo.disp Then
-                If reader.MoveToContent = 1 And reader.Name = "in_analog" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "in_analog" Then
                     codice_prod(1) = reader.ReadString
-                    ' Val yields 0 for empty or non-numeric text, so a malformed count becomes 0
-                    ' rather than raising an error.
-                    dispositivo.n_analog_i = Val(CStr(codice_prod(1)))
+                    dispositivo.n_analog_i = Val(codice_prod(1))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "out_analog" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "out_analog" Then
                     codice_prod(2) = reader.ReadString
-                    dispositivo.n_analog_o = Val(CStr(codice_prod(2)))
+                    dispositivo.n_analog_o = Val(codice_prod(2))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "in_digital" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "in_digital" Then
                     codice_prod(3) = reader.ReadString
-                    dispositivo.n_dig_i = Val(CStr(codice_prod(3)))
+                    dispositivo.n_dig_i = Val(codice_prod(3))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "out_digital" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "out_digital" Then
                     codice_prod(4) = reader.ReadString
-                    dispositivo.n_dig_o = Val(CStr(codice_prod(4)))
+                    dispositivo.n_dig_o = Val(codice_prod(4))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "reg_tot" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "reg_tot" Then
                     codice_prod(5) = reader.ReadString
-                    dispositivo.reg_tot = Val(CStr(codice_prod(5)))
+                    dispositivo.reg_tot = Val(codice_prod(5))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "reg_ai" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "reg_ai" Then
                     codice_prod(6) = reader.ReadString
-                    dispositivo.reg_input_an = Val(CStr(codice_prod(6)))
+                    dispositivo.reg_input_an = Val(codice_prod(6))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "reg_ao" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "reg_ao" Then
                     codice_prod(7) = reader.ReadString
-                    dispositivo.reg_output_an = Val(CStr(codice_prod(7)))
+                    dispositivo.reg_output_an = Val(codice_prod(7))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "reg_di" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "reg_di" Then
                     codice_prod(8) = reader.ReadString
-                    dispositivo.reg_input_dig = Val(CStr(codice_prod(8)))
+                    dispositivo.reg_input_dig = Val(codice_prod(8))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "reg_do" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "reg_do" Then
                     codice_prod(9) = reader.ReadString
-                    dispositivo.reg_output_dig = Val(CStr(codice_prod(9)))
+                    dispositivo.reg_output_dig = Val(codice_prod(9))
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "scale" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "scale" Then
                     codice_prod(10) = reader.ReadString
                     ' Only the exact texts ON and OFF change the flag. Anything else keeps the
                     ' previous value.
@@ -205,20 +200,20 @@ Module Module1
                         dispositivo.scalatura = True
                     End If
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "tipo" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "tipo" Then
                     codice_prod(11) = reader.ReadString
-                    Dim istruzione As Byte
-                    istruzione = 0
+                    Dim indice_tipo As Byte
+                    indice_tipo = 0
                     ' Types are listed one per line. Element 0 is the text before the first line
                     ' break and is not trimmed, so the first real type is at index 1.
                     dispositivo.tipo_input = Split(codice_prod(11), vbCrLf)
-                    Dim ininput As Byte
-                    ininput = UBound(dispositivo.tipo_input)
-                    For istruzione = 1 To ininput
-                        dispositivo.tipo_input(istruzione) = LTrim(dispositivo.tipo_input(istruzione))
+                    Dim ultimo_tipo As Byte
+                    ultimo_tipo = UBound(dispositivo.tipo_input)
+                    For indice_tipo = 1 To ultimo_tipo
+                        dispositivo.tipo_input(indice_tipo) = LTrim(dispositivo.tipo_input(indice_tipo))
                     Next
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "cjc" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "cjc" Then
                     codice_prod(12) = reader.ReadString
                     If codice_prod(12) = "OFF" Then
                         dispositivo.cjc = False
@@ -227,12 +222,12 @@ Module Module1
                         dispositivo.cjc = True
                     End If
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "descr" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "descr" Then
                     codice_prod(13) = reader.ReadString
-                    dispositivo.descrizione = codice_prod(13).ToString
+                    dispositivo.descrizione = codice_prod(13)
                 End If
 
-                If reader.MoveToContent = 1 And reader.Name = "contatori" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "contatori" Then
                     codice_prod(14) = reader.ReadString
                     If codice_prod(14) = "OFF" Then
                         dispositivo.contatori = False
@@ -244,25 +239,25 @@ Module Module1
 
                 ' Supply and consumption limits are loaded only in test mode (collaudo).
                 If collaudo Then
-                    If reader.MoveToContent = 1 And reader.Name = "voltmin" Then
+                    If reader.MoveToContent = XmlNodeType.Element And reader.Name = "voltmin" Then
                         codice_prod(15) = reader.ReadString
-                        dispositivo.voltmin = Val(CStr(codice_prod(15)))
+                        dispositivo.voltmin = Val(codice_prod(15))
                     End If
-                    If reader.MoveToContent = 1 And reader.Name = "voltmax" Then
+                    If reader.MoveToContent = XmlNodeType.Element And reader.Name = "voltmax" Then
                         codice_prod(16) = reader.ReadString
-                        dispositivo.voltmax = Val(CStr(codice_prod(16)))
+                        dispositivo.voltmax = Val(codice_prod(16))
                     End If
-                    If reader.MoveToContent = 1 And reader.Name = "consumov24" Then
+                    If reader.MoveToContent = XmlNodeType.Element And reader.Name = "consumov24" Then
                         codice_prod(17) = reader.ReadString
-                        dispositivo.consumov24 = Val(CStr(codice_prod(17)))
+                        dispositivo.consumov24 = Val(codice_prod(17))
                     End If
-                    If reader.MoveToContent = 1 And reader.Name = "consumovmin" Then
+                    If reader.MoveToContent = XmlNodeType.Element And reader.Name = "consumovmin" Then
                         codice_prod(18) = reader.ReadString
-                        dispositivo.consumovmin = Val(CStr(codice_prod(18)))
+                        dispositivo.consumovmin = Val(codice_prod(18))
                     End If
-                    If reader.MoveToContent = 1 And reader.Name = "consumovmax" Then
+                    If reader.MoveToContent = XmlNodeType.Element And reader.Name = "consumovmax" Then
                         codice_prod(19) = reader.ReadString
-                        dispositivo.consumovmax = Val(CStr(codice_prod(19)))
+                        dispositivo.consumovmax = Val(codice_prod(19))
                     End If
                 End If
 
@@ -281,20 +276,18 @@ Salta1:
         Dim percorso As String
         percorso = IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.Location) & "\default_dati_3019.xml"
         Dim reader As XmlTextReader
-        Dim nomefile As String
         Dim prodotto_selezionato As String
         prodotto_selezionato = ""
         If Not File.Exists(percorso) Then
             reader = New XmlTextReader(New StringReader(My.Resources.default_dati_3019))
         Else
-            nomefile = percorso
-            reader = New XmlTextReader(nomefile)
+            reader = New XmlTextReader(percorso)
         End If
         reader.XmlResolver = Nothing
 
         Dim trova As Boolean
         trova = False
-        Dim vet_550_number() As String
+        Dim valori_letti() As String
 
         While reader.Read
 
@@ -304,7 +297,7 @@ Salta1:
                 End If
             End If
 
-            If reader.MoveToContent = 1 And reader.Name = "codice" Then
+            If reader.MoveToContent = XmlNodeType.Element And reader.Name = "codice" Then
                 prodotto_selezionato = reader.ReadString
                 If prodotto_selezionato <> dispositivo.disp Then
                     prodotto_selezionato = ""
@@ -314,160 +307,152 @@ Salta1:
                 End If
             End If
             If prodotto_selezionato = dispositivo.disp Then
-                If reader.MoveToContent = 1 And reader.Name = "valori_mcal200_rlow100" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_mcal200_rlow100" Then
                     Dim contatore As Byte
                     contatore = 0
-                    Dim valori_letti As String = reader.ReadString
-                    vet_550_number = Split(valori_letti, vbCrLf)
-                    Dim incr As Byte
-                    incr = UBound(vet_550_number)
-                    For contatore = 1 To incr
-                        vet_550_number(contatore) = LTrim(vet_550_number(contatore))
+                    valori_letti = Split(reader.ReadString, vbCrLf)
+                    Dim ultimo_valore As Byte
+                    ultimo_valore = UBound(valori_letti)
+                    For contatore = 1 To ultimo_valore
+                        valori_letti(contatore) = LTrim(valori_letti(contatore))
                         If contatore > 0 And contatore <= 8 Then
                             If dispositivo.disp = "DAT3019" Then
-                                valori_default_3019_mcal_rlow100(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_3019_mcal_rlow100(contatore - 1) = Val(valori_letti(contatore))
                             End If
                             If dispositivo.disp = "DAT10019" Then
-                                valori_default_10019_mcal_rlow100(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_10019_mcal_rlow100(contatore - 1) = Val(valori_letti(contatore))
                             End If
                         End If
                     Next
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "valori_mcal200_rlow500" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_mcal200_rlow500" Then
                     Dim contatore As Byte
                     contatore = 0
-                    Dim valori_letti As String = reader.ReadString
-                    vet_550_number = Split(valori_letti, vbCrLf)
-                    Dim incr As Byte
-                    incr = UBound(vet_550_number)
-                    For contatore = 1 To incr
-                        vet_550_number(contatore) = LTrim(vet_550_number(contatore))
+                    valori_letti = Split(reader.ReadString, vbCrLf)
+                    Dim ultimo_valore As Byte
+                    ultimo_valore = UBound(valori_letti)
+                    For contatore = 1 To ultimo_valore
+                        valori_letti(contatore) = LTrim(valori_letti(contatore))
                         If contatore > 0 And contatore <= 8 Then
                             If dispositivo.disp = "DAT3019" Then
-                                valori_default_3019_mcal_rlow500(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_3019_mcal_rlow500(contatore - 1) = Val(valori_letti(contatore))
                             End If
                             If dispositivo.disp = "DAT10019" Then
                                 ' For DAT10019 the rlow500 tag fills the 300 Ohm array.
-                                valori_default_10019_mcal_rlow300(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_10019_mcal_rlow300(contatore - 1) = Val(valori_letti(contatore))
                             End If
                         End If
                     Next
                 End If
 
-                If reader.MoveToContent = 1 And reader.Name = "valori_calys_rlow100" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_calys_rlow100" Then
                     Dim contatore As Byte
                     contatore = 0
-                    Dim valori_letti As String = reader.ReadString
-                    vet_550_number = Split(valori_letti, vbCrLf)
-                    Dim incr As Byte
-                    incr = UBound(vet_550_number)
-                    For contatore = 1 To incr
-                        vet_550_number(contatore) = LTrim(vet_550_number(contatore))
+                    valori_letti = Split(reader.ReadString, vbCrLf)
+                    Dim ultimo_valore As Byte
+                    ultimo_valore = UBound(valori_letti)
+                    For contatore = 1 To ultimo_valore
+                        valori_letti(contatore) = LTrim(valori_letti(contatore))
                         If contatore > 0 And contatore <= 8 Then
                             If dispositivo.disp = "DAT3019" Then
-                                valori_default_3019_calys_rlow100(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_3019_calys_rlow100(contatore - 1) = Val(valori_letti(contatore))
                             End If
                             If dispositivo.disp = "DAT10019" Then
-                                valori_default_10019_calys_rlow100(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_10019_calys_rlow100(contatore - 1) = Val(valori_letti(contatore))
                             End If
                         End If
                     Next
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "valori_calys_rlow500" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_calys_rlow500" Then
                     Dim contatore As Byte
                     contatore = 0
-                    Dim valori_letti As String = reader.ReadString
-                    vet_550_number = Split(valori_letti, vbCrLf)
-                    Dim incr As Byte
-                    incr = UBound(vet_550_number)
-                    For contatore = 1 To incr
-                        vet_550_number(contatore) = LTrim(vet_550_number(contatore))
+                    valori_letti = Split(reader.ReadString, vbCrLf)
+                    Dim ultimo_valore As Byte
+                    ultimo_valore = UBound(valori_letti)
+                    For contatore = 1 To ultimo_valore
+                        valori_letti(contatore) = LTrim(valori_letti(contatore))
                         If contatore > 0 And contatore <= 8 Then
                             If dispositivo.disp = "DAT3019" Then
-                                valori_default_3019_calys_rlow500(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_3019_calys_rlow500(contatore - 1) = Val(valori_letti(contatore))
                             End If
                             If dispositivo.disp = "DAT10019" Then
-                                valori_default_10019_calys_rlow300(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_10019_calys_rlow300(contatore - 1) = Val(valori_letti(contatore))
                             End If
 
                         End If
                     Next
                 End If
 
-                If reader.MoveToContent = 1 And reader.Name = "valori_mcal200_rhi1000" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_mcal200_rhi1000" Then
                     Dim contatore As Byte
                     contatore = 0
-                    Dim valori_letti As String = reader.ReadString
-                    vet_550_number = Split(valori_letti, vbCrLf)
-                    Dim incr As Byte
-                    incr = UBound(vet_550_number)
-                    For contatore = 1 To incr
-                        vet_550_number(contatore) = LTrim(vet_550_number(contatore))
+                    valori_letti = Split(reader.ReadString, vbCrLf)
+                    Dim ultimo_valore As Byte
+                    ultimo_valore = UBound(valori_letti)
+                    For contatore = 1 To ultimo_valore
+                        valori_letti(contatore) = LTrim(valori_letti(contatore))
                         If contatore > 0 And contatore <= 8 Then
                             If dispositivo.disp = "DAT3019" Then
-                                valori_default_3019_mcal_rhi1000(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_3019_mcal_rhi1000(contatore - 1) = Val(valori_letti(contatore))
                             End If
                             If dispositivo.disp = "DAT10019" Then
-                                valori_default_10019_mcal_rhi1000(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_10019_mcal_rhi1000(contatore - 1) = Val(valori_letti(contatore))
                             End If
 
                         End If
                     Next
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "valori_mcal200_rhi2000" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_mcal200_rhi2000" Then
                     Dim contatore As Byte
                     contatore = 0
-                    Dim valori_letti As String = reader.ReadString
-                    vet_550_number = Split(valori_letti, vbCrLf)
-                    Dim incr As Byte
-                    incr = UBound(vet_550_number)
-                    For contatore = 1 To incr
-                        vet_550_number(contatore) = LTrim(vet_550_number(contatore))
+                    valori_letti = Split(reader.ReadString, vbCrLf)
+                    Dim ultimo_valore As Byte
+                    ultimo_valore = UBound(valori_letti)
+                    For contatore = 1 To ultimo_valore
+                        valori_letti(contatore) = LTrim(valori_letti(contatore))
                         If contatore > 0 And contatore <= 8 Then
                             If dispositivo.disp = "DAT3019" Then
-                                valori_default_3019_mcal_rhi2000(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_3019_mcal_rhi2000(contatore - 1) = Val(valori_letti(contatore))
                             End If
                             If dispositivo.disp = "DAT10019" Then
-                                valori_default_10019_mcal_rhi2000(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_10019_mcal_rhi2000(contatore - 1) = Val(valori_letti(contatore))
                             End If
 
                         End If
                     Next
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "valori_calys_rhi1000" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_calys_rhi1000" Then
                     Dim contatore As Byte
                     contatore = 0
-                    Dim valori_letti As String = reader.ReadString
-                    vet_550_number = Split(valori_letti, vbCrLf)
-                    Dim incr As Byte
-                    incr = UBound(vet_550_number)
-                    For contatore = 1 To incr
-                        vet_550_number(contatore) = LTrim(vet_550_number(contatore))
+                    valori_letti = Split(reader.ReadString, vbCrLf)
+                    Dim ultimo_valore As Byte
+                    ultimo_valore = UBound(valori_letti)
+                    For contatore = 1 To ultimo_valore
+                        valori_letti(contatore) = LTrim(valori_letti(contatore))
                         If contatore > 0 And contatore <= 8 Then
                             If dispositivo.disp = "DAT3019" Then
-                                valori_default_3019_calys_rhi1000(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_3019_calys_rhi1000(contatore - 1) = Val(valori_letti(contatore))
                             End If
                             If dispositivo.disp = "DAT10019" Then
-                                valori_default_10019_calys_rhi1000(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_10019_calys_rhi1000(contatore - 1) = Val(valori_letti(contatore))
                             End If
                         End If
                     Next
                 End If
-                If reader.MoveToContent = 1 And reader.Name = "valori_calys_rhi2000" Then
+                If reader.MoveToContent = XmlNodeType.Element And reader.Name = "valori_calys_rhi2000" Then
                     Dim contatore As Byte
                     contatore = 0
-                    Dim valori_letti As String = reader.ReadString
-                    vet_550_number = Split(valori_letti, vbCrLf)
-                    Dim incr As Byte
-                    incr = UBound(vet_550_number)
-                    For contatore = 1 To incr
-                        vet_550_number(contatore) = LTrim(vet_550_number(contatore))
+                    valori_letti = Split(reader.ReadString, vbCrLf)
+                    Dim ultimo_valore As Byte
+                    ultimo_valore = UBound(valori_letti)
+                    For contatore = 1 To ultimo_valore
+                        valori_letti(contatore) = LTrim(valori_letti(contatore))
                         If contatore > 0 And contatore <= 8 Then
                             If dispositivo.disp = "DAT3019" Then
-                                valori_default_3019_calys_rhi2000(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_3019_calys_rhi2000(contatore - 1) = Val(valori_letti(contatore))
                             End If
                             If dispositivo.disp = "DAT10019" Then
-                                valori_default_10019_calys_rhi2000(contatore - 1) = Val(vet_550_number(contatore))
+                                valori_default_10019_calys_rhi2000(contatore - 1) = Val(valori_letti(contatore))
                             End If
                         End If
                     Next
@@ -492,9 +477,9 @@ Salta1:
                 MsgBox("Warning: it will be loaded a generic list of COM port; connect an active com port or close the software using the port, then click the button Refresh COM", MsgBoxStyle.Critical)
             End If
 
-            Dim iup1 As Int32
-            For iup1 = 1 To 256
-                Form1.porta.Items.Add("COM" & iup1)
+            Dim numero_com As Int32
+            For numero_com = 1 To 256
+                Form1.porta.Items.Add("COM" & numero_com)
             Next
             Form1.porta.Enabled = True
             Form1.Apri_porta.Enabled = True
@@ -508,9 +493,9 @@ Salta1:
             AvailablePorts = System.IO.Ports.SerialPort.GetPortNames()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.YesNoCancel)
-            Dim iup1 As Int32
-            For iup1 = 1 To 256
-                Form1.porta.Items.Add("COM" & iup1)
+            Dim numero_com As Int32
+            For numero_com = 1 To 256
+                Form1.porta.Items.Add("COM" & numero_com)
             Next
             Form1.porta.Items.Add("TCP-IP")
             Form1.porta.SelectedIndex = 0
@@ -523,22 +508,20 @@ Salta1:
         If AvailablePorts.Length > 0 Then
 
             Dim indice_porte As Int32
-            Dim valore As String
             Dim vet_porte(256) As Double
             For indice_porte = 0 To UBound(AvailablePorts)
                 ' The name after its three-character prefix is read as a number: "COM12" gives 12.
                 ' Numeric sorting puts COM10 after COM9 instead of after COM1, as a text sort
                 ' would.
-                valore = AvailablePorts(indice_porte).Remove(0, 3)
-                vet_porte(indice_porte) = Val(valore)
+                vet_porte(indice_porte) = Val(AvailablePorts(indice_porte).Remove(0, 3))
             Next
             ' Only the first Length slots are sorted. The remaining slots of the 257-element array
             ' are zero and would otherwise sort to the front. The names are sorted along, so each
             ' probed name is the one listed.
             Array.Sort(vet_porte, AvailablePorts, 0, AvailablePorts.Length)
-            Dim iup As Int32
-            For iup = 0 To UBound(AvailablePorts)
-                Form1.SerialPort1.PortName = AvailablePorts(iup).ToString
+            Dim indice_prova As Int32
+            For indice_prova = 0 To UBound(AvailablePorts)
+                Form1.SerialPort1.PortName = AvailablePorts(indice_prova)
                 ' Each enumerated port is opened and closed once as a probe. When opening fails,
                 ' the error is shown and nothing is added for this index.
                 If Not Form1.SerialPort1.IsOpen Then
@@ -552,7 +535,7 @@ Salta1:
                     End Try
                     Form1.SerialPort1.Close()
                 End If
-                Form1.porta.Items.Add("COM" & vet_porte(iup))
+                Form1.porta.Items.Add("COM" & vet_porte(indice_prova))
             Next
             Try
                 ' SelectedIndex 0 throws when no port was added, which sends control to the
@@ -569,9 +552,9 @@ salta1:
             ElseIf lingua_e Then
                 MsgBox("Com Port Not available or used; it will be loaded a generic list of COM port; connect an active com port or close the software using the port, then click the button Refresh COM", MsgBoxStyle.Critical)
             End If
-            Dim iup1 As Int32
-            For iup1 = 1 To 256
-                Form1.porta.Items.Add("COM" & iup1)
+            Dim numero_com As Int32
+            For numero_com = 1 To 256
+                Form1.porta.Items.Add("COM" & numero_com)
             Next
 
             Form1.porta.Enabled = True
@@ -725,8 +708,6 @@ salta1:
                 End If
             Next i
         Next rif_vettore
-        ' The mask clears the low byte, so dividing by 256 is exact even though / is
-        ' floating-point division.
         comando.crc1 = (crc And &HFF00) / 256
         comando.crc2 = crc And &HFF
         calcola_crc = comando.crc2
@@ -796,12 +777,8 @@ salta1:
     ''' must cope with state those handlers changed.
     ''' </summary>
     Public Sub delay(ByVal millisecondi As Long)
-        Dim inizio_ritardo As Date
-        inizio_ritardo = Now
-        inizio_ritardo.AddMilliseconds(0.000000011574074074074074)
         Dim attesa_delay As Date
         attesa_delay = Now
-        attesa_delay = attesa_delay.AddMilliseconds(0.000000011574074074074074)
         attesa_delay = attesa_delay.AddMilliseconds(millisecondi)
         Do While Now <= attesa_delay
             Application.DoEvents()
@@ -1001,7 +978,7 @@ salta1:
                     ' frame.
                     calcola_crc(.vettore_crc, .lung_buff)
                     crea_messaggio()
-                    Form1.Txt_query.Text = .messaggio.ToString
+                    Form1.Txt_query.Text = .messaggio
                     delay(1)
                     If .funzion_ter = 3 Or .funzion_ter = 4 Then
                         If .n_reg_hi_ter = 0 Then
@@ -1099,7 +1076,7 @@ salta1:
                     End Select
                     calcola_lrc(.vettore_lrc, .lung_buff)
                     crea_messaggio()
-                    Form1.Txt_query.Text = comando.messaggio.ToString
+                    Form1.Txt_query.Text = comando.messaggio
                     delay(1)
                     ' numero_bite here counts binary bytes as if the frame were RTU, and seriale
                     ' converts it to hex characters. Functions 1 and 2 first get the register
@@ -1325,8 +1302,8 @@ salta1:
         tempo_corrente_start = 0.0#
         tempo_corrente_stop = 0.0#
         errore_collaudo_comm = False
-        Dim vettore_funzione As Byte
-        vettore_funzione = 0
+        Dim funzione_richiesta As Byte
+        funzione_richiesta = 0
         ' Every slot is reset to "0", so bytes missing from a short or failed reply read as 0
         ' instead of the previous reply's values.
         For indice_risp = 0 To UBound(dati_ricevuti)
@@ -1337,19 +1314,18 @@ salta1:
             ' The request's function code is saved before the frame array is cleared, so it can
             ' later be compared with the reply's code. The same array then receives the reply
             ' bytes.
-            vettore_funzione = comando.vettore_crc(1)
+            funzione_richiesta = comando.vettore_crc(1)
             For indice_vett = 0 To UBound(comando.vettore_crc)
                 comando.vettore_crc(indice_vett) = 0
             Next
         End If
         If comando.asci Then
-            vettore_funzione = comando.vettore_lrc(1)
+            funzione_richiesta = comando.vettore_lrc(1)
             For indice_vett = 0 To UBound(comando.vettore_lrc)
                 comando.vettore_lrc(indice_vett) = 0
             Next
         End If
 
-        add_res = 1
         add_res = comando.indirizzo_ter
         If Not abilita_tcp Then
             ' Serial mode replaces the response box each time. TCP appends to it, keeping a log
@@ -1427,7 +1403,6 @@ salta1:
                             ' bytes with the LRC at index 23. Anything after that, such as the
                             ' trailing CR, is cut off.
                             risposta_letta = Form1.SerialPort1.ReadLine
-                            resp_com = ""
                             resp_com = risposta_letta
                             resp_com = Left(resp_com, (comando.numero_bite - 1) * 2 + 1)
                             resp_com = resp_com.Remove(0, 1)
@@ -1550,7 +1525,7 @@ salta1:
                             Else
                                 If lingua_i Then
                                     Form1.Txt_response.Text = "Errore funzione: corrispondenza CRC errata" & vbCrLf
-                                    Form1.Txt_response.AppendText(ricevi_messaggio.ToString)
+                                    Form1.Txt_response.AppendText(ricevi_messaggio)
                                     Form1.Txt_response.ForeColor = Color.Red
                                     If collaudo Then
                                         errore_collaudo_comm = True
@@ -1597,10 +1572,10 @@ salta1:
                         End If
                         ' Any CRC-valid reply whose function code differs from the request sets
                         ' problema.
-                        If comando.vettore_crc(1) <> vettore_funzione Then
+                        If comando.vettore_crc(1) <> funzione_richiesta Then
                             If lingua_i Then
                                 Form1.Txt_response.Text = "Errore funzione: corrispondenza codice funzione errata" & vbCrLf
-                                Form1.Txt_response.AppendText(ricevi_messaggio.ToString)
+                                Form1.Txt_response.AppendText(ricevi_messaggio)
                                 Form1.Txt_response.ForeColor = Color.Red
                                 If collaudo Then
                                     errore_collaudo_comm = True
@@ -1632,10 +1607,10 @@ salta1:
                             ' ASCII checks the function code first and the LRC after it, the
                             ' reverse of the RTU order. An LRC mismatch sets problema but does not
                             ' leave the method.
-                            If comando.vettore_lrc(1) <> vettore_funzione Then
+                            If comando.vettore_lrc(1) <> funzione_richiesta Then
                                 If lingua_i Then
                                     Form1.Txt_response.Text = "Errore funzione: corrispondenza codice funzione errata" & vbCrLf
-                                    Form1.Txt_response.AppendText(ricevi_messaggio.ToString)
+                                    Form1.Txt_response.AppendText(ricevi_messaggio)
                                     Form1.Txt_response.ForeColor = Color.Red
                                     If collaudo Then
                                         errore_collaudo_comm = True
@@ -1655,7 +1630,7 @@ salta1:
                             If comando.lrc <> comando.vettore_lrc(comando.numero_bite - 2) Then
                                 If lingua_i Then
                                     Form1.Txt_response.Text = "Errore funzione: corrispondenza LRC errata" & vbCrLf
-                                    Form1.Txt_response.AppendText(ricevi_messaggio.ToString)
+                                    Form1.Txt_response.AppendText(ricevi_messaggio)
                                     Form1.Txt_response.ForeColor = Color.Red
                                     If collaudo Then
                                         errore_collaudo_comm = True
@@ -1673,7 +1648,7 @@ salta1:
                         If comando.vettore_lrc(1) = &H81 Or comando.vettore_lrc(1) = &H82 Or comando.vettore_lrc(1) = &H83 Or comando.vettore_lrc(1) = &H84 Or comando.vettore_lrc(1) = &H85 Or comando.vettore_lrc(1) = &H86 Or comando.vettore_lrc(1) = &H8F Or comando.vettore_lrc(1) = &H90 Then
                             If lingua_i Then
                                 Form1.Txt_response.Text = "Errore di funzione, eccezione generata" & vbCrLf
-                                Form1.Txt_response.AppendText(ricevi_messaggio.ToString & vbCrLf)
+                                Form1.Txt_response.AppendText(ricevi_messaggio & vbCrLf)
                                 Form1.Txt_response.ForeColor = Color.Red
                                 If collaudo Then
                                     errore_collaudo_comm = True
@@ -1713,7 +1688,7 @@ salta1:
                         Else
                             delay(30)
                         End If
-                        Form1.Txt_response.Text = ricevi_messaggio.ToString
+                        Form1.Txt_response.Text = ricevi_messaggio
                         Form1.Txt_response.ForeColor = Color.Black
                     End If
                 Catch ex As Exception
@@ -1722,7 +1697,7 @@ salta1:
                 If comando.vettore_crc(1) = &H81 Or comando.vettore_crc(1) = &H82 Or comando.vettore_crc(1) = &H83 Or comando.vettore_crc(1) = &H84 Or comando.vettore_crc(1) = &H85 Or comando.vettore_crc(1) = &H86 Or comando.vettore_crc(1) = &H8F Or comando.vettore_crc(1) = &H90 Then
                     If lingua_i Then
                         Form1.Txt_response.Text = "Errore di funzione, eccezione generata" & vbCrLf
-                        Form1.Txt_response.AppendText(ricevi_messaggio.ToString & vbCrLf)
+                        Form1.Txt_response.AppendText(ricevi_messaggio & vbCrLf)
                         Form1.Txt_response.ForeColor = Color.Red
                         If collaudo Then
                             errore_collaudo_comm = True
@@ -1836,10 +1811,10 @@ salta1:
             End If
 
             If lingua_i Then
-                Form1.Txt_response.AppendText("Mess ID N° " & numero_messaggi_tcp.ToString & " : Risposta: " & ricevi_messaggio.ToString & vbCrLf)
+                Form1.Txt_response.AppendText("Mess ID N° " & numero_messaggi_tcp.ToString & " : Risposta: " & ricevi_messaggio & vbCrLf)
             End If
             If lingua_e Then
-                Form1.Txt_response.AppendText("Mess ID N° " & numero_messaggi_tcp.ToString & " : Response: " & ricevi_messaggio.ToString & vbCrLf)
+                Form1.Txt_response.AppendText("Mess ID N° " & numero_messaggi_tcp.ToString & " : Response: " & ricevi_messaggio & vbCrLf)
             End If
             Form1.Txt_response.ForeColor = Color.Black
             delay(tempo_poll)
@@ -2151,14 +2126,14 @@ salta1:
         With comando
             ' Any value of 1 or more is used as the address. Empty, zero or non-numeric text gives
             ' Val 0 and the field is reset to 1, so the address is never 0 after this.
-            If Val(Device.true_add.Text.ToString) >= 1 And CLng(Val(Device.true_add.Text.ToString)) Then
-                .indirizzo_ter = CLng(Val(Device.true_add.Text.ToString))
+            If Val(Device.true_add.Text) >= 1 And CLng(Val(Device.true_add.Text)) Then
+                .indirizzo_ter = CLng(Val(Device.true_add.Text))
             Else
                 Device.true_add.Text = "1"
                 If Taratura.Visible Then
-                    .indirizzo_ter = CByte(1)
+                    .indirizzo_ter = 1
                 Else
-                    .indirizzo_ter = CLng(Val(Device.true_add.Text.ToString))
+                    .indirizzo_ter = CLng(Val(Device.true_add.Text))
                 End If
             End If
             .start_hi_ter = 0
@@ -2238,9 +2213,6 @@ salta1:
             End Try
         End If
         If tcpClient.Client.Connected Then
-            Dim risp_socket As String
-            Dim iorisposta As System.Text.Encoding
-            iorisposta = System.Text.Encoding.GetEncoding(28591)
             ' Writes the header plus unit id and PDU, i.e. lung_buff + 6 bytes. Example: a read
             ' request has lung_buff 6, so 12 bytes are sent.
             tcpClient.GetStream.Write(messageBytes, 0, comando.lung_buff + 6)
