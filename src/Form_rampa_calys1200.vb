@@ -7,6 +7,9 @@ Namespace Modbus
 ''' </summary>
 Public Class Form_rampa_calys1200
 
+    ' The calibrator takes numbers with a point as decimal separator.
+    Private ReadOnly numeri_calibratore As New System.Globalization.CultureInfo("en-US")
+
     ''' <summary>
     ''' Combo_sens gets the items of Taratura.sel_cal in the same order, and its SelectedIndex is
     ''' used directly as the tipo_ingr code. The order of that list therefore fixes which sensor
@@ -165,7 +168,7 @@ Public Class Form_rampa_calys1200
             ' Val_str is rebuilt with the en-US culture, so this line always goes out with a point
             ' as decimal separator. For example, 12,5 under an Italian culture becomes "12.5". The
             ' ramp limits, time and delay below go out the same way.
-            Val_str = valore.ToString("G", New System.Globalization.CultureInfo("en-US"))
+            Val_str = valore.ToString("G", numeri_calibratore)
             rampa_str = "SOUR:" & in_str & Val_str & " " & un_str & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
@@ -174,19 +177,19 @@ Public Class Form_rampa_calys1200
             Else
                 Call delay(800)
             End If
-            rampa_str = "RAMP:LOW " & inizio.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
+            rampa_str = "RAMP:LOW " & inizio.ToString(numeri_calibratore) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
-            rampa_str = "RAMP:HIGH " & fine.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
+            rampa_str = "RAMP:HIGH " & fine.ToString(numeri_calibratore) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
-            rampa_str = "RAMP:TIME " & durata.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
+            rampa_str = "RAMP:TIME " & durata.ToString(numeri_calibratore) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
-            rampa_str = "RAMP:DELay " & valore.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
+            rampa_str = "RAMP:DELay " & valore.ToString(numeri_calibratore) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
@@ -328,7 +331,7 @@ Public Class Form_rampa_calys1200
             rampa_str = ""
             Call delay(50)
             valore = Double.Parse(Val_str)
-            Val_str = valore.ToString("G", New System.Globalization.CultureInfo("en-US"))
+            Val_str = valore.ToString("G", numeri_calibratore)
             rampa_str = "SOUR:" & in_str & Val_str & " " & un_str & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
@@ -337,29 +340,29 @@ Public Class Form_rampa_calys1200
             Else
                 Call delay(800)
             End If
-            rampa_str = "CRAMP:LOW " & inizio.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
+            rampa_str = "CRAMP:LOW " & inizio.ToString(numeri_calibratore) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
-            rampa_str = "CRAMP:HIGH " & fine.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
+            rampa_str = "CRAMP:HIGH " & fine.ToString(numeri_calibratore) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
             ' LTIMe and HTIMe get durata/1000, while RTIMe and FTIMe get durata. With the default
             ' 1000 that is 1 for the low and high times and 1000 for the rise and fall times.
-            rampa_str = "CRAMP:LTIMe " & (durata / 1000.0!).ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
+            rampa_str = "CRAMP:LTIMe " & (durata / 1000.0!).ToString(numeri_calibratore) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
-            rampa_str = "CRAMP:RTIMe " & durata.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
+            rampa_str = "CRAMP:RTIMe " & durata.ToString(numeri_calibratore) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
-            rampa_str = "CRAMP:HTIMe " & (durata / 1000.0!).ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
+            rampa_str = "CRAMP:HTIMe " & (durata / 1000.0!).ToString(numeri_calibratore) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
-            rampa_str = "CRAMP:FTIMe " & durata.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
+            rampa_str = "CRAMP:FTIMe " & durata.ToString(numeri_calibratore) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
@@ -367,7 +370,7 @@ Public Class Form_rampa_calys1200
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
-            rampa_str = "CRAMP:DELay " & valore.ToString(New System.Globalization.CultureInfo("en-US")) & ControlChars.Lf
+            rampa_str = "CRAMP:DELay " & valore.ToString(numeri_calibratore) & ControlChars.Lf
             Seriale_calibratore1.DiscardOutBuffer()
             Seriale_calibratore1.Write(rampa_str) 'e quindi inviamo il comando in base all'ingresso
             Call delay(100)
@@ -511,7 +514,7 @@ Public Class Form_rampa_calys1200
             comando_calys = ""
             Call delay(50)
             numero = Double.Parse(Val_str)
-            Val_str = numero.ToString("G", New System.Globalization.CultureInfo("en-US"))
+            Val_str = numero.ToString("G", numeri_calibratore)
             comando_calys = "SOUR:" & in_str & Val_str & " " & un_str & ControlChars.Lf
             porta.DiscardOutBuffer()
             porta.Write(comando_calys) 'e quindi inviamo il comando in base all'ingresso
