@@ -396,8 +396,8 @@ Partial Public Class Device
                     ' For this family, firmware above 1 or collaudo set gives the stop-bit list.
                     Case "DAT10014", "DAT10015", "DAT10016", "DAT10017-I", "DAT10017-V", "DAT10018", "DAT10019", "DAT10130", "DAT10148", "DAT10188"
                         ' This reads from the fourth character on, e.g. "D102" gives "2", which is
-                        ' above 1. Val gives 0 for non-numeric text, which
-                        ' falls to the plain list unless collaudo is set.
+                        ' above 1. Val gives 0 for non-numeric text, which falls to the plain list
+                        ' unless collaudo is set.
                         If Val(Mid(fw_ver_dev.Text, 4)) > 1 Or collaudo = True Then
                             Parity_dev.Items.Clear()
                             Parity_dev.Items.Add("None 1 stop bit")

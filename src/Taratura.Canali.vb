@@ -69,8 +69,8 @@ Partial Public Class Taratura
                     codice_comando = 38
                 Case 16 'comando iniziale di taratura
                     codice_comando = 40
-                ' Any indice above 16 sends the value 0, because codice_comando was set to 0 before the
-                ' Select.
+                ' Any indice above 16 sends the value 0, because codice_comando was set to 0 before
+                ' the Select.
                 Case Else
             End Select
             'ha intenzione di aggiornare 

@@ -17,7 +17,8 @@ Partial Public Class Taratura
 
         End If
 
-        ' Function 6 writes tipo_ingresso to register 10, the input types; it travels in the count bytes.
+        ' Function 6 writes tipo_ingresso to register 10, the input types; it travels in the count
+        ' bytes.
         With comando
             .funzion_ter = &H6
             .start_hi_ter = &H0
